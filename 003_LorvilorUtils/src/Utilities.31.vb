@@ -1,0 +1,14 @@
+Option Strict On
+Imports Microsoft.VisualBasic
+Imports System
+Imports System.Windows.Forms
+Imports Interop.LORVILOR_SCRIPTLib
+
+''' <summary>
+''' A collection of useful functions for LORVILOR scripting.
+'''</summary>
+Partial Public Class Utilities
+    Implements IDisposable
+
+
+End Class

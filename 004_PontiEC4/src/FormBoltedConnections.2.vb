@@ -1,0 +1,5 @@
+Partial Public Class FormBoltedConnections
+    Inherits System.Windows.Forms.Form
+
+
+End Class

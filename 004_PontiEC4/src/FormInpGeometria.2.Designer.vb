@@ -1,0 +1,57 @@
+Partial Class FormInpGeometria
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TxtNome As System.Windows.Forms.TextBox
+    Friend WithEvents CmdAdd As System.Windows.Forms.Button
+    Friend WithEvents GrpStiffnersV As System.Windows.Forms.GroupBox
+    Friend WithEvents ChkIsRigidEndPost As System.Windows.Forms.CheckBox
+    Friend WithEvents Txta As System.Windows.Forms.TextBox
+    Friend WithEvents LblDistanceStiff As System.Windows.Forms.Label
+    Friend WithEvents GrpArmatureSoletta As System.Windows.Forms.GroupBox
+    Friend WithEvents LblLayerBottom As System.Windows.Forms.Label
+    Friend WithEvents LblLayerTop As System.Windows.Forms.Label
+    Friend WithEvents TxtFiinf As System.Windows.Forms.TextBox
+    Friend WithEvents TxtFisup As System.Windows.Forms.TextBox
+    Friend WithEvents LblDiametro As System.Windows.Forms.Label
+    Friend WithEvents Txtcinf As System.Windows.Forms.TextBox
+    Friend WithEvents Txtcsup As System.Windows.Forms.TextBox
+    Friend WithEvents LblCopriferro As System.Windows.Forms.Label
+    Friend WithEvents Txtpbinf As System.Windows.Forms.TextBox
+    Friend WithEvents Txtpbsup As System.Windows.Forms.TextBox
+    Friend WithEvents LblPasso As System.Windows.Forms.Label
+    Friend WithEvents GrpClsSoletta As System.Windows.Forms.GroupBox
+    Friend WithEvents ChkValutaCoppella As System.Windows.Forms.CheckBox
+    Friend WithEvents Txttcls As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Txtbcls As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Txthcop As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Txtb1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents GrpLamiere As System.Windows.Forms.GroupBox
+    Friend WithEvents Txttinf As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Txtbinf As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Txttsup As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Txtbsup As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Txttw As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Txthmet As System.Windows.Forms.TextBox
+    Friend WithEvents Lblhmet As System.Windows.Forms.Label
+    Friend WithEvents CSezioneFaseBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents CMnuStripLista As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents RinominaCMnuStripListaItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EliminCMnuStripListaItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GrpNomi As System.Windows.Forms.GroupBox
+    Friend WithEvents GrpPioli As System.Windows.Forms.GroupBox
+    Friend WithEvents TxtNpioliMetro As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TxtDpioli As System.Windows.Forms.TextBox
+    Friend WithEvents LblStudDiameter As System.Windows.Forms.Label
+    Friend WithEvents Txthpioli As System.Windows.Forms.TextBox
+    Friend WithEvents LblStudHeight As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class FormInpGeometria
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TxtLplastPioli As System.Windows.Forms.TextBox
+    Friend WithEvents LblLplastPioli As System.Windows.Forms.Label
+    Friend WithEvents TxtFxelsolettaPioli As System.Windows.Forms.TextBox
+    Friend WithEvents LblFxelsolettaPioli As System.Windows.Forms.Label
+    Friend WithEvents GrpPioliZonaPlast As System.Windows.Forms.GroupBox
+    Friend WithEvents TrvSezioni As System.Windows.Forms.TreeView
+    Friend WithEvents TxtElencoSezioni As System.Windows.Forms.TextBox
+    Friend WithEvents LblElencoSez As System.Windows.Forms.Label
+    Friend WithEvents AggiungiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CmdClearForm As System.Windows.Forms.Button
+    Friend WithEvents GrbFatica As System.Windows.Forms.GroupBox
+    Friend WithEvents TxtLambda1M As System.Windows.Forms.TextBox
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents CmdLambda1 As System.Windows.Forms.Button
+    Friend WithEvents CmdInputVerificaSaldature As System.Windows.Forms.Button
+    Friend WithEvents LblArm As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents TxtLambdaS1 As System.Windows.Forms.TextBox
+    Friend WithEvents LblCarpM As System.Windows.Forms.Label
+    Friend WithEvents LblFattTrafficoArm As System.Windows.Forms.Label
+    Friend WithEvents TxtFattTrafficoArm As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTipHsez As System.Windows.Forms.ToolTip
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TxtElencoAscisse As System.Windows.Forms.TextBox
+    Friend WithEvents CMnuStripHXbNome As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents GrigliaDiInputToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChkIsAlwaysTfCl1 As System.Windows.Forms.CheckBox
+    Friend WithEvents BeffToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TxtAlfaw As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TxtLambda1V As System.Windows.Forms.TextBox
+    Friend WithEvents LblCarpV As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents ChkIsTopFlangeDw40 As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkIsBottomFlangeDw40 As System.Windows.Forms.CheckBox
+    Friend WithEvents CmdBottomFlange As System.Windows.Forms.Button
+    Friend WithEvents CmdTopFlange As System.Windows.Forms.Button
+    Friend WithEvents CmdStiffWeb As System.Windows.Forms.Button
+    Friend WithEvents GrbStiffnersCassoni As System.Windows.Forms.GroupBox
+    Friend WithEvents ChkIsApplyAdvOptTopFlange As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkIsApplyAdvOptBottomFlange As System.Windows.Forms.CheckBox
+    Friend WithEvents TxtbclsSx As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents ChkIsInclined As System.Windows.Forms.CheckBox
+    Friend WithEvents PicSez As System.Windows.Forms.PictureBox
+    Friend WithEvents ShLagStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CmdVerticalStiff As System.Windows.Forms.Button
+    Friend WithEvents ChkIsVertStiffToCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents CalcHeightToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HeightVarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

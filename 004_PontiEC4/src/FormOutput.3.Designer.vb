@@ -1,0 +1,74 @@
+Imports QuadeTro
+
+Partial Class FormOutput
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LblksDsigRskPinf1 As System.Windows.Forms.Label
+    Friend WithEvents LblksDsigRskPsup1 As System.Windows.Forms.Label
+    Friend WithEvents LblLambdaCarpMom1 As System.Windows.Forms.Label
+    Friend WithEvents LblGammaFCarpenteria1 As System.Windows.Forms.Label
+    Friend WithEvents DGVCarpenteriaSLF1 As System.Windows.Forms.DataGridView
+    Friend WithEvents LblLambdaCarpShear As System.Windows.Forms.Label
+    Friend WithEvents DGVCarpenteriaSLF As System.Windows.Forms.DataGridView
+    Friend WithEvents Detail As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents gF_DSigE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DSigRs_gM As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Eta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label102 As System.Windows.Forms.Label
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents LblGammaMCarpenteria As System.Windows.Forms.Label
+    Friend WithEvents LblksDsigRskPinf As System.Windows.Forms.Label
+    Friend WithEvents LblksDsigRskPsup As System.Windows.Forms.Label
+    Friend WithEvents LblLambdaCarpMom As System.Windows.Forms.Label
+    Friend WithEvents LblGammaFCarpenteria As System.Windows.Forms.Label
+    Friend WithEvents NomeFibraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF2aUncracked As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF2aCracked As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF2bUncracked As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF2bCracked As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF2cUncracked As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF2cCracked As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF2tot As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF3aUncracked As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF3aCracked As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF3bUncracked As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF3bCracked As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF3tot As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Eta1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaIdeale As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents CoefSicSigId As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF3bUncrackedMAX As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF3bCrackedMAX As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF3bUncrackedMIN As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaF3bCrackedMIN As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaTotF3UnCracked_max As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaTotF3Cracked_max As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaTotF3UnCracked_min As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents SigmaTotF3Cracked_min As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DeltaSigmaTau As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NomeFibra As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents DataGridViewTextBoxColumn34 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn35 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn36 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn37 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class
