@@ -54,7 +54,7 @@ Partial Public Class Utilities
 
     End Function
 
-    Public Function PerpendicularProjectionAndDistancePointFromLine(ByVal P1, ByVal P2, ByVal P3, ByVal c, ByVal WithinLine)
+    Public Function PerpendicularProjectionAndDistancePointFromLine(ByVal P1, ByVal P2, ByVal P3, ByVal c, ByRef WithinLine)
 
         ' Find the perpendicular distance from line defined by points P1 and P2
         ' to point defined by P3

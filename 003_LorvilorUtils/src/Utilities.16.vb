@@ -7,15 +7,7 @@ Partial Public Class Utilities
 
 
 #Region " Variables and Constants"
-    '---------------------------')
-    'DATABASE INTERFACE INSTANCE')
-    '---------------------------')
-    Dim db As LorvilorM14_7.IFDatabase
 
-    '----------------------')
-    ' RESOLUTION ANALYSIS  ')
-    '----------------------')
-    Public RESLIN As Double
 
 #End Region
 

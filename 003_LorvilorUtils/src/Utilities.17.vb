@@ -28,7 +28,7 @@ Partial Public Class Utilities
         dy = location(1) - centre(1)
         dz = location(2) - centre(2)
 
-        If InStr(1, plane, "XY", CompareConstants.vbTextCompare) > 0 Then
+        If InStr(1, plane, "XY", Constants.vbTextCompare) > 0 Then
             ' Coincident points (all offsets zero) fall into this branch and give 0.
             If dy = 0 Then
                 If dx >= 0 Then theta = 0.0 Else : theta = 180.0
@@ -42,7 +42,7 @@ Partial Public Class Utilities
                 ' dy=1 gives -45+180=135.
                 theta = r2d(Atan(dy / dx)) + 180
             End If
-        ElseIf InStr(1, plane, "YZ", CompareConstants.vbTextCompare) > 0 Then
+        ElseIf InStr(1, plane, "YZ", Constants.vbTextCompare) > 0 Then
             If dz = 0 Then
                 If dy >= 0 Then theta = 0.0 Else : theta = 180.0
             ElseIf dy = 0 Then
@@ -53,7 +53,7 @@ Partial Public Class Utilities
             Else
                 theta = r2d(Atan(dz / dy)) + 180
             End If
-        ElseIf InStr(1, plane, "ZX", CompareConstants.vbTextCompare) > 0 Then
+        ElseIf InStr(1, plane, "ZX", Constants.vbTextCompare) > 0 Then
             If dz = 0 Then
                 If dx >= 0 Then theta = 0.0 Else : theta = 180.0
             ElseIf dx = 0 Then
@@ -214,7 +214,7 @@ Partial Public Class Utilities
     'Tests if a point can be projected onto the line alogn with the perpendicular
     'distance
     '*****************************************************************************
-    Sub CanProjectOntoLine(ByVal P1 As Object, ByVal P2 As Object, ByVal P As Object, ByVal canproject As Object, ByVal perpdist As Object)
+    Sub CanProjectOntoLine(ByVal P1 As Object, ByVal P2 As Object, ByVal P As Object, ByRef canproject As Object, ByRef perpdist As Object)
         Dim lam2(2) As Double, Index As Long, a As Double
 
         'Define the local axis of the line for 2 arbitary points on the line
@@ -242,7 +242,7 @@ Partial Public Class Utilities
         outpoint(2) = inpoint(0) * RotationMatrixInv(2, 0) + inpoint(1) * RotationMatrixInv(2, 1) + inpoint(2) * RotationMatrixInv(2, 2)
     End Sub
     '-----------------------------------------------------------------------------------
-    Public Sub GlobalToLocal(ByVal global_coord, ByVal LocCoord_Origin, ByVal LocCoord_XAxis, ByVal LocCoord_YAxis, ByVal LocCoord_ZAxis, ByVal local_x, ByVal local_y, ByVal local_z)
+    Public Sub GlobalToLocal(ByVal global_coord, ByVal LocCoord_Origin, ByVal LocCoord_XAxis, ByVal LocCoord_YAxis, ByVal LocCoord_ZAxis, ByRef local_x, ByRef local_y, ByRef local_z)
 
         Dim angle_x As Object
         Dim angle_y As Object

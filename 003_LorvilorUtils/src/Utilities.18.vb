@@ -4,7 +4,6 @@ Imports LorvilorM14_7
 Partial Public Class Utilities
 
 #Region "Declarations"
-    Private Const LOCALE_SDECIMAL As Integer = &HE         '  decimal separator
 #End Region
 
     Public Function SlicingElementType(ByVal istype, ByVal lgtp)

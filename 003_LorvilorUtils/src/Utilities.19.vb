@@ -10,7 +10,7 @@ Partial Public Class Utilities
 
 #Region "LorvilorMS IFDatabase"
 
-    Public Function CollinearElementEdges(ByVal element_num, ByVal icode)
+    Public Function CollinearElementEdges(ByVal element_num, ByRef icode)
         ' Function used to test whether any three adjacent nodes in an element are co-linear, thereby forming a co-linear edge
         Dim e0 As Boolean, Ans
         Dim arr1(2), arr2(2), arr3(2), arr4(2), arr5

@@ -15,7 +15,7 @@ Partial Public Class Utilities
     ''' shape.
     ''' </summary>
     Public Sub kspltf(ByVal ishape, ByVal lnodz, ByVal xi, ByVal eta, _
-       ByVal mode, ByVal ierr, ByVal w1)
+       ByVal mode, ByRef ierr, ByVal w1)
         Dim a As Double
         Dim b As Double
         Dim c As Double

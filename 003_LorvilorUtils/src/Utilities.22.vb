@@ -16,7 +16,7 @@ Partial Public Class Utilities
     Function ParametricLineAndPlaneIntersect(ByVal xp, ByVal yp, ByVal zp, _
     ByVal x1, ByVal y1, ByVal z1, _
     ByVal x2, ByVal y2, ByVal z2, _
-    ByVal istatus)
+    ByRef istatus)
 
         Dim c(2), d(2) As Double
         Dim u, w, t As Double
@@ -129,7 +129,7 @@ Partial Public Class Utilities
     '               OnIt:TRUE if projection is on the arc (output)
     '               (c, Radius, r) & P are on the same plane
     '-----------------------------------------------------------------------------------
-    Sub PointProjectionOnArc(ByVal e1, ByVal e2, ByVal c, ByVal Radius, ByVal P, ByVal r, ByVal OnIt)
+    Sub PointProjectionOnArc(ByVal e1, ByVal e2, ByVal c, ByVal Radius, ByVal P, ByVal r, ByRef OnIt)
 
         Dim tmp1, tmp2, tmp3 As Double
         Dim d(2), v1(2), v2(2) As Double

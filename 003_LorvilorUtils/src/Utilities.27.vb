@@ -7,7 +7,6 @@ Partial Public Class Utilities
 
 #End Region
 
-    Const LOCALE_SLIST = &HC
 
 
 #Region "General Utility Functions"

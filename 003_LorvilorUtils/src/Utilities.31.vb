@@ -2,7 +2,6 @@ Option Strict On
 Imports Microsoft.VisualBasic
 Imports System
 Imports System.Windows.Forms
-Imports Interop.LORVILOR_SCRIPTLib
 
 ''' <summary>
 ''' A collection of useful functions for LORVILOR scripting.

@@ -151,9 +151,9 @@ Public Class CAccPioli
     End Property
 
     ''' <summary>
-    ''' Default property, so obj(i) reads Q(i). i must lie in 0 to 4.
+    ''' Default property, so obj(i) reads Qvk(i). i must lie in 0 to 4.
     ''' </summary>
-    Default Property Q(ByVal i As Integer) As Double
+    Default Property Qvk(ByVal i As Integer) As Double
         Get
             Return _Q(i)
         End Get

@@ -3343,7 +3343,7 @@ Public Class CSezioneFase
     ' Coefficente per il calcolo delle armature trasversali in cls
     Public ReadOnly Property kc() As Double
         Get
-            Dim tmp As Double = 1 + (1 + (_tcls / 2) / z0) + 0.3
+            Dim tmp As Double = 1 / (1 + (_tcls / 2) / z0) + 0.3
             If tmp > 1 Then tmp = 1
             Return tmp
         End Get

@@ -10,7 +10,7 @@ Partial Public Class FormBoltedConnections
 
             ' Timer gives seconds since midnight. The difference at the stop point is the elapsed
             ' analysis time passed to hhmmss.
-            Dim tstart As Object = Timer
+            Dim tstart As Object = DateAndTime.Timer
 
             With CType(Me.MdiParent, FormPrincipale)
                 ' Analysis reruns only when earlier edits marked the data as changed.
@@ -37,7 +37,7 @@ Partial Public Class FormBoltedConnections
                     If IsInputOK = True Then
                         .GetDatiDiInput()
                         .Main()
-                        Dim tstop As Object = Timer
+                        Dim tstop As Object = DateAndTime.Timer
                         .ToolStripStatusLabel.Text = My.Resources.BoltConnectType0 & hhmmss(tstop - tstart)
                         CType(Me.MdiParent, FormPrincipale).NecessarioRicalcolo = False
                     Else

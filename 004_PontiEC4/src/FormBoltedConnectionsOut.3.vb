@@ -13,7 +13,7 @@ Partial Public Class FormBoltedConnectionsOut
     ''' must always be moved together. Each ratio is coloured green when it is at most 1 and red
     ''' otherwise; a NaN ratio fails every "&lt;= 1" test and therefore turns red.
     ''' </summary>
-    Public Sub FillDetail(idCnct As Integer, FMRef As ForceMomentsRefType)
+    Friend Sub FillDetail(idCnct As Integer, FMRef As ForceMomentsRefType)
 
         ' A single 8-point bold font in the grid's default family is shared by every section
         ' heading in this call.

@@ -303,6 +303,7 @@ Partial Public Class FormBoltedConnectionsOut
         'MnuStripReport
         '
         resources.ApplyResources(Me.MnuStripReport, "MnuStripReport")
+        Me.MnuStripReport.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ReportToolStripMenuItem})
         Me.MnuStripReport.Name = "MnuStripReport"
         '
         'ReportToolStripMenuItem

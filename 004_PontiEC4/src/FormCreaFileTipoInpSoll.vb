@@ -55,7 +55,7 @@ Public Class FormCreaFileTipoInpSoll
 
                     ' Loop order sets row grouping: phase outermost, then force type, then one row
                     ' per section, with name, force type and phase in columns 1, 4 and 5.
-                    For k1 = 0 To 5
+                    For k1 As Integer = 0 To 5
                         For k3 = 0 To 3
 
                             LblInfoScrittura.Text = My.Resources.FormCreaFileTipoInpSoll_Msg2 & "   " & sheetscol(j).name & "  " & aTrav(k1) & "  " & aRes(k3)

@@ -1,7 +1,7 @@
 Partial Public Class FormEsportaSezioniLorvilor
     Inherits System.Windows.Forms.Form
 
-    Private Sub FormEsportaSezioniLorvilor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FormEsportaSezioniLorvilor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim frmPrinc As FormPrincipale = Me.MdiParent
 
         ' Any SolFEM value other than LORVILOR is shown as SAP2000, with an .xls file name.
@@ -107,6 +107,11 @@ Partial Public Class FormEsportaSezioniLorvilor
                                 frmPrinc.frmMateriali.AccPioliInput, _
                                 ValiditaDati, _
                                 StrError)
+
+            If ValiditaDati AndAlso Not IsFaseScelta() Then
+                MsgBox(My.Resources.FormEsportaSezioniLorvilor_Msg2, MsgBoxStyle.Information, frmPrinc.NomeApp)
+                Exit Sub
+            End If
 
             ' The LORVILOR export is chosen in a fixed order: girder, flanges and web, bridge wizard,
             ' tapered, then the default geometry export.

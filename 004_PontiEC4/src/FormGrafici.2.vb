@@ -21,7 +21,7 @@ Partial Public Class FormGrafici
             Dim t1
             ' Timer gives seconds since midnight as a Double. The difference with t3 is the
             ' elapsed analysis time passed to hhmmss.
-            t1 = Timer
+            t1 = DateAndTime.Timer
             Dim mf As FormPrincipale = CType(Me.MdiParent, FormPrincipale)
 
             If CType(Me.MdiParent, FormPrincipale).NecessarioRicalcolo Then
@@ -51,7 +51,7 @@ Partial Public Class FormGrafici
                     ' it.
                     mf.GetDatiDiInput()
                     mf.Main()
-                    Dim t3 = Timer
+                    Dim t3 = DateAndTime.Timer
                     mf.ToolStripStatusLabel.Text = My.Resources.BoltConnectType0 & hhmmss(t3 - t1)
                     ' The flag is cleared only after a successful run. After an input error it
                     ' stays set, so the next activation checks and reruns again.

@@ -120,11 +120,11 @@ Partial Public Class FormGrafici
                         ' The envelope starts from combination 12, and the loop below scans 13 to
                         ' 15, so each max covers combinations 12 to 15. Point indices 0, 1, 3 and
                         ' 4 are normal stress ranges and 2 is shear.
-                        Dim max_k0 As Double = .SezioneF3b(i).Comb(12).get_DeltaSigmaTotF3(0)
-                        Dim max_k1 As Double = .SezioneF3b(i).Comb(12).get_DeltaSigmaTotF3(1)
-                        Dim max_k3 As Double = .SezioneF3b(i).Comb(12).get_DeltaSigmaTotF3(3)
-                        Dim max_k4 As Double = .SezioneF3b(i).Comb(12).get_DeltaSigmaTotF3(4)
-                        Dim max_k2 As Double = .SezioneF3b(i).Comb(12).get_DeltaTauTotF3(2)
+                        Dim max_k0 As Double = .SezioneF3b(i).Comb(12).DeltaSigmaTotF3(0)
+                        Dim max_k1 As Double = .SezioneF3b(i).Comb(12).DeltaSigmaTotF3(1)
+                        Dim max_k3 As Double = .SezioneF3b(i).Comb(12).DeltaSigmaTotF3(3)
+                        Dim max_k4 As Double = .SezioneF3b(i).Comb(12).DeltaSigmaTotF3(4)
+                        Dim max_k2 As Double = .SezioneF3b(i).Comb(12).DeltaTauTotF3(2)
 
                         ' The stored stud range is divided by the product of the four factors to
                         ' give a characteristic value, and the design value multiplies it back.
@@ -135,7 +135,7 @@ Partial Public Class FormGrafici
 
                         ' Concurrent values start from combination 12. They change only when a
                         ' later combination raises the other series' maximum.
-                        DSig4kP_2(i) = .SezioneF3b(i).Comb(12).get_DeltaSigmaTotF3(4)
+                        DSig4kP_2(i) = .SezioneF3b(i).Comb(12).DeltaSigmaTotF3(4)
 
                         DTau4kP_2(i) = .SezioneF3b(i).VerComb(12).DTauE_pioli / LambdaPioli
 
@@ -143,8 +143,8 @@ Partial Public Class FormGrafici
                         ' 4. A positive value gives 1, and zero or negative gives -1. Both sign
                         ' arrays start from combination 12.
                         Dim max_sigmaSign As Double
-                        Dim max_sigma1 As Double = .SezioneF3b(i).Comb(12).get_SigmaTotF3_max(4)
-                        Dim max_sigma2 As Double = .SezioneF3b(i).Comb(12).get_SigmaTotF3_min(4)
+                        Dim max_sigma1 As Double = .SezioneF3b(i).Comb(12).SigmaTotF3_max(4)
+                        Dim max_sigma2 As Double = .SezioneF3b(i).Comb(12).SigmaTotF3_min(4)
                         max_sigmaSign = IIf(max_sigma1 > max_sigma2, max_sigma1, max_sigma2)
                         If max_sigmaSign > 0 Then
                             DSig4kPconc_2(i) = 1.0
@@ -164,11 +164,11 @@ Partial Public Class FormGrafici
 
                             ' Inside this loop these arrays hold only the current combination's
                             ' values. They are replaced by the envelopes after the loop.
-                            DSig0k(i) = .SezioneF3b(i).Comb(ic).get_DeltaSigmaTotF3(0)
-                            DSig1k(i) = .SezioneF3b(i).Comb(ic).get_DeltaSigmaTotF3(1)
-                            DSig3k(i) = .SezioneF3b(i).Comb(ic).get_DeltaSigmaTotF3(3)
-                            DSig4k(i) = .SezioneF3b(i).Comb(ic).get_DeltaSigmaTotF3(4)
-                            DTau2k(i) = .SezioneF3b(i).Comb(ic).get_DeltaTauTotF3(2)
+                            DSig0k(i) = .SezioneF3b(i).Comb(ic).DeltaSigmaTotF3(0)
+                            DSig1k(i) = .SezioneF3b(i).Comb(ic).DeltaSigmaTotF3(1)
+                            DSig3k(i) = .SezioneF3b(i).Comb(ic).DeltaSigmaTotF3(3)
+                            DSig4k(i) = .SezioneF3b(i).Comb(ic).DeltaSigmaTotF3(4)
+                            DTau2k(i) = .SezioneF3b(i).Comb(ic).DeltaTauTotF3(2)
                             DTau4kP(i) = .SezioneF3b(i).VerComb(ic).DTauE_pioli / LambdaPioli
 
                             If DSig0k(i) > max_k0 Then max_k0 = DSig0k(i)
@@ -179,8 +179,8 @@ Partial Public Class FormGrafici
                             If DSig4k(i) > max_k4 Then
                                 max_k4 = DSig4k(i)
                                 DTau4kP_2(i) = DTau4kP(i)
-                                max_sigma1 = .SezioneF3b(i).Comb(ic).get_SigmaTotF3_max(4)
-                                max_sigma2 = .SezioneF3b(i).Comb(ic).get_SigmaTotF3_min(4)
+                                max_sigma1 = .SezioneF3b(i).Comb(ic).SigmaTotF3_max(4)
+                                max_sigma2 = .SezioneF3b(i).Comb(ic).SigmaTotF3_min(4)
                                 If CDbl(IIf(max_sigma1 > max_sigma2, max_sigma1, max_sigma2)) > 0 Then
                                     DSig4kPconc_2(i) = 1.0
                                 Else
@@ -194,8 +194,8 @@ Partial Public Class FormGrafici
                             If DTau4kP(i) > max_K4P Then
                                 max_K4P = DTau4kP(i)
                                 DSig4kP_2(i) = DSig4k(i)
-                                max_sigma1 = .SezioneF3b(i).Comb(ic).get_SigmaTotF3_max(4)
-                                max_sigma2 = .SezioneF3b(i).Comb(ic).get_SigmaTotF3_min(4)
+                                max_sigma1 = .SezioneF3b(i).Comb(ic).SigmaTotF3_max(4)
+                                max_sigma2 = .SezioneF3b(i).Comb(ic).SigmaTotF3_min(4)
                                 If CDbl(IIf(max_sigma1 > max_sigma2, max_sigma1, max_sigma2)) > 0 Then
                                     DTau4kPconc_2(i) = 1.0
                                 Else

@@ -17,7 +17,7 @@ Partial Public Class FormInpSollecitazioni
 
     Dim x, y As Integer
     Dim SezName, StringaErr, OldSezNome, SectionName, SegName, TipoComb, Fase As String
-    Dim NumX, NumN, NumMy, NumVz, NumVz_fr As Double
+    Dim NumX, NumN, NumMy, NumVz, NumT, NumVz_fr As Double
     Dim NumSez, TrovatoInfoSheet As Boolean
     Dim strsheet As String = ""
 
@@ -270,7 +270,7 @@ Partial Public Class FormInpSollecitazioni
         CType(MdiParent, FormPrincipale).ToolStripStatusLabel.Text = My.Resources.FormInpSollecitazioni_msg7 & NomeFile
 
         ' Force rows start at row 3 on every limit-state sheet. Column 1 holds the section name, 4
-        ' the combination type, 5 the phase, 6 x, 8 N, 9 My and 10 Vz; columns 2, 3, 7 and 11 are
+        ' the combination type, 5 the phase, 6 x, 8 N, 9 My, 10 Vz and 11 T; columns 2, 3 and 7 are
         ' not read.
         y = 3
 
@@ -294,9 +294,10 @@ Partial Public Class FormInpSollecitazioni
             NumMy = objSheets(Foglio).Cells(y, x).value   'carica mysd
             x = 10
             NumVz = objSheets(Foglio).Cells(y, x).value   'carica Vzsd
-            ' Column 12 is read only for phases 2b and 3a. NumVz_fr is never reset, so rows of
-            ' other phases pass on the value from the last 2b or 3a row read, on this or an
-            ' earlier sheet, or 0 if none has been read yet.
+            x = 11
+            NumT = objSheets(Foglio).Cells(y, x).value
+            NumVz_fr = 0
+            ' Column 12 is read only for phases 2b and 3a; rows of other phases get 0.
             If Fase = "Phase 2b" Or Fase = "Phase 3a" Or Fase = "Fase 2b" Or Fase = "Fase 3a" Or Fase = "Fase2b" Or Fase = "Fase3a" Then
               x = 12
               NumVz_fr = objSheets(Foglio).Cells(y, x).value   'carica d min
@@ -305,87 +306,87 @@ Partial Public Class FormInpSollecitazioni
 
             'combinazione 'SLU Fondamentale Mmax
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              ' Arguments go in the order x, N, Vz, My, which differs from the column order read
+              ' Arguments go in the order N, Vz, My, T, which differs from the column order read
               ' above; keep this order in every call. Type and phase must match one of the listed
               ' labels exactly, so each row feeds at most one envelope, and a row with any other
               ' label is read but stored nowhere.
-              MatchNome_Getvalues(SLUf_InpSollF1_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF1_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLUf_InpSollF2a_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2a_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLUf_InpSollF2b_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2b_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLUf_InpSollF2c_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2c_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLUf_InpSollF3a_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF3a_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLUf_InpSollF3b_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF3b_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
             'combinazione 'SLU Fondamentale Mmin
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLUf_InpSollF1_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF1_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLUf_InpSollF2a_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2a_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLUf_InpSollF2b_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2b_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLUf_InpSollF2c_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2c_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLUf_InpSollF3a_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF3a_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLUf_InpSollF3b_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF3b_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
 
             'combinazione 'SLU Fondamentale Fzmax
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLUf_InpSollF1_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF1_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLUf_InpSollF2a_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2a_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLUf_InpSollF2b_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2b_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLUf_InpSollF2c_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2c_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLUf_InpSollF3a_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF3a_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLUf_InpSollF3b_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF3b_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
             'combinazione 'SLU Fondamentale Fzmin
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLUf_InpSollF1_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF1_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLUf_InpSollF2a_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2a_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLUf_InpSollF2b_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2b_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLUf_InpSollF2c_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF2c_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLUf_InpSollF3a_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF3a_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLUf_InpSollF3b_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLUf_InpSollF3b_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
           End If
 
@@ -422,7 +423,10 @@ Partial Public Class FormInpSollecitazioni
             NumMy = objSheets(Foglio).Cells(y, x).value
             x = 10
             NumVz = objSheets(Foglio).Cells(y, x).value
-            ' As for the ultimate sheet, NumVz_fr carries over from the last 2b or 3a row read.
+            x = 11
+            NumT = objSheets(Foglio).Cells(y, x).value
+            NumVz_fr = 0
+            ' As for the ultimate sheet, NumVz_fr is 0 for rows of other phases.
             If Fase = "Phase 2b" Or Fase = "Phase 3a" Or Fase = "Fase 2b" Or Fase = "Fase 3a" Or Fase = "Fase2b" Or Fase = "Fase3a" Then
               x = 12
               NumVz_fr = objSheets(Foglio).Cells(y, x).value   'carica d min
@@ -431,83 +435,83 @@ Partial Public Class FormInpSollecitazioni
 
             'combinazione 'SLS Cararrt Mmax
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLSc_InpSollF1_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF1_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLSc_InpSollF2a_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2a_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLSc_InpSollF2b_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2b_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLSc_InpSollF2c_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2c_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLSc_InpSollF3a_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF3a_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLSc_InpSollF3b_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF3b_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
             'combinazione 'SLS Cararrt Mmin
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLSc_InpSollF1_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF1_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLSc_InpSollF2a_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2a_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLSc_InpSollF2b_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2b_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLSc_InpSollF2c_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2c_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLSc_InpSollF3a_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF3a_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLSc_InpSollF3b_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF3b_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
 
             'combinazione 'SLS Cararrt Fxmax
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLSc_InpSollF1_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF1_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLSc_InpSollF2a_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2a_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLSc_InpSollF2b_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2b_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLSc_InpSollF2c_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2c_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLSc_InpSollF3a_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF3a_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLSc_InpSollF3b_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF3b_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
             'combinazione 'SLS Cararrt Fzmin
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLSc_InpSollF1_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF1_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLSc_InpSollF2a_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2a_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLSc_InpSollF2b_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2b_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLSc_InpSollF2c_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF2c_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLSc_InpSollF3a_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF3a_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLSc_InpSollF3b_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSc_InpSollF3b_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
           End If
 
@@ -541,6 +545,9 @@ Partial Public Class FormInpSollecitazioni
             NumMy = objSheets(Foglio).Cells(y, x).value
             x = 10
             NumVz = objSheets(Foglio).Cells(y, x).value
+            x = 11
+            NumT = objSheets(Foglio).Cells(y, x).value
+            NumVz_fr = 0
             If Fase = "Phase 2b" Or Fase = "Phase 3a" Or Fase = "Fase 2b" Or Fase = "Fase 3a" Or Fase = "Fase2b" Or Fase = "Fase3a" Then
               x = 12
               NumVz_fr = objSheets(Foglio).Cells(y, x).value   'carica d min
@@ -549,84 +556,84 @@ Partial Public Class FormInpSollecitazioni
 
             'combinazione SLU Cararrt Mmax
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLF_InpSollF1_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF1_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLF_InpSollF2a_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2a_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLF_InpSollF2b_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2b_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLF_InpSollF2c_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2c_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLF_InpSollF3a_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF3a_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
               ' In the fatigue sheet, phase 3b rows go to the doubled-name envelopes (Mmax_Mmax,
               ' Mmin_Mmin, Vmax_Vmax, Vmin_Vmin), unlike the other phases and sheets.
-              MatchNome_Getvalues(SLF_InpSollF3b_Mmax_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF3b_Mmax_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
             'combinazione SLU Cararrt Mmin
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLF_InpSollF1_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF1_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLF_InpSollF2a_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2a_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLF_InpSollF2b_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2b_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLF_InpSollF2c_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2c_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLF_InpSollF3a_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF3a_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLF_InpSollF3b_Mmin_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF3b_Mmin_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
             'combinazione SLU Cararrt Fzmax
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLF_InpSollF1_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF1_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLF_InpSollF2a_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2a_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLF_InpSollF2b_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2b_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLF_InpSollF2c_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2c_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLF_InpSollF3a_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF3a_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLF_InpSollF3b_Vmax_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF3b_Vmax_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
             'combinazione SLU Cararrt Fzmin
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLF_InpSollF1_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF1_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLF_InpSollF2a_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2a_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLF_InpSollF2b_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2b_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLF_InpSollF2c_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF2c_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLF_InpSollF3a_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF3a_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLF_InpSollF3b_Vmin_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLF_InpSollF3b_Vmin_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
             ' These four calls run after every row not marked "!", whatever its type or phase. The
@@ -670,6 +677,9 @@ Partial Public Class FormInpSollecitazioni
             NumMy = objSheets(Foglio).Cells(y, x).value
             x = 10
             NumVz = objSheets(Foglio).Cells(y, x).value
+            x = 11
+            NumT = objSheets(Foglio).Cells(y, x).value
+            NumVz_fr = 0
             If Fase = "Phase 2b" Or Fase = "Phase 3a" Or Fase = "Fase 2b" Or Fase = "Fase 3a" Or Fase = "Fase2b" Or Fase = "Fase3a" Then
               x = 12
               NumVz_fr = objSheets(Foglio).Cells(y, x).value   'carica d min
@@ -678,83 +688,83 @@ Partial Public Class FormInpSollecitazioni
 
             'combinazione 'SLS Cararrt Mmax
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLSf_InpSollF1_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF1_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLSf_InpSollF2a_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2a_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLSf_InpSollF2b_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2b_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLSf_InpSollF2c_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2c_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLSf_InpSollF3a_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF3a_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Max)" Or TipoComb = "Mmax") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLSf_InpSollF3b_Mmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF3b_Mmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
             'combinazione 'SLS Cararrt Mmin
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLSf_InpSollF1_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF1_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLSf_InpSollF2a_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2a_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLSf_InpSollF2b_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2b_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLSf_InpSollF2c_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2c_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLSf_InpSollF3a_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF3a_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "My (Min)" Or TipoComb = "Mmin") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLSf_InpSollF3b_Mmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF3b_Mmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
 
             'combinazione 'SLS Cararrt Fxmax
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLSf_InpSollF1_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF1_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLSf_InpSollF2a_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2a_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLSf_InpSollF2b_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2b_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLSf_InpSollF2c_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2c_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLSf_InpSollF3a_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF3a_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Max)" Or TipoComb = "Vmax") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLSf_InpSollF3b_Vmax, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF3b_Vmax, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
 
             'combinazione 'SLS Cararrt Fzmin
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 1" Or Fase = "Fase 1" Or Fase = "Fase1") Then
-              MatchNome_Getvalues(SLSf_InpSollF1_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF1_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2a" Or Fase = "Fase 2a" Or Fase = "Fase2a") Then
-              MatchNome_Getvalues(SLSf_InpSollF2a_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2a_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2b" Or Fase = "Fase 2b" Or Fase = "Fase2b") Then
-              MatchNome_Getvalues(SLSf_InpSollF2b_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2b_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 2c" Or Fase = "Fase 2c" Or Fase = "Fase2c") Then
-              MatchNome_Getvalues(SLSf_InpSollF2c_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF2c_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 3a" Or Fase = "Fase 3a" Or Fase = "Fase3a") Then
-              MatchNome_Getvalues(SLSf_InpSollF3a_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF3a_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
             If (TipoComb = "Fz (Min)" Or TipoComb = "Vmin") And (Fase = "Phase 3b" Or Fase = "Fase 3b" Or Fase = "Fase3b") Then
-              MatchNome_Getvalues(SLSf_InpSollF3b_Vmin, SectionName, NumX, NumN, NumVz, NumMy, NumVz_fr)
+              MatchNome_Getvalues(SLSf_InpSollF3b_Vmin, SectionName, NumN, NumVz, NumMy, NumT, NumVz_fr)
             End If
           End If
 

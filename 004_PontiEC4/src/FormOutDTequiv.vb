@@ -93,10 +93,10 @@ Public Class FormOutDTequiv
         Dim IsMaterialNonHomogeneus As Boolean
         For i As Integer = 0 To pForm1.frmGeometria.ConcioInput.Count - 1
 
-            word = Split(pForm1.frmGeometria.ConcioInput.Item(i).StringaElencohmet, ",")
-            VectHebStrName = Split(pForm1.frmGeometria.ConcioInput.Item(i).StringaElencobcls, ",")
+            word = Split(pForm1.frmGeometria.ConcioInput.Item(i).StringaElencohmet, " ")
+            VectHebStrName = Split(pForm1.frmGeometria.ConcioInput.Item(i).StringaElencobcls, " ")
 
-            ' A list with no comma splits to a single element; the segment counts as homogeneous
+            ' A list with no space splits to a single element; the segment counts as homogeneous
             ' only when both lists have one entry.
             If UBound(word) = 0 And UBound(VectHebStrName) = 0 Then
                 IsMaterialNonHomogeneus = False

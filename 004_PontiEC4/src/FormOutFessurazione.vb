@@ -15,7 +15,7 @@ Public Class FormOutFessurazione
                 'in questo modo può riciclare dopo una modifica alle operazioni di input ma non fa passaggi inutili dopo un semplice accesso a frmOutput
                 If CType(MdiParent, FormPrincipale).NecessarioRicalcolo = True Then
 
-                    Dim MyStartTimer As Object = Timer
+                    Dim MyStartTimer As Object = DateAndTime.Timer
                     frmPrinc.ToolStripStatusLabel.Text = My.Resources.MsgInfoAnalysis
                     frmPrinc.StatusStrip.Refresh()
 
@@ -53,7 +53,7 @@ Public Class FormOutFessurazione
                         frmPrinc.GetDatiDiInput()
                         frmPrinc.Main()
 
-                        Dim MyStopTimer As Object = Timer
+                        Dim MyStopTimer As Object = DateAndTime.Timer
                         frmPrinc.ToolStripStatusLabel.Text = My.Resources.BoltConnectType0 & Funzioni.hhmmss(MyStopTimer - MyStartTimer)
                         ' The flag is cleared only after Main completes, so plain re-activations
                         ' only refill the table.

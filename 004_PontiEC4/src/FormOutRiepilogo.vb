@@ -33,7 +33,7 @@ Public Class FormOutRiepilogo
 
             ' The start time is taken before the input checks, so the elapsed time shown includes
             ' them.
-            Dim tempo_iniziale As Double = Timer()
+            Dim tempo_iniziale As Double = DateAndTime.Timer()
             With CType(Me.MdiParent, FormPrincipale)
 
                 If (CType(Me.MdiParent, FormPrincipale).NecessarioRicalcolo) Then
@@ -68,7 +68,7 @@ Public Class FormOutRiepilogo
 
                         .Main()
 
-                        Dim tempo_finale As Double = Timer()
+                        Dim tempo_finale As Double = DateAndTime.Timer()
                         .ToolStripStatusLabel.Text = My.Resources.BoltConnectType0 & hhmmss(tempo_finale - tempo_iniziale)
                         ' The flag is cleared only on success. After failed input checks,
                         ' NecessarioRicalcolo stays True and the analysis is tried again on the

@@ -130,7 +130,7 @@ Partial Public Class FormPrincipale
     ''' Replaces all seven child form fields with new instances. Only one project is ever open,
     ''' because New and Open are disabled below.
     ''' </summary>
-    Private Sub BuildShowForms()
+    Friend Sub BuildShowForms()
 
         Me.frmMateriali = New FormInpMateriali(lingua)
         frmMateriali.MdiParent = Me
@@ -223,7 +223,7 @@ Partial Public Class FormPrincipale
             Dim lBtn As Integer = MsgBox(My.Resources.FormPrincipale_Msg6 & NomeProgetto & "'", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question, NomeApp)
             Select Case lBtn
                 Case MsgBoxResult.Yes
-                    If io.Path.GetFileName(NomeProgetto) = "PontiEc4" Then
+                    If io.Path.GetFileName(NomeProgetto) Like "PontiEc4_#*" Then
                         SaveAsToolStripMenuItem_Click(sender, e)
                         ChiudiProgetto()
                     Else

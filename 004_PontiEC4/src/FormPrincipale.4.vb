@@ -8,6 +8,26 @@ Partial Public Class FormPrincipale
 
         ' ***********************************************************
         If Protezione.HASP_CHECK() Then
+            ScriveFileInputDati(NFile)
+
+        Else
+            ' When the licence check fails, createTextFile is never reached, so an existing file
+            ' at NFile is left as it was. The message depends on the type of Protezione: one kind
+            ' supplies its own text through MsgPcNonAbilitato, while the others show the two
+            ' resource messages joined by a line feed.
+            If TypeOf (Protezione) Is LorvilorLicensing Then
+                MsgBox(Protezione.MsgPcNonAbilitato, MsgBoxStyle.Critical, NomeApp)
+            Else
+                MsgBox(My.Resources.FormPrincipale_Msg0 & vbLf & My.Resources.FormPrincipale_Msg1, MsgBoxStyle.Critical, NomeApp)
+            End If
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Writes the input file; the body of the branch of ScriveFileInput that the licence check lets through.
+    ''' </summary>
+    Friend Sub ScriveFileInputDati(ByVal NFile As String)
 
             'Finalizzo lo stato delle celle. Questa parte e' necessaria per evitare di perdere le modifiche
             'fatte correntemente sul DataGridView
@@ -836,18 +856,6 @@ Partial Public Class FormPrincipale
             ' close flushes and closes the file before the COM reference is released.
             fscript.close()
             fscript = Nothing
-
-        Else
-            ' When the licence check fails, createTextFile is never reached, so an existing file
-            ' at NFile is left as it was. The message depends on the type of Protezione: one kind
-            ' supplies its own text through MsgPcNonAbilitato, while the others show the two
-            ' resource messages joined by a line feed.
-            If TypeOf (Protezione) Is LorvilorLicensing Then
-                MsgBox(Protezione.MsgPcNonAbilitato, MsgBoxStyle.Critical, NomeApp)
-            Else
-                MsgBox(My.Resources.FormPrincipale_Msg0 & vbLf & My.Resources.FormPrincipale_Msg1, MsgBoxStyle.Critical, NomeApp)
-            End If
-        End If
 
     End Sub
 

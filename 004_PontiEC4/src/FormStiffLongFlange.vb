@@ -6,6 +6,10 @@ Public Class FormStiffLongFlange
 
     Private msg(1) As String
     Private Component As Integer
+    Private Enum enumComponent
+        Top = 0
+        Bottom = 1
+    End Enum
     Private RefAppPath As String
     ''' <summary>
     ''' Each index pairs an error flag with its message. The checks set the flags, and the messages

@@ -134,9 +134,9 @@ Module Funzioni
         Return t1
     End Function
     'Funzione che trova il massimo valore in un arrai
-    Public Function Max(ByVal tempArray As Array) As Double
+    Public Function Max(ByVal ParamArray tempArray() As Double) As Double
         Dim intCount
-        ' The array needs at least one element. Items are compared late-bound.
+        ' The array needs at least one element.
         Max = tempArray(0)
         For intCount = 1 To UBound(tempArray)
             If tempArray(intCount) > Max Then
@@ -145,9 +145,9 @@ Module Funzioni
         Next
     End Function
     'Funzione che trova il minimo valore in un arrai
-    Public Function Min(ByVal tempArray As Array) As Double
+    Public Function Min(ByVal ParamArray tempArray() As Double) As Double
         Dim intCount
-        ' The array needs at least one element. Items are compared late-bound.
+        ' The array needs at least one element.
         Min = tempArray(0)
         For intCount = 1 To UBound(tempArray)
             If tempArray(intCount) < Min Then

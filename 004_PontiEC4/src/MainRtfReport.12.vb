@@ -36,7 +36,7 @@ Partial Module MainRtfReport
                            RepSettings.Title1_FontName, RepSettings.Title1_FontSize, RepSettings.Title1_FontStyle, "Center")
         ' The code references stay fixed text and are not taken from the resources.
         RTFUtils.writeLine(RTFfile, "(EN 1992-1-1, EN 1994)",
-                           RepSettings.Body_FontName, RepSettings.Body_FontSize, , "Center")
+                           RepSettings.Body_FontName, RepSettings.Body_FontSize, "", "Center")
         RTFUtils.newLine(RTFfile)
         RTFUtils.newLine(RTFfile)
 

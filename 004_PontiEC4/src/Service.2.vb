@@ -159,12 +159,12 @@ Partial Module Service
                 tauCf3bmin = SezF3b.Comb(idcomb).Tau_min(Coord)
 
                 '*** Tensioni TAGLIANTI TOTALI SEZ CRAKED ***
-                tauCf2acrk = SezF2a.Comb(idcomb).Tau(Coord)
-                tauCf2bcrk = SezF2b.Comb(idcomb).Tau(Coord)
-                tauCf2ccrk = SezF2c.Comb(idcomb).Tau(Coord)
-                tauCf3acrk = SezF3a.Comb(idcomb).Tau(Coord)
-                tauCf3bmaxcrk = SezF3b.Comb(idcomb).Tau_max(Coord)
-                tauCf3bmincrk = SezF3b.Comb(idcomb).Tau_min(Coord)
+                tauCf2acrk = SezF2aCraked.Comb(idcomb).Tau(Coord)
+                tauCf2bcrk = SezF2bCraked.Comb(idcomb).Tau(Coord)
+                tauCf2ccrk = SezF2cCraked.Comb(idcomb).Tau(Coord)
+                tauCf3acrk = SezF3aCraked.Comb(idcomb).Tau(Coord)
+                tauCf3bmaxcrk = SezF3bCraked.Comb(idcomb).Tau_max(Coord)
+                tauCf3bmincrk = SezF3bCraked.Comb(idcomb).Tau_min(Coord)
 
                 ' The max and min shear totals differ only in the stage 3b term. The earlier
                 ' stages add the same amount to both.
@@ -363,12 +363,12 @@ Partial Module Service
             tauCf3bmin = SezF3b.Comb(idcomb).Tau_minEff(Coord)
 
             '*** Tensioni TAGLIANTI TOTALI SEZ CRAKED ***
-            tauCf2acrk = SezF2a.Comb(idcomb).TauEff(Coord)
-            tauCf2bcrk = SezF2b.Comb(idcomb).TauEff(Coord)
-            tauCf2ccrk = SezF2c.Comb(idcomb).TauEff(Coord)
-            tauCf3acrk = SezF3a.Comb(idcomb).TauEff(Coord)
-            tauCf3bmaxcrk = SezF3b.Comb(idcomb).Tau_maxEff(Coord)
-            tauCf3bmincrk = SezF3b.Comb(idcomb).Tau_minEff(Coord)
+            tauCf2acrk = SezF2aCraked.Comb(idcomb).TauEff(Coord)
+            tauCf2bcrk = SezF2bCraked.Comb(idcomb).TauEff(Coord)
+            tauCf2ccrk = SezF2cCraked.Comb(idcomb).TauEff(Coord)
+            tauCf3acrk = SezF3aCraked.Comb(idcomb).TauEff(Coord)
+            tauCf3bmaxcrk = SezF3bCraked.Comb(idcomb).Tau_maxEff(Coord)
+            tauCf3bmincrk = SezF3bCraked.Comb(idcomb).Tau_minEff(Coord)
 
             SezF3b.Comb(idcomb).TauEffTot_max(Coord) = tauCf1 + tauCf2a + tauCf2b + tauCf2c + tauCf3a + tauCf3bmax
             SezF3b.Comb(idcomb).TauEffTot_min(Coord) = tauCf1 + tauCf2a + tauCf2b + tauCf2c + tauCf3a + tauCf3bmin

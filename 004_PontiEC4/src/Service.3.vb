@@ -19,15 +19,15 @@ Partial Module Service
         With CSezFase
             .preClassTFMpos = 1  'positivo proponibile 1  in genere non ci sono casi critici per le flange
             If .IsAlwaysTfCl1 Then
-                .preClassBFMneg = 1
+                .preClassTFMneg = 1
             Else
                 k = .ctrTfMax
                 ' The limits are 9, 10 and 14 times Epsatf, each inclusive at the upper end. A
                 ' value above 14·Epsatf is class 4.
-                If k <= .Epsatf * 9 Then .preClassBFMneg = 1
-                If k > .Epsatf * 9 And k <= .Epsatf * 10 Then .preClassBFMneg = 2
-                If k > .Epsatf * 10 And k <= .Epsatf * 14 Then .preClassBFMneg = 3
-                If k > .Epsatf * 14 Then .preClassBFMneg = 4
+                If k <= .Epsatf * 9 Then .preClassTFMneg = 1
+                If k > .Epsatf * 9 And k <= .Epsatf * 10 Then .preClassTFMneg = 2
+                If k > .Epsatf * 10 And k <= .Epsatf * 14 Then .preClassTFMneg = 3
+                If k > .Epsatf * 14 Then .preClassTFMneg = 4
             End If
 
             ' The bottom flange under positive moment uses the same 9/10/14 steps, scaled by
@@ -43,7 +43,7 @@ Partial Module Service
 
         ' anima psi  sempre positivo in questo momento
         With CSezFaseCraked
-            Dim ValPsi() As Double = {.bsup_HL, .binf_HL}
+            Dim ValPsi() As Double = {.bsup_ShL, .binf_ShL}
             ' When both values are positive the ratio lies in (0,1], so the psi ≤ -1 branch below
             ' is not taken from here.
             psi = Min(ValPsi) / Max(ValPsi)

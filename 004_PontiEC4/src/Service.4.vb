@@ -2,6 +2,20 @@ Imports System.Math
 
 Partial Module Service
 
+    ' Fibre numbers as in CSezioneFase.CalcolaModuli; Arm = upper bars
+    Public Enum EnumZone
+        fibra0 = 0
+        fibra1 = 1
+        fibra2 = 2
+        fibra3 = 3
+        fibra4 = 4
+        Arm = 7
+    End Enum
+
+    Public Enum ClassiSez
+        Classe4 = 4
+    End Enum
+
     ''' <summary>
     ''' Effective properties come from the gross phase section plus the area changes held in VrCmb.
     ''' The results go to CsezFaseComb. z = 0 is fibre 0, and fibre 4 lies at hmet.
@@ -365,15 +379,15 @@ Partial Module Service
         ' combinations.
         If SezFase3b.IsShearLag_SLE Then
 
-            DeltaTauF1 = SezFase3b.Comb(12).DeltaTauEff(VerFS_Ex.fibra4)
-            DeltaTauF2 = SezFase3b.Comb(13).DeltaTauEff(VerFS_Ex.fibra4)
-            DeltaTauF3 = SezFase3b.Comb(14).DeltaTauEff(VerFS_Ex.fibra4)
-            DeltaTauF4 = SezFase3b.Comb(15).DeltaTauEff(VerFS_Ex.fibra4)
+            DeltaTauF1 = SezFase3b.Comb(12).DeltaTauEff(EnumZone.fibra4)
+            DeltaTauF2 = SezFase3b.Comb(13).DeltaTauEff(EnumZone.fibra4)
+            DeltaTauF3 = SezFase3b.Comb(14).DeltaTauEff(EnumZone.fibra4)
+            DeltaTauF4 = SezFase3b.Comb(15).DeltaTauEff(EnumZone.fibra4)
 
-            DeltaSigmaF3_1 = SezFase3b.Comb(12).DeltaSigmaEffTotF3(VerFS_Ex.fibra4)
-            DeltaSigmaF3_2 = SezFase3b.Comb(13).DeltaSigmaEffTotF3(VerFS_Ex.fibra4)
-            DeltaSigmaF3_3 = SezFase3b.Comb(14).DeltaSigmaEffTotF3(VerFS_Ex.fibra4)
-            DeltaSigmaF3_4 = SezFase3b.Comb(15).DeltaSigmaEffTotF3(VerFS_Ex.fibra4)
+            DeltaSigmaF3_1 = SezFase3b.Comb(12).DeltaSigmaEffTotF3(EnumZone.fibra4)
+            DeltaSigmaF3_2 = SezFase3b.Comb(13).DeltaSigmaEffTotF3(EnumZone.fibra4)
+            DeltaSigmaF3_3 = SezFase3b.Comb(14).DeltaSigmaEffTotF3(EnumZone.fibra4)
+            DeltaSigmaF3_4 = SezFase3b.Comb(15).DeltaSigmaEffTotF3(EnumZone.fibra4)
 
         Else
 
@@ -501,11 +515,11 @@ Partial Module Service
             With SezFase3b.Comb(i_CombF3)
 
                 If SezFase3b.IsShearLag_SLE Then
-                    DeltaSigmaF3_Axial0 = .DeltaSigmaEffTotF3(VerFS_Ex.fibra0)
-                    DeltaSigmaF3_Axial1 = .DeltaSigmaEffTotF3(VerFS_Ex.fibra1)
-                    DeltaSigmaF3_Axial3 = .DeltaSigmaEffTotF3(VerFS_Ex.fibra3)
-                    DeltaSigmaF3_Axial4 = .DeltaSigmaEffTotF3(VerFS_Ex.fibra4)
-                    DeltaTau = .DeltaTauEffTotF3(VerFS_Ex.fibra2)
+                    DeltaSigmaF3_Axial0 = .DeltaSigmaEffTotF3(EnumZone.fibra0)
+                    DeltaSigmaF3_Axial1 = .DeltaSigmaEffTotF3(EnumZone.fibra1)
+                    DeltaSigmaF3_Axial3 = .DeltaSigmaEffTotF3(EnumZone.fibra3)
+                    DeltaSigmaF3_Axial4 = .DeltaSigmaEffTotF3(EnumZone.fibra4)
+                    DeltaTau = .DeltaTauEffTotF3(EnumZone.fibra2)
 
                     ' Straight-line interpolation from fibre 4 (coordinate 0) to fibre 0
                     ' (coordinate hcls = hmet), evaluated at h1, h2, z1 and z2. Example: 100 at

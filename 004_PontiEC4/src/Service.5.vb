@@ -441,7 +441,7 @@ Partial Module Service
                         For j = 0 To .Nfile - 1
                             ' Flanges need p2 only when more than two bolts sit in a row. The web
                             ' case below needs it for more than one.
-                            If .Nbx(j) > 2 Then
+                            If .NbxFila(j) > 2 Then
                                 If .p2 = 0 Then
                                     IsCheckedDataBoltedConnections = False
                                     ElencoErrori = ElencoErrori & vbTab & "- " & My.Resources.FormBoltedConnections_MsgErrore26 & .Nome & ": " & My.Resources.FormBoltedConnections_MsgErrore40 & vbLf
@@ -451,7 +451,7 @@ Partial Module Service
                         Next
                     Case CConnection.ComponentType.BottomFlange
                         For j = 0 To .Nfile - 1
-                            If .Nbx(j) > 2 Then
+                            If .NbxFila(j) > 2 Then
                                 If .p2 = 0 Then
                                     IsCheckedDataBoltedConnections = False
                                     ElencoErrori = ElencoErrori & vbTab & "- " & My.Resources.FormBoltedConnections_MsgErrore26 & .Nome & ": " & My.Resources.FormBoltedConnections_MsgErrore41 & vbLf
@@ -461,7 +461,7 @@ Partial Module Service
                         Next
                     Case CConnection.ComponentType.Web
                         For j = 0 To .Nfile - 1
-                            If .Nbx(j) > 1 Then
+                            If .NbxFila(j) > 1 Then
                                 If .p2 = 0 Then
                                     IsCheckedDataBoltedConnections = False
                                     ElencoErrori = ElencoErrori & vbTab & "- " & My.Resources.FormBoltedConnections_MsgErrore26 & .Nome & ": " & My.Resources.FormBoltedConnections_MsgErrore42 & vbLf

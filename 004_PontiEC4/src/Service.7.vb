@@ -9,16 +9,6 @@ Module Service
 
 #Region "Variabili modulo"
 
-    ''' <summary>
-    ''' Localized message texts filled by InitializeLanguage, indexed 0 to 51.
-    ''' </summary>
-    Private Msg() As String
-
-    ''' <summary>
-    ''' Separator between span lengths in the string passed to CalcHighwaysLambda1.
-    ''' </summary>
-    Private SepStr As String
-
 #End Region
 
 #Region "Procedure del modulo"

@@ -26,11 +26,11 @@ Partial Module Service
                     If i <= 4 Or i = 6 Or i = 7 Then
                         ' McRit is not scaled by 1000 as M is, so it is already in the units of M
                         ' * 1000.
-                        CsezFaseComb.Sigma(i) = N / .Area + (M * 1000 / .W(i)) + (.NcRit / .Area + .McRit / .W(i)) * CsezFaseComb.GammaPsiRit * coeff
+                        CsezFaseComb.Sigma(i) = N / .Area + (M * 1000 / .Wy(i)) + (.NcRit / .Area + .McRit / .Wy(i)) * CsezFaseComb.GammaPsiRit * coeff
                     Else
                         ' Fibres 5 and 8 are divided by nE. SigmacRit is added after that
                         ' division, so it is taken directly in the units of these fibres.
-                        CsezFaseComb.Sigma(i) = ((N / .Area + (M * 1000 / .W(i))) / .nE + ((.NcRit / .Area + .McRit / .W(i)) / .nE + .SigmacRit) * coeff * CsezFaseComb.GammaPsiRit)
+                        CsezFaseComb.Sigma(i) = ((N / .Area + (M * 1000 / .Wy(i))) / .nE + ((.NcRit / .Area + .McRit / .Wy(i)) / .nE + .SigmacRit) * coeff * CsezFaseComb.GammaPsiRit)
                     End If
                 Next i
 
@@ -40,22 +40,22 @@ Partial Module Service
                 Dim coeffG3a As [Double] = CType(IIf(.NomeFase = "Fase3a", 1, 0), [Double])
                 For i = 0 To 8
                     If i <= 4 Then
-                        CsezFaseComb.Sigma(i) = N / .Area + (M * 1000 / .W(i)) + (.NcTerm / .Area + .McTerm / .W(i)) * CsezFaseComb.GammaPsiTerm * coeffG3a
+                        CsezFaseComb.Sigma(i) = N / .Area + (M * 1000 / .Wy(i)) + (.NcTerm / .Area + .McTerm / .Wy(i)) * CsezFaseComb.GammaPsiTerm * coeffG3a
                     ElseIf i = 6 Or i = 7 Then
                         ' In Fase3a, fibres 6 and 7 also receive SigmacTerm * nE, whereas in
                         ' Fase2b fibres 6 and 7 get no SigmacRit term.
-                        CsezFaseComb.Sigma(i) = N / .Area + (M * 1000 / .W(i)) + (.NcTerm / .Area + .McTerm / .W(i) + .SigmacTerm * .nE) * coeffG3a * CsezFaseComb.GammaPsiTerm
+                        CsezFaseComb.Sigma(i) = N / .Area + (M * 1000 / .Wy(i)) + (.NcTerm / .Area + .McTerm / .Wy(i) + .SigmacTerm * .nE) * coeffG3a * CsezFaseComb.GammaPsiTerm
                     Else
-                        CsezFaseComb.Sigma(i) = ((N / .Area + (M * 1000 / .W(i))) / .nE + ((.NcTerm / .Area + .McTerm / .W(i)) / .nE + .SigmacTerm) * coeffG3a * CsezFaseComb.GammaPsiTerm)
+                        CsezFaseComb.Sigma(i) = ((N / .Area + (M * 1000 / .Wy(i))) / .nE + ((.NcTerm / .Area + .McTerm / .Wy(i)) / .nE + .SigmacTerm) * coeffG3a * CsezFaseComb.GammaPsiTerm)
                     End If
                 Next i
 
             Else
                 For i = 0 To 8
                     If i <= 4 Or i = 6 Or i = 7 Then
-                        CsezFaseComb.Sigma(i) = N / .Area + (M * 1000 / .W(i))
+                        CsezFaseComb.Sigma(i) = N / .Area + (M * 1000 / .Wy(i))
                     Else
-                        CsezFaseComb.Sigma(i) = (N / .Area + (M * 1000 / .W(i))) / .nE
+                        CsezFaseComb.Sigma(i) = (N / .Area + (M * 1000 / .Wy(i))) / .nE
                     End If
                 Next i
 
@@ -107,11 +107,11 @@ Partial Module Service
         With CsezFase
             For i = 0 To 8
                 If i <= 4 Or i = 6 Or i = 7 Then
-                    CsezFaseComb.Sigma_max(i) = N_max / .Area + (M_max * 1000 / .W(i))
-                    CsezFaseComb.Sigma_min(i) = N_min / .Area + (M_min * 1000 / .W(i))
+                    CsezFaseComb.Sigma_max(i) = N_max / .Area + (M_max * 1000 / .Wy(i))
+                    CsezFaseComb.Sigma_min(i) = N_min / .Area + (M_min * 1000 / .Wy(i))
                 Else
-                    CsezFaseComb.Sigma_max(i) = (N_max / .Area + (M_max * 1000 / .W(i))) / .nE
-                    CsezFaseComb.Sigma_min(i) = (N_min / .Area + (M_min * 1000 / .W(i))) / .nE
+                    CsezFaseComb.Sigma_max(i) = (N_max / .Area + (M_max * 1000 / .Wy(i))) / .nE
+                    CsezFaseComb.Sigma_min(i) = (N_min / .Area + (M_min * 1000 / .Wy(i))) / .nE
                 End If
             Next i
 

@@ -410,7 +410,7 @@ Partial Module Service
             ' sqrt(40000 + 7500) = 217.9.
             For j = 0 To 8 ' loop sulle verifiche STATO LIMITE D'ESERCIZIO
                 'Tensione ideale
-                SezF3b.VerComb(idComb).SigIdEff(j) = Math.Sqrt((SezF3b.Comb(idComb).SigmaEffTotF3(j)) ^ 2 + 3 * ((SezF3b.Comb(idComb).TauTotF3(j)) ^ 2))
+                SezF3b.VerComb(idComb).SigIdEff(j) = Math.Sqrt((SezF3b.Comb(idComb).SigmaEffTotF3(j)) ^ 2 + 3 * ((SezF3b.Comb(idComb).TauTotEffF3(j)) ^ 2))
             Next
 
             ' As in the gross-section routine, the frequent tension-stiffening increment is added
