@@ -68,7 +68,7 @@ Namespace Microsoft.Office.Interop.Excel
             For Each Foglio As Worksheet In Sheets
                 Testo.Add("[" & Foglio.Name & "]")
                 For Each Celle As List(Of Object) In Foglio.Righe
-                    Testo.Add(String.Join(vbTab, Celle.Select(Function(v) If(TypeOf v Is IFormattable, CType(v, IFormattable).ToString(Nothing, CultureInfo.InvariantCulture), CStr(v)))))
+                    Testo.Add(String.Join(vbTab, Celle.Select(Function(v) If(TypeOf v Is Double, CDbl(v).ToString("R", CultureInfo.InvariantCulture), If(TypeOf v Is IFormattable, CType(v, IFormattable).ToString(Nothing, CultureInfo.InvariantCulture), CStr(v))))))
                 Next
             Next
             File.WriteAllLines(FullName.Replace("\"c, Path.DirectorySeparatorChar), Testo)

@@ -4006,11 +4006,11 @@ Public Class CConnection
             If Materials.GammaM2 > 0.0 Then
                 Select Case _Component
                     Case ComponentType.TopFlange
-                        res = 0.9 * AnetDX(i) * SezL.fuatf / Materials.GammaM2
+                        res = 0.9 * AnetDX(i) * SezR.fuatf / Materials.GammaM2
                     Case ComponentType.Web
-                        res = 0.9 * AnetDX(i) * SezL.fuaw / Materials.GammaM2
+                        res = 0.9 * AnetDX(i) * SezR.fuaw / Materials.GammaM2
                     Case ComponentType.BottomFlange
-                        res = 0.9 * AnetDX(i) * SezL.fuabf / Materials.GammaM2
+                        res = 0.9 * AnetDX(i) * SezR.fuabf / Materials.GammaM2
                 End Select
             End If
             Return res
@@ -4024,11 +4024,11 @@ Public Class CConnection
             If Materials.GammaM2 > 0.0 Then
                 Select Case _Component
                     Case ComponentType.TopFlange
-                        res = 0.9 * AnetDXMin() * SezL.fuatf / Materials.GammaM2
+                        res = 0.9 * AnetDXMin() * SezR.fuatf / Materials.GammaM2
                     Case ComponentType.Web
-                        res = 0.9 * AnetDXMin() * SezL.fuaw / Materials.GammaM2
+                        res = 0.9 * AnetDXMin() * SezR.fuaw / Materials.GammaM2
                     Case ComponentType.BottomFlange
-                        res = 0.9 * AnetDXMin() * SezL.fuabf / Materials.GammaM2
+                        res = 0.9 * AnetDXMin() * SezR.fuabf / Materials.GammaM2
                 End Select
             End If
             Return res

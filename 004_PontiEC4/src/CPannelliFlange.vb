@@ -736,7 +736,7 @@ Public Class CPannelliFlange
                     ' Euler stress of the stiffener strut over panel length a. It is 0 when a or
                     ' the strut area is not positive. Eacc is the elastic modulus set through its
                     ' property.
-                    _SigmacrSl = (PI ^ 2 * _Eacc * Jsl1 / Asl1 / _a ^ 2)
+                    _SigmacrSl = (Math.PI ^ 2 * _Eacc * Jsl1 / Asl1 / _a ^ 2)
 
                 Else
                     _SigmacrSl = 0

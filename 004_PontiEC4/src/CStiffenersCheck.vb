@@ -391,7 +391,7 @@ Public Class CStiffenersCheck
         Get
             If cTeta > 0 Then
                 ' When cTeta is 0, a very large lcr forces SigcrSl into its finite-length branch.
-                Return PI * (E * IW / cTeta) ^ (1 / 4)
+                Return Math.PI * (E * IW / cTeta) ^ (1 / 4)
             Else
                 Return 1.0E+50
             End If
@@ -415,7 +415,7 @@ Public Class CStiffenersCheck
                 ' For a length shorter than the critical wavelength, the finite-length expression
                 ' is used. Otherwise the minimum over wavelengths, 2*√(cTeta*E*IW), applies.
                 If l < lcr Then
-                    Return 1 / IP * ((E * IW) * (PI / l) ^ 2 + cTeta * (l / PI) ^ 2 + G * IT)
+                    Return 1 / IP * ((E * IW) * (Math.PI / l) ^ 2 + cTeta * (l / Math.PI) ^ 2 + G * IT)
                 Else
                     Return 1 / IP * (2 * Sqrt(cTeta * E * IW) + G * IT)
                 End If
@@ -483,7 +483,7 @@ Public Class CStiffenersCheck
     Public ReadOnly Property Ncrst As Double
         Get
             ' With hw = 0, PI/hw is infinite in Double arithmetic and no exception is raised.
-            Return Math.Pow(PI / hw, 2) * E * IvstG
+            Return Math.Pow(Math.PI / hw, 2) * E * IvstG
         End Get
     End Property
 
@@ -502,7 +502,7 @@ Public Class CStiffenersCheck
     End Property
     Public ReadOnly Property u As Double
         Get
-            Dim dbl_temp As Double = PI ^ 2 * E * emax / (fy * 300 * hw / gammaM1)
+            Dim dbl_temp As Double = Math.PI ^ 2 * E * emax / (fy * 300 * hw / gammaM1)
             ' The factor is never below 1.
             Return IIf(dbl_temp < 1, 1, dbl_temp)
         End Get

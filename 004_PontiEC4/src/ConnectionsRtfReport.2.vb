@@ -314,22 +314,22 @@ Partial Module ConnectionsRtfReport
                 ' DistrType outside these six cases adds no picture and leaves the caption as " ".
                 Select Case ConnectTopFl(conn).DistrType
                     Case CConnection.DistributionType.RectangularAligned
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeRectangularAligned_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeRectangularAligned_bmp, 3)
                         DistribTypeDescrTopFl = My.Resources.FormBoltedConnectionsOut_Msg167 & ": Distr. " & My.Resources.BoltConnectType0
                     Case CConnection.DistributionType.RectangularStaggered_1
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeRectangularStaggered1_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeRectangularStaggered1_bmp, 3)
                         DistribTypeDescrTopFl = My.Resources.FormBoltedConnectionsOut_Msg167 & ": Distr. " & My.Resources.BoltConnectType1
                     Case CConnection.DistributionType.RectangularStaggered_2
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeRectangularStaggered2_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeRectangularStaggered2_bmp, 3)
                         DistribTypeDescrTopFl = My.Resources.FormBoltedConnectionsOut_Msg167 & ": Distr. " & My.Resources.BoltConnectType2
                     Case CConnection.DistributionType.TrapezoidalAligned
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeTrapezoidalAligned_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeTrapezoidalAligned_bmp, 3)
                         DistribTypeDescrTopFl = My.Resources.FormBoltedConnectionsOut_Msg167 & ": Distr. " & My.Resources.BoltConnectType3
                     Case CConnection.DistributionType.TrapezoidalStaggered_1
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeTrapezoidalStaggered1_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeTrapezoidalStaggered1_bmp, 3)
                         DistribTypeDescrTopFl = My.Resources.FormBoltedConnectionsOut_Msg167 & ": Distr. " & My.Resources.BoltConnectType4
                     Case CConnection.DistributionType.TrapezoidalStaggered_2
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeTrapezoidalStaggered2_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeTrapezoidalStaggered2_bmp, 3)
                         DistribTypeDescrTopFl = My.Resources.FormBoltedConnectionsOut_Msg167 & ": Distr. " & My.Resources.BoltConnectType5
                 End Select
 
@@ -338,10 +338,10 @@ Partial Module ConnectionsRtfReport
                 ' the same single web image resource.
                 Select Case ConnectWeb(conn).DistrType
                     Case CConnection.DistributionType.RectangularAligned
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.WebRectangularAligned_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.WebRectangularAligned_bmp, 3)
                         DistribTypeDescrWeb = My.Resources.FormBoltedConnectionsOut_Msg168 & ": Distr. " & My.Resources.BoltConnectType0
                     Case CConnection.DistributionType.RectangularStaggered_1
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.WebRectangularStaggered_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.WebRectangularStaggered_bmp, 3)
                         DistribTypeDescrWeb = My.Resources.FormBoltedConnectionsOut_Msg168 & ": Distr. " & My.Resources.BoltConnectType1
                 End Select
 
@@ -353,22 +353,22 @@ Partial Module ConnectionsRtfReport
 
                 Select Case ConnectBotFl(conn).DistrType
                     Case CConnection.DistributionType.RectangularAligned
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeRectangularAligned_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeRectangularAligned_bmp, 3)
                         DistribTypeDescrBotFl = My.Resources.FormBoltedConnectionsOut_Msg169 & ": Distr. " & My.Resources.BoltConnectType0
                     Case CConnection.DistributionType.RectangularStaggered_1
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeRectangularStaggered1_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeRectangularStaggered1_bmp, 3)
                         DistribTypeDescrBotFl = My.Resources.FormBoltedConnectionsOut_Msg169 & ": Distr. " & My.Resources.BoltConnectType1
                     Case CConnection.DistributionType.RectangularStaggered_2
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeRectangularStaggered2_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeRectangularStaggered2_bmp, 3)
                         DistribTypeDescrBotFl = My.Resources.FormBoltedConnectionsOut_Msg169 & ": Distr. " & My.Resources.BoltConnectType2
                     Case CConnection.DistributionType.TrapezoidalAligned
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeTrapezoidalAligned_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeTrapezoidalAligned_bmp, 3)
                         DistribTypeDescrBotFl = My.Resources.FormBoltedConnectionsOut_Msg169 & ": Distr. " & My.Resources.BoltConnectType3
                     Case CConnection.DistributionType.TrapezoidalStaggered_1
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeTrapezoidalStaggered1_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeTrapezoidalStaggered1_bmp, 3)
                         DistribTypeDescrBotFl = My.Resources.FormBoltedConnectionsOut_Msg169 & ": Distr. " & My.Resources.BoltConnectType4
                     Case CConnection.DistributionType.TrapezoidalStaggered_2
-                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "\Bmp\" & My.Resources.FlangeTrapezoidalStaggered2_bmp, 3)
+                        RTF_Utils.appendImage(str, My.Forms.FormPrincipale.RefAppPath & "/Bmp/" & My.Resources.FlangeTrapezoidalStaggered2_bmp, 3)
                         DistribTypeDescrBotFl = My.Resources.FormBoltedConnectionsOut_Msg169 & ": Distr. " & My.Resources.BoltConnectType5
                 End Select
                 RTF_Utils.newLine(str)

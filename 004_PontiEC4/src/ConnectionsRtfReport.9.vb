@@ -40,17 +40,17 @@ Partial Module ConnectionsRtfReport
         ' Only the top flange's category is read. It sets the lines per bolt row for both flanges,
         ' here and in NumOfCnctTypeInTable; the bottom flange's category is never checked.
         Select Case ConnectTopFl(idCnct).Materials.IdCategory
-            Case EC3_Materials.CategoryType.CategoryA, EC3_Materials.CategoryType.CategoryB
+            Case 0, 1
                 Select Case ConnectTopFl(idCnct).DistrType
-                    Case CConnection.DistributionType.InBoltsGroup, _
-                        CConnection.DistributionType.InPlate, _
-                        CConnection.DistributionType.outBoltsGroup
+                    Case CConnection.DistributionType.RectangularAligned, _
+                        CConnection.DistributionType.RectangularStaggered_1, _
+                        CConnection.DistributionType.RectangularStaggered_2
                         ' A bolt group block uses rows 4 to 7 at most, so it fits inside the
                         ' 11-row minimum.
                         nrwTop = 11
-                    Case CConnection.DistributionType.InRows, _
-                        CConnection.DistributionType.InRowsPlate, _
-                        CConnection.DistributionType.outRows
+                    Case CConnection.DistributionType.TrapezoidalAligned, _
+                        CConnection.DistributionType.TrapezoidalStaggered_1, _
+                        CConnection.DistributionType.TrapezoidalStaggered_2
                         ' Bolt row blocks are only used when NEd is positive on at least one side.
                         ' Otherwise the flange shows a single utilisation line at row 4.
                         If ConnectTopFl(idCnct).NEdSX(idComb) > 0 Or (ConnectTopFl(idCnct).NEdDX(idComb) > 0) Then
@@ -63,13 +63,13 @@ Partial Module ConnectionsRtfReport
                         End If
                 End Select
                 Select Case ConnectBotFl(idCnct).DistrType
-                    Case CConnection.DistributionType.InBoltsGroup, _
-                        CConnection.DistributionType.InPlate, _
-                        CConnection.DistributionType.outBoltsGroup
+                    Case CConnection.DistributionType.RectangularAligned, _
+                        CConnection.DistributionType.RectangularStaggered_1, _
+                        CConnection.DistributionType.RectangularStaggered_2
                         nrwBot = 11
-                    Case CConnection.DistributionType.InRows, _
-                        CConnection.DistributionType.InRowsPlate, _
-                        CConnection.DistributionType.outRows
+                    Case CConnection.DistributionType.TrapezoidalAligned, _
+                        CConnection.DistributionType.TrapezoidalStaggered_1, _
+                        CConnection.DistributionType.TrapezoidalStaggered_2
                         If ConnectBotFl(idCnct).NEdSX(idComb) > 0 Or (ConnectBotFl(idCnct).NEdDX(idComb) > 0) Then
                             nrwBot = 4 + ConnectBotFl(idCnct).Nfile * 4
                         Else
@@ -81,16 +81,16 @@ Partial Module ConnectionsRtfReport
                 ' falls back to this minimum.
                 plateHeigt = Max(11, nrwTop, nrwBot)
 
-            Case EC3_Materials.CategoryType.CatC
+            Case 2
 
                 Select Case ConnectTopFl(idCnct).DistrType
-                    Case CConnection.DistributionType.InBoltsGroup, _
-                        CConnection.DistributionType.InPlate, _
-                        CConnection.DistributionType.outBoltsGroup
+                    Case CConnection.DistributionType.RectangularAligned, _
+                        CConnection.DistributionType.RectangularStaggered_1, _
+                        CConnection.DistributionType.RectangularStaggered_2
                         nrwTop = 11
-                    Case CConnection.DistributionType.InRows, _
-                        CConnection.DistributionType.InRowsPlate, _
-                        CConnection.DistributionType.outRows
+                    Case CConnection.DistributionType.TrapezoidalAligned, _
+                        CConnection.DistributionType.TrapezoidalStaggered_1, _
+                        CConnection.DistributionType.TrapezoidalStaggered_2
                         If ConnectTopFl(idCnct).NEdSX(idComb) > 0 Or (ConnectTopFl(idCnct).NEdDX(idComb) > 0) Then
                             ' Category C adds the Nnet,Rd line, so each bolt row takes five lines.
                             ' Nfile = 3 gives 4 + 15 = 19 rows, and the last used index is 18 = 8
@@ -101,13 +101,13 @@ Partial Module ConnectionsRtfReport
                         End If
                 End Select
                 Select Case ConnectBotFl(idCnct).DistrType
-                    Case CConnection.DistributionType.InBoltsGroup, _
-                        CConnection.DistributionType.InPlate, _
-                        CConnection.DistributionType.outBoltsGroup
+                    Case CConnection.DistributionType.RectangularAligned, _
+                        CConnection.DistributionType.RectangularStaggered_1, _
+                        CConnection.DistributionType.RectangularStaggered_2
                         nrwBot = 11
-                    Case CConnection.DistributionType.InRows, _
-                        CConnection.DistributionType.InRowsPlate, _
-                        CConnection.DistributionType.outRows
+                    Case CConnection.DistributionType.TrapezoidalAligned, _
+                        CConnection.DistributionType.TrapezoidalStaggered_1, _
+                        CConnection.DistributionType.TrapezoidalStaggered_2
                         If ConnectBotFl(idCnct).NEdSX(idComb) > 0 Or (ConnectBotFl(idCnct).NEdDX(idComb) > 0) Then
                             nrwBot = 4 + ConnectBotFl(idCnct).Nfile * 5
                         Else
@@ -168,9 +168,9 @@ Partial Module ConnectionsRtfReport
         ' This must match the lines per bolt row used in the sizing above (4 or 5). Otherwise
         ' labels and values fall outside the allocated rows.
         Select Case ConnectTopFl(idCnct).Materials.IdCategory
-            Case EC3_Materials.CategoryType.CategoryA, EC3_Materials.CategoryType.CategoryB
+            Case 0, 1
                 NumOfCnctTypeInTable = 4
-            Case EC3_Materials.CategoryType.CatC
+            Case 2
                 NumOfCnctTypeInTable = 5
         End Select
 
@@ -178,9 +178,9 @@ Partial Module ConnectionsRtfReport
         ' on its own. So one side can show a tension block while the other puts its cuN value at
         ' row 4.
         Select Case ConnectTopFl(idCnct).DistrType
-            Case CConnection.DistributionType.InBoltsGroup, _
-                CConnection.DistributionType.InPlate, _
-                CConnection.DistributionType.outBoltsGroup
+            Case CConnection.DistributionType.RectangularAligned, _
+                CConnection.DistributionType.RectangularStaggered_1, _
+                CConnection.DistributionType.RectangularStaggered_2
                 If ConnectTopFl(idCnct).NEdSX(idComb) > 0 Or (ConnectTopFl(idCnct).NEdDX(idComb) > 0) Then
                     ' Row 4 is the block title with NbxfilaMax and the resistances start at row 5.
                     ' The cuN line moves from row 6 to row 7 when the Nnet,Rd line is present.
@@ -189,7 +189,7 @@ Partial Module ConnectionsRtfReport
                     My.Resources.FormBoltedConnectionsOut_Msg202
                     nlr(4, 0) = "Bold"
                     TableContent(5, 0) = Nu_Rd() & "  (N)"
-                    If ConnectTopFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                    If ConnectTopFl(idCnct).Materials.IdCategory = 2 Then
                         TableContent(6, 0) = Nnet_Rd() & "  (N)"
                         TableContent(7, 0) = cuN() & " (N\sub Ed \nosupersub >0)"
 
@@ -204,9 +204,9 @@ Partial Module ConnectionsRtfReport
                     ' columns get cuNSXMax and cuNDXMax in that same row.
                     TableContent(4, 0) = cuN() & " (N\sub Ed \nosupersub <0)"
                 End If
-            Case CConnection.DistributionType.InRows, _
-                CConnection.DistributionType.InRowsPlate, _
-                CConnection.DistributionType.outRows
+            Case CConnection.DistributionType.TrapezoidalAligned, _
+                CConnection.DistributionType.TrapezoidalStaggered_1, _
+                CConnection.DistributionType.TrapezoidalStaggered_2
                 If ConnectTopFl(idCnct).NEdSX(idComb) > 0 Or (ConnectTopFl(idCnct).NEdDX(idComb) > 0) Then
                     ' Block rw starts at row 4 + rw * NumOfCnctTypeInTable. For example, in
                     ' category C the third bolt row (rw = 2) uses rows 14 to 18.
@@ -225,7 +225,7 @@ Partial Module ConnectionsRtfReport
                         TableContent(6 + rw * NumOfCnctTypeInTable, 0) = "N\sub u,Rd," & rw + 1 & _
                         "\nosupersub  (N)"
 
-                        If ConnectTopFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                        If ConnectTopFl(idCnct).Materials.IdCategory = 2 Then
                             TableContent(7 + rw * NumOfCnctTypeInTable, 0) = "N\sub net,Rd," & rw + 1 & _
                             "\nosupersub  (N)"
                             TableContent(8 + rw * NumOfCnctTypeInTable, 0) = "cu\sub N," & rw + 1 & _
@@ -248,14 +248,14 @@ Partial Module ConnectionsRtfReport
         TableContent(3, 1) = EngFmt(ConnectTopFl(idCnct).NyRdSX, 3) 'valore Npl sx
         TableContent(3, 2) = EngFmt(ConnectTopFl(idCnct).NyRdDX, 3) 'valore Npl dx
         Select Case ConnectTopFl(idCnct).DistrType
-            Case CConnection.DistributionType.InBoltsGroup, _
-             CConnection.DistributionType.InPlate, _
-             CConnection.DistributionType.outBoltsGroup
+            Case CConnection.DistributionType.RectangularAligned, _
+             CConnection.DistributionType.RectangularStaggered_1, _
+             CConnection.DistributionType.RectangularStaggered_2
                 ' Forces and resistances are written through EngFmt; utilisation ratios are
                 ' rounded to three decimals.
                 If ConnectTopFl(idCnct).NEdSX(idComb) > 0 Then
                     TableContent(5, 1) = EngFmt(ConnectTopFl(idCnct).NuRdSXMin, 3)
-                    If ConnectTopFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                    If ConnectTopFl(idCnct).Materials.IdCategory = 2 Then
                         TableContent(6, 1) = EngFmt(ConnectTopFl(idCnct).NnetRdSXMin, 3)
                         TableContent(7, 1) = Round(ConnectTopFl(idCnct).cuNSXMax(idComb), 3)
                     Else
@@ -269,7 +269,7 @@ Partial Module ConnectionsRtfReport
 
                 If ConnectTopFl(idCnct).NEdDX(idComb) > 0 Then
                     TableContent(5, 2) = EngFmt(ConnectTopFl(idCnct).NuRdDXMin, 3)
-                    If ConnectTopFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                    If ConnectTopFl(idCnct).Materials.IdCategory = 2 Then
                         TableContent(6, 2) = EngFmt(ConnectTopFl(idCnct).NnetRdDXMin, 3)
                         TableContent(7, 2) = Round(ConnectTopFl(idCnct).cuNDXMax(idComb), 3)
                     Else
@@ -279,9 +279,9 @@ Partial Module ConnectionsRtfReport
                     TableContent(4, 2) = Round(ConnectTopFl(idCnct).cuNDXMax(idComb), 3)
                 End If
 
-            Case CConnection.DistributionType.InRows, _
-                CConnection.DistributionType.InRowsPlate, _
-                CConnection.DistributionType.outRows
+            Case CConnection.DistributionType.TrapezoidalAligned, _
+                CConnection.DistributionType.TrapezoidalStaggered_1, _
+                CConnection.DistributionType.TrapezoidalStaggered_2
                 ' The values use the same row offsets as the labels above. NEdFlSXLine and cuNSX
                 ' are indexed by combination and bolt row; NuRdSX and NnetRdSX by bolt row only.
                 If ConnectTopFl(idCnct).NEdSX(idComb) > 0 Then
@@ -290,7 +290,7 @@ Partial Module ConnectionsRtfReport
                             EngFmt(ConnectTopFl(idCnct).NEdFlSXLine(idComb, rw), 3)
                         TableContent(6 + rw * NumOfCnctTypeInTable, 1) =
                              EngFmt(ConnectTopFl(idCnct).NuRdSX(rw), 3)
-                        If ConnectTopFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                        If ConnectTopFl(idCnct).Materials.IdCategory = 2 Then
                             TableContent(7 + rw * NumOfCnctTypeInTable, 1) =
                             EngFmt(ConnectTopFl(idCnct).NnetRdSX(rw), 3)
                             TableContent(8 + rw * NumOfCnctTypeInTable, 1) = Round(ConnectTopFl(idCnct).cuNSX(idComb, rw), 3)
@@ -311,7 +311,7 @@ Partial Module ConnectionsRtfReport
                         TableContent(6 + rw * NumOfCnctTypeInTable, 2) = _
                          EngFmt(ConnectTopFl(idCnct).NuRdDX(rw), 3)
 
-                        If ConnectTopFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                        If ConnectTopFl(idCnct).Materials.IdCategory = 2 Then
                             TableContent(7 + rw * NumOfCnctTypeInTable, 2) = _
                              EngFmt(ConnectTopFl(idCnct).NnetRdDX(rw), 3)
                             TableContent(8 + rw * NumOfCnctTypeInTable, 2) = Round(ConnectTopFl(idCnct).cuNDX(idComb, rw), 3)
@@ -330,9 +330,9 @@ Partial Module ConnectionsRtfReport
         ' row still taken from the top flange's category.
         TableContent(3, 6) = Npl_Rd() & " (N)" 'titolo
         Select Case ConnectBotFl(idCnct).DistrType
-            Case CConnection.DistributionType.InBoltsGroup, _
-                CConnection.DistributionType.InPlate, _
-               CConnection.DistributionType.outBoltsGroup
+            Case CConnection.DistributionType.RectangularAligned, _
+                CConnection.DistributionType.RectangularStaggered_1, _
+               CConnection.DistributionType.RectangularStaggered_2
                 ' As for the top flange, the label layout depends on NEd on either side, while
                 ' each value column below checks its own side.
                 If ConnectBotFl(idCnct).NEdSX(idComb) > 0 Or (ConnectBotFl(idCnct).NEdDX(idComb) > 0) Then
@@ -341,7 +341,7 @@ Partial Module ConnectionsRtfReport
                     My.Resources.FormBoltedConnectionsOut_Msg202
                     nlr(4, 6) = "Bold"
                     TableContent(5, 6) = Nu_Rd() & "  (N)"
-                    If ConnectBotFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                    If ConnectBotFl(idCnct).Materials.IdCategory = 2 Then
                         TableContent(6, 6) = Nnet_Rd() & "  (N)"
                         TableContent(7, 6) = cuN() & " (N\sub Ed \nosupersub >0)"
 
@@ -354,9 +354,9 @@ Partial Module ConnectionsRtfReport
                     TableContent(4, 6) = cuN() & " (N\sub Ed \nosupersub <0)"
                 End If
 
-            Case CConnection.DistributionType.InRows, _
-                CConnection.DistributionType.InRowsPlate, _
-                CConnection.DistributionType.outRows
+            Case CConnection.DistributionType.TrapezoidalAligned, _
+                CConnection.DistributionType.TrapezoidalStaggered_1, _
+                CConnection.DistributionType.TrapezoidalStaggered_2
                 If ConnectBotFl(idCnct).NEdSX(idComb) > 0 Or (ConnectBotFl(idCnct).NEdDX(idComb) > 0) Then
                     For rw = 0 To ConnectBotFl(idCnct).Nfile - 1
                         TableContent(4 + rw * NumOfCnctTypeInTable, 6) = My.Resources.FormBoltedConnectionsOut_Msg200 & _
@@ -370,7 +370,7 @@ Partial Module ConnectionsRtfReport
                         TableContent(6 + rw * NumOfCnctTypeInTable, 6) = "N\sub u,Rd," & rw + 1 & _
                             "\nosupersub  (N)"
 
-                        If ConnectBotFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                        If ConnectBotFl(idCnct).Materials.IdCategory = 2 Then
                             TableContent(7 + rw * NumOfCnctTypeInTable, 6) = "N\sub net,Rd," & rw + 1 & _
                             "\nosupersub  (N)"
                             TableContent(8 + rw * NumOfCnctTypeInTable, 6) = "cu\sub N," & rw + 1 & _
@@ -391,12 +391,12 @@ Partial Module ConnectionsRtfReport
         TableContent(3, 8) = EngFmt(ConnectBotFl(idCnct).NyRdDX, 3) 'valore Npl dx
         ' Same value placement as the top flange, written to columns 7 (SX) and 8 (DX).
         Select Case ConnectBotFl(idCnct).DistrType
-            Case CConnection.DistributionType.InBoltsGroup, _
-               CConnection.DistributionType.InPlate, _
-              CConnection.DistributionType.outBoltsGroup
+            Case CConnection.DistributionType.RectangularAligned, _
+               CConnection.DistributionType.RectangularStaggered_1, _
+              CConnection.DistributionType.RectangularStaggered_2
                 If ConnectBotFl(idCnct).NEdSX(idComb) > 0 Then
                     TableContent(5, 7) = EngFmt(ConnectBotFl(idCnct).NuRdSXMin, 3)
-                    If ConnectBotFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                    If ConnectBotFl(idCnct).Materials.IdCategory = 2 Then
                         TableContent(6, 7) = EngFmt(ConnectBotFl(idCnct).NnetRdSXMin, 3)
                         TableContent(7, 7) = Round(ConnectBotFl(idCnct).cuNSXMax(idComb), 3)
                     Else
@@ -408,7 +408,7 @@ Partial Module ConnectionsRtfReport
 
                 If ConnectBotFl(idCnct).NEdDX(idComb) > 0 Then
                     TableContent(5, 8) = EngFmt(ConnectBotFl(idCnct).NuRdDXMin, 3)
-                    If ConnectBotFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                    If ConnectBotFl(idCnct).Materials.IdCategory = 2 Then
                         TableContent(6, 8) = EngFmt(ConnectBotFl(idCnct).NnetRdDXMin, 3)
                         TableContent(7, 8) = Round(ConnectBotFl(idCnct).cuNDXMax(idComb), 3)
                     Else
@@ -418,16 +418,16 @@ Partial Module ConnectionsRtfReport
                     TableContent(4, 8) = Round(ConnectBotFl(idCnct).cuNDXMax(idComb), 3)
                 End If
 
-            Case CConnection.DistributionType.InRows, _
-                CConnection.DistributionType.InRowsPlate, _
-                CConnection.DistributionType.outRows
+            Case CConnection.DistributionType.TrapezoidalAligned, _
+                CConnection.DistributionType.TrapezoidalStaggered_1, _
+                CConnection.DistributionType.TrapezoidalStaggered_2
                 If ConnectBotFl(idCnct).NEdSX(idComb) > 0 Then
                     For rw = 0 To ConnectBotFl(idCnct).Nfile - 1
                         TableContent(5 + rw * NumOfCnctTypeInTable, 7) = _
                         EngFmt(ConnectBotFl(idCnct).NEdFlSXLine(idComb, rw), 3)
                         TableContent(6 + rw * NumOfCnctTypeInTable, 7) = _
                          EngFmt(ConnectBotFl(idCnct).NuRdSX(rw), 3)
-                        If ConnectBotFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                        If ConnectBotFl(idCnct).Materials.IdCategory = 2 Then
                             TableContent(7 + rw * NumOfCnctTypeInTable, 7) = _
                             EngFmt(ConnectBotFl(idCnct).NnetRdSX(rw), 3)
                             TableContent(8 + rw * NumOfCnctTypeInTable, 7) = Round(ConnectBotFl(idCnct).cuNSX(idComb, rw), 3)
@@ -446,7 +446,7 @@ Partial Module ConnectionsRtfReport
                         EngFmt(ConnectBotFl(idCnct).NEdFlDXLine(idComb, rw), 3)
                         TableContent(6 + rw * NumOfCnctTypeInTable, 8) = _
                          EngFmt(ConnectBotFl(idCnct).NuRdDX(rw), 3)
-                        If ConnectBotFl(idCnct).Materials.IdCategory = EC3_Materials.CategoryType.CatC Then
+                        If ConnectBotFl(idCnct).Materials.IdCategory = 2 Then
                             TableContent(7 + rw * NumOfCnctTypeInTable, 8) = _
                             EngFmt(ConnectBotFl(idCnct).NnetRdDX(rw), 3)
                             TableContent(8 + rw * NumOfCnctTypeInTable, 8) =
@@ -514,7 +514,7 @@ Partial Module ConnectionsRtfReport
             TableContentSize(rw, 8) = 1
             TableContentSize(rw, 9) = 1
         Next
-        insertTable(File, TableContent, TableContentSize, nlr, ncl, ncr, 100, "LEFT", 0)
+        RTF_Utils.insertTable(File, TableContent, TableContentSize, nlr, ncl, ncr, 100, "LEFT", 0)
 
 
     End Sub

@@ -413,7 +413,7 @@ Partial Public Class FormBoltedConnections
     ''' </summary>
     Private Sub UpdateFlangePicture(ByRef picbox As PictureBox, ByRef txtbox As TextBox, ByVal id As CConnection.DistributionType)
         If Not IsNothing(CType(MdiParent, FormPrincipale)) Then
-            Dim fileimg As String = CType(MdiParent, FormPrincipale).RefAppPath & "\Bmp\"
+            Dim fileimg As String = CType(MdiParent, FormPrincipale).RefAppPath & "/Bmp/"
             ' id must be one of the six arrangements listed. Any other value leaves fileimg as the
             ' bare folder path, which Image.FromFile cannot load.
             Select Case id
@@ -450,7 +450,7 @@ Partial Public Class FormBoltedConnections
     ''' </summary>
     Private Sub UpdateWebPicture(ByRef picbox As PictureBox, ByRef txtbox As TextBox, ByVal id As CConnection.DistributionType)
         If Not IsNothing(CType(MdiParent, FormPrincipale)) Then
-            Dim fileimg As String = CType(MdiParent, FormPrincipale).RefAppPath & "\Bmp\"
+            Dim fileimg As String = CType(MdiParent, FormPrincipale).RefAppPath & "/Bmp/"
             Select Case id
                 Case CConnection.DistributionType.RectangularAligned
                     fileimg &= My.Resources.WebRectangularAligned_bmp

@@ -88,7 +88,7 @@ Partial Public Class FormBoltedConnectionsOut
         ' and value, and for the bolt fatigue rows. All copies must stay identical, or the labels
         ' and the reserved rows drift apart. Classe is compared as exact text, so "8.8" matches
         ' but any other spelling of the same class does not.
-        If (Materials.IdCategory = Acciaio.CategoryFasteners.E116 Or Materials.IdCategory = Acciaio.CategoryFasteners.EN1993) And _
+        If (Materials.IdCategory = 0 Or Materials.IdCategory = 1) And _
            Materials.IsTaglioParteFilet = False And _
            (Materials.Classe = "5.6" Or Materials.Classe = "8.8" Or Materials.Classe = "10.9") Then
             NpreSer = 9
@@ -144,13 +144,13 @@ Partial Public Class FormBoltedConnectionsOut
         ' block gets 0 rows for it: EN14399_3 has no shear block and E116 has no slip block. Any
         ' other category leaves these counters at their Integer default of 0.
         Select Case Materials.IdCategory
-            Case Acciaio.CategoryFasteners.E116
+            Case 0
                 Nf_Bp = 15
                 Nf_B = 0
-            Case Acciaio.CategoryFasteners.EN1993
+            Case 1
                 Nf_Bp = 15
                 Nf_B = 14
-            Case Acciaio.CategoryFasteners.EN14399_3
+            Case 2
                 Nf_Bp = 0
                 Nf_B = 14
         End Select
@@ -160,7 +160,7 @@ Partial Public Class FormBoltedConnectionsOut
             ' Nf_S sizes the net-section block that starts at n_n05. Offset 0 is the heading and
             ' offset 1 is Npl,Rd. A trapezoidal flange in tension then takes a fixed number of
             ' rows per file from offset 2: five here, because EN14399_3 adds an Nnet,Rd row.
-            Case Acciaio.CategoryFasteners.EN14399_3
+            Case 2
                 Select Case ConnectTopFl(idCnct).DistrType
                     Case CConnection.DistributionType.TrapezoidalAligned, CConnection.DistributionType.TrapezoidalStaggered_1, CConnection.DistributionType.TrapezoidalStaggered_2
                         If ((ConnectTopFl(idCnct).NEdSX(iNEd) > 0 Or ConnectTopFl(idCnct).NEdDX(iNEd) > 0)) Then
@@ -195,7 +195,7 @@ Partial Public Class FormBoltedConnectionsOut
                 ' spare row is then added. Example: cuFsF = 17 and cuFsW = 9 give Nf_S = 18.
                 Nf_S = CInt(Max(9, cuFsF, cuFsW) + 1)
 
-            Case Acciaio.CategoryFasteners.E116, Acciaio.CategoryFasteners.EN1993
+            Case 0, 1
                 Select Case ConnectTopFl(idCnct).DistrType
                     Case CConnection.DistributionType.TrapezoidalAligned, CConnection.DistributionType.TrapezoidalStaggered_1, CConnection.DistributionType.TrapezoidalStaggered_2
                         If ((ConnectTopFl(idCnct).NEdSX(iNEd) > 0 Or ConnectTopFl(idCnct).NEdDX(iNEd) > 0)) Then
@@ -227,7 +227,7 @@ Partial Public Class FormBoltedConnectionsOut
         End Select
 
         'determina righe aggiuntive per preserraggio viti
-        If (Materials.IdCategory = Acciaio.CategoryFasteners.E116 Or Materials.IdCategory = Acciaio.CategoryFasteners.EN1993) And _
+        If (Materials.IdCategory = 0 Or Materials.IdCategory = 1) And _
            Materials.IsTaglioParteFilet = False And _
            (Materials.Classe = "5.6" Or Materials.Classe = "8.8" Or Materials.Classe = "10.9") Then
             ' Nf_Ser sizes the fatigue block that starts at n_n06. Offsets 0 to 8 are always used,
@@ -343,7 +343,7 @@ Partial Public Class FormBoltedConnectionsOut
             DGVDetail(Cmp(c), 46 + Nf + cuFcw).Value = "Δσ" & My.Resources.FormBoltedConnectionsOut_Msg28c                       'Stress amplitude
             ' This is the ninth row counted in NpreSer. When the condition fails, the Msg29
             ' heading occupies this row instead.
-            If (Materials.IdCategory = Acciaio.CategoryFasteners.E116 Or Materials.IdCategory = Acciaio.CategoryFasteners.EN1993) And _
+            If (Materials.IdCategory = 0 Or Materials.IdCategory = 1) And _
                Materials.IsTaglioParteFilet = False And _
                (Materials.Classe = "5.6" Or Materials.Classe = "8.8" Or Materials.Classe = "10.9") Then
                 DGVDetail(Cmp(c), 47 + Nf + cuFcw).Value = "Δτc " & My.Resources.FormBoltedConnectionsOut_Msg15 & " (N/mm^2)"   '"Detail category"
@@ -808,7 +808,7 @@ Partial Public Class FormBoltedConnectionsOut
             DGVDetail("ValWebL", 46 + Nf + cuFcw).Value = My.Resources.FormBoltedConnectionsOut_Msg41a
             DGVDetail("ValBotFlL", 46 + Nf + cuFcw).Value = My.Resources.FormBoltedConnectionsOut_Msg41a
         End If
-        If (Materials.IdCategory = Acciaio.CategoryFasteners.E116 Or Materials.IdCategory = Acciaio.CategoryFasteners.EN1993) And _
+        If (Materials.IdCategory = 0 Or Materials.IdCategory = 1) And _
             Materials.IsTaglioParteFilet = False And _
             (Materials.Classe = "5.6" Or Materials.Classe = "8.8" Or Materials.Classe = "10.9") Then
             ' Written only under the same condition as the Δτc label and the ninth NpreSer row.
@@ -1173,8 +1173,8 @@ Partial Public Class FormBoltedConnectionsOut
         Select Case Materials.IdCategory
             ' EN14399_3 fills no shear block. With Nf_Bp = 0, n_n02 equals n_n01, and the plate
             ' bearing block starts right there.
-            Case Acciaio.CategoryFasteners.EN14399_3
-            Case Acciaio.CategoryFasteners.E116, Acciaio.CategoryFasteners.EN1993
+            Case 2
+            Case 0, 1
                 For c As Integer = 0 To 2
 
                     ' The shear block uses offsets 0 to 13 from n_n01, within the 15 rows of
@@ -1796,7 +1796,7 @@ Partial Public Class FormBoltedConnectionsOut
 
             ' Only EN14399_3 gets the net-section resistance row, matching the value written for
             ' it below.
-            If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+            If (Materials.IdCategory = 2) Then
                 DGVDetail(Cmp(c), n_n03 + 3).Value = "NpNetRd = Anp*fyk/γM0 (N)"
             End If
 
@@ -1811,10 +1811,10 @@ Partial Public Class FormBoltedConnectionsOut
 
             DGVDetail(Cmp(0), n_n03 + 5).Value = "cuNp = |NEd|/NpyRd"
         Else
-            ' This test depends on the declaration order of CategoryFasteners. Every category
+            ' IdCategory 0, 1 and 2 stand for E116, EN1993 and EN14399_3. Every category
             ' whose value is below EN14399_3 gets the two-term label, and the rest get the
             ' three-term one.
-            If (Materials.IdCategory < Acciaio.CategoryFasteners.EN14399_3) Then
+            If (Materials.IdCategory < 2) Then
                 DGVDetail(Cmp(0), n_n03 + 5).Value = "cuNp = max(NEd/NpyRd,NEd/NpuRd)"
             Else
                 DGVDetail(Cmp(0), n_n03 + 5).Value = "cuNp = max(NEd/NpyRd,NEd/NpuRd,NEd/NpNetRd)"
@@ -1826,7 +1826,7 @@ Partial Public Class FormBoltedConnectionsOut
 
             DGVDetail(Cmp(1), n_n03 + 5).Value = "cuNp = |NEd|/NpyRd"
         Else
-            If (Materials.IdCategory < Acciaio.CategoryFasteners.EN14399_3) Then
+            If (Materials.IdCategory < 2) Then
                 DGVDetail(Cmp(1), n_n03 + 5).Value = "cuNp = max(NEd/NpyRd,NEd/NpuRd)"
             Else
                 DGVDetail(Cmp(1), n_n03 + 5).Value = "cuNp = max(NEd/NpyRd,NEd/NpuRd,NEd/NpNetRd)"
@@ -1861,7 +1861,7 @@ Partial Public Class FormBoltedConnectionsOut
         DGVDetail("ValBotFlL", n_n03 + 2).Value = EngFmt(ConnectBotFl(idCnct).NpuRd, 3)
 
         ' Matches the Nnet,Rd label, which is shown only for EN14399_3.
-        If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+        If (Materials.IdCategory = 2) Then
             DGVDetail("ValTopFlL", n_n03 + 3).Value = EngFmt(ConnectTopFl(idCnct).NpnetRd, 3)
             DGVDetail("ValBotFlL", n_n03 + 3).Value = EngFmt(ConnectBotFl(idCnct).NpnetRd, 3)
         End If
@@ -2061,16 +2061,16 @@ Partial Public Class FormBoltedConnectionsOut
 
         Select Case Materials.IdCategory
             ' E116 fills no slip block. With Nf_B = 0, n_n05 equals n_n04.
-            Case Acciaio.CategoryFasteners.E116
-            Case Acciaio.CategoryFasteners.EN1993, Acciaio.CategoryFasteners.EN14399_3
+            Case 0
+            Case 1, 2
 
                 For c As Integer = 0 To 2
 
                     ' The heading differs between EN1993 and EN14399_3; the rows below are the
                     ' same for both.
-                    If (Materials.IdCategory = Acciaio.CategoryFasteners.EN1993) Then
+                    If (Materials.IdCategory = 1) Then
                         DGVDetail(Cmp(c), n_n04).Value = My.Resources.FormBoltedConnectionsOut_Msg51
-                    ElseIf (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                    ElseIf (Materials.IdCategory = 2) Then
                         DGVDetail(Cmp(c), n_n04).Value = My.Resources.FormBoltedConnectionsOut_Msg52
                     End If
                     DGVDetail(Cmp(c), n_n04).Style.Font = BoldFont
@@ -2114,7 +2114,7 @@ Partial Public Class FormBoltedConnectionsOut
                 ' EN1993 shows the forces at index iMEd with FsRdSLE, while EN14399_3 shows them
                 ' at iNEd with FsRdSLU. Both write to the same rows, so only one set is ever
                 ' visible.
-                If (Materials.IdCategory = Acciaio.CategoryFasteners.EN1993) Then
+                If (Materials.IdCategory = 1) Then
 
                     'Carichi per le verifiche allo SLE
                     DGVDetail("ValWebL", n_n04 + 1).Value = EngFmt(ConnectWeb(idCnct).MbWebSX(iMEd) / 1000, 3)
@@ -2143,7 +2143,7 @@ Partial Public Class FormBoltedConnectionsOut
                     DGVDetail("ValWebL", n_n04 + 11).Value = EngFmt(ConnectWeb(idCnct).FsRdSLE, 3)
                     DGVDetail("ValBotFlL", n_n04 + 11).Value = EngFmt(ConnectBotFl(idCnct).FsRdSLE, 3)
 
-                ElseIf (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                ElseIf (Materials.IdCategory = 2) Then
 
                     DGVDetail("ValWebL", n_n04 + 1).Value = EngFmt(ConnectWeb(idCnct).MbWebSX(iNEd) / 1000, 3)
                     DGVDetail("ValWebR", n_n04 + 1).Value = EngFmt(ConnectWeb(idCnct).MbWebDX(iNEd) / 1000, 3)
@@ -2175,7 +2175,7 @@ Partial Public Class FormBoltedConnectionsOut
                 End If
 
                 ' The ratios and their colours follow the same split by category.
-                If (Materials.IdCategory = Acciaio.CategoryFasteners.EN1993) Then
+                If (Materials.IdCategory = 1) Then
                     'Verifica
                     DGVDetail("ValTopFlL", n_n04 + 12).Value = Math.Round(ConnectTopFl(idCnct).cuFsSxSLE(iMEd), 3)
                     DGVDetail("ValWebL", n_n04 + 12).Value = Math.Round(ConnectWeb(idCnct).cuFsSxSLE(iMEd), 3)
@@ -2216,7 +2216,7 @@ Partial Public Class FormBoltedConnectionsOut
                         DGVDetail("ValBotFlR", n_n04 + 12).Style.ForeColor = Color.Red
                     End If
 
-                ElseIf (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                ElseIf (Materials.IdCategory = 2) Then
                     'Verifica
                     DGVDetail("ValTopFlL", n_n04 + 12).Value = Math.Round(ConnectTopFl(idCnct).cuFsSxSLU(iNEd), 3)
                     DGVDetail("ValWebL", n_n04 + 12).Value = Math.Round(ConnectWeb(idCnct).cuFsSxSLU(iNEd), 3)
@@ -2281,9 +2281,9 @@ Partial Public Class FormBoltedConnectionsOut
         Dim str_fyk As Integer
 
         Select Case Materials.IdCategory
-            Case Acciaio.CategoryFasteners.E116, Acciaio.CategoryFasteners.EN1993
+            Case 0, 1
                 str_fyk = 4
-            Case Acciaio.CategoryFasteners.EN14399_3
+            Case 2
                 str_fyk = 5
         End Select
 
@@ -2301,7 +2301,7 @@ Partial Public Class FormBoltedConnectionsOut
                     DGVDetail(Cmp(0), n_n05 + 2).Style.Font = BoldFont
                     DGVDetail(Cmp(0), n_n05 + 3).Value = "Nu,Rd = 0.9*Anet*fuk/γM2 (N)"
 
-                    If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                    If (Materials.IdCategory = 2) Then
                         DGVDetail(Cmp(0), n_n05 + 4).Value = "Nnet,Rd = Anet*fyk/γM0 (N)"
                         DGVDetail(Cmp(0), n_n05 + 5).Value = "cuNnet = NEd/min{Npl,Rd;Nu,Rd;Nnet,Rd} (NEd>0)"
                     Else
@@ -2325,7 +2325,7 @@ Partial Public Class FormBoltedConnectionsOut
                         DGVDetail(Cmp(0), n_n05 + 2 + [iF] * str_fyk).Value = My.Resources.FormBoltedConnectionsOut_Msg200 & _
                                                                            " n. " & CStr([iF] + 1) & _
                                                                            My.Resources.FormBoltedConnectionsOut_Msg201 & _
-                                                                           CStr(ConnectTopFl(idCnct).Nrow([iF])) & _
+                                                                           CStr(ConnectTopFl(idCnct).NbxFila([iF])) & _
                                                                            My.Resources.FormBoltedConnectionsOut_Msg202
                         DGVDetail(Cmp(0), n_n05 + 2 + [iF] * str_fyk).Style.Font = BoldFont
 
@@ -2334,7 +2334,7 @@ Partial Public Class FormBoltedConnectionsOut
 
                         DGVDetail(Cmp(0), n_n05 + 4 + [iF] * str_fyk).Value = "Nu,Rd," & CStr([iF] + 1) & " = 0.9*Anet," & CStr([iF] + 1) & "*fuk/γM2 (N)"
 
-                        If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                        If (Materials.IdCategory = 2) Then
                             DGVDetail(Cmp(0), n_n05 + 5 + [iF] * str_fyk).Value = "Nnet,Rd," & CStr([iF] + 1) & " = Anet," & CStr([iF] + 1) & "*fyk/γM0 (N)"
                             DGVDetail(Cmp(0), n_n05 + 6 + [iF] * str_fyk).Value = "cuNnet," & CStr([iF] + 1) & " = max{NEd/Npl,Rd;NEd," & CStr([iF] + 1) & "/Nu,Rd," & CStr([iF] + 1) & ";NEd," & CStr([iF] + 1) & "/Nnet,Rd," & CStr([iF] + 1) & "} (NEd>0)"
                         Else
@@ -2358,7 +2358,7 @@ Partial Public Class FormBoltedConnectionsOut
                     DGVDetail(Cmp(1), n_n05 + 2).Style.Font = BoldFont
                     DGVDetail(Cmp(1), n_n05 + 3).Value = "Nu,Rd = 0.9*Anet*fuk/γM2 (N)"
 
-                    If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                    If (Materials.IdCategory = 2) Then
                         DGVDetail(Cmp(1), n_n05 + 4).Value = "Nnet,Rd = Anet*fyk/γM0 (N)"
                         DGVDetail(Cmp(1), n_n05 + 5).Value = "cuNnet = NEd/min{Npl,Rd;Nu,Rd;Nnet,Rd} (NEd>0)"
                     Else
@@ -2377,7 +2377,7 @@ Partial Public Class FormBoltedConnectionsOut
                         DGVDetail(Cmp(1), n_n05 + 2 + [iF] * str_fyk).Value = My.Resources.FormBoltedConnectionsOut_Msg200 & _
                                                                            " n. " & CStr([iF] + 1) & _
                                                                            My.Resources.FormBoltedConnectionsOut_Msg201 & _
-                                                                           CStr(ConnectBotFl(idCnct).Nrow([iF])) & _
+                                                                           CStr(ConnectBotFl(idCnct).NbxFila([iF])) & _
                                                                            My.Resources.FormBoltedConnectionsOut_Msg202
                         DGVDetail(Cmp(1), n_n05 + 2 + [iF] * str_fyk).Style.Font = BoldFont
 
@@ -2385,7 +2385,7 @@ Partial Public Class FormBoltedConnectionsOut
 
                         DGVDetail(Cmp(1), n_n05 + 4 + [iF] * str_fyk).Value = "Nu,Rd," & CStr([iF] + 1) & " = 0.9*Anet," & CStr([iF] + 1) & "*fuk/γM2 (N)"
 
-                        If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                        If (Materials.IdCategory = 2) Then
                             DGVDetail(Cmp(1), n_n05 + 5 + [iF] * str_fyk).Value = "Nnet,Rd," & CStr([iF] + 1) & " = Anet," & CStr([iF] + 1) & "*fyk/γM0 (N)"
                             DGVDetail(Cmp(1), n_n05 + 6 + [iF] * str_fyk).Value = "cuNnet," & CStr([iF] + 1) & " = max{NEd/Npl,Rd;NEd," & CStr([iF] + 1) & "/Nu,Rd," & CStr([iF] + 1) & ";NEd," & CStr([iF] + 1) & "/Nnet,Rd," & CStr([iF] + 1) & "} (NEd>0)"
                         Else
@@ -2430,7 +2430,7 @@ Partial Public Class FormBoltedConnectionsOut
                 ' offset 2, the row that holds the bold heading when the other side is in tension.
                 If (ConnectTopFl(idCnct).NEdSX(iNEd) > 0) Then
                     DGVDetail("ValTopFlL", n_n05 + 3).Value = EngFmt(ConnectTopFl(idCnct).NuRdSXMin, 3)
-                    If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                    If (Materials.IdCategory = 2) Then
                         DGVDetail("ValTopFlL", n_n05 + 4).Value = EngFmt(ConnectTopFl(idCnct).NnetRdSXMin, 3)
                         DGVDetail("ValTopFlL", n_n05 + 5).Value = Math.Round(ConnectTopFl(idCnct).cuNSXMax(iNEd), 3)
                         If (ConnectTopFl(idCnct).cuNSXMax(iNEd) <= 1) Then
@@ -2460,7 +2460,7 @@ Partial Public Class FormBoltedConnectionsOut
                 ' Right side, same rules applied to the DX values.
                 If (ConnectTopFl(idCnct).NEdDX(iNEd) > 0) Then
                     DGVDetail("ValTopFlR", n_n05 + 3).Value = EngFmt(ConnectTopFl(idCnct).NuRdDXMin, 3)
-                    If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                    If (Materials.IdCategory = 2) Then
                         DGVDetail("ValTopFlR", n_n05 + 4).Value = EngFmt(ConnectTopFl(idCnct).NnetRdDXMin, 3)
                         DGVDetail("ValTopFlR", n_n05 + 5).Value = Math.Round(ConnectTopFl(idCnct).cuNDXMax(iNEd), 3)
                         If (ConnectTopFl(idCnct).cuNDXMax(iNEd) <= 1) Then
@@ -2494,7 +2494,7 @@ Partial Public Class FormBoltedConnectionsOut
                         ' NEdFlSXLine is indexed by combination first, then by file.
                         DGVDetail("ValTopFlL", n_n05 + 3 + [iF] * str_fyk).Value = EngFmt(ConnectTopFl(idCnct).NEdFlSXLine(iNEd, [iF]), 3)      'NEdmax
                         DGVDetail("ValTopFlL", n_n05 + 4 + [iF] * str_fyk).Value = EngFmt(ConnectTopFl(idCnct).NuRdSX([iF]), 3)      'NuRd
-                        If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                        If (Materials.IdCategory = 2) Then
                             DGVDetail("ValTopFlL", n_n05 + 5 + [iF] * str_fyk).Value = EngFmt(ConnectTopFl(idCnct).NnetRdSX([iF]), 3)     'NnetRd
                             DGVDetail("ValTopFlL", n_n05 + 6 + [iF] * str_fyk).Value = Math.Round(ConnectTopFl(idCnct).cuNSX(iNEd, [iF]), 3)
                             If (ConnectTopFl(idCnct).cuNSX(iNEd, [iF]) <= 1) Then
@@ -2527,7 +2527,7 @@ Partial Public Class FormBoltedConnectionsOut
                     For [iF] As Integer = 0 To ConnectTopFl(idCnct).Nfile - 1
                         DGVDetail("ValTopFlR", n_n05 + 3 + [iF] * str_fyk).Value = EngFmt(ConnectTopFl(idCnct).NEdFlDXLine(iNEd, [iF]), 3)      'NEdmax
                         DGVDetail("ValTopFlR", n_n05 + 4 + [iF] * str_fyk).Value = EngFmt(ConnectTopFl(idCnct).NuRdDX([iF]), 3)      'NuRd
-                        If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                        If (Materials.IdCategory = 2) Then
                             DGVDetail("ValTopFlR", n_n05 + 5 + [iF] * str_fyk).Value = EngFmt(ConnectTopFl(idCnct).NnetRdDX([iF]), 3)     'NnetRd
                             DGVDetail("ValTopFlR", n_n05 + 6 + [iF] * str_fyk).Value = Math.Round(ConnectTopFl(idCnct).cuNDX(iNEd, [iF]), 3)
                             If (ConnectTopFl(idCnct).cuNDX(iNEd, [iF]) <= 1) Then
@@ -2562,7 +2562,7 @@ Partial Public Class FormBoltedConnectionsOut
             Case CConnection.DistributionType.RectangularAligned, CConnection.DistributionType.RectangularStaggered_1, CConnection.DistributionType.RectangularStaggered_2
                 If (ConnectBotFl(idCnct).NEdSX(iNEd) > 0) Then
                     DGVDetail("ValBotFlL", n_n05 + 3).Value = EngFmt(ConnectBotFl(idCnct).NuRdSXMin, 3)
-                    If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                    If (Materials.IdCategory = 2) Then
                         DGVDetail("ValBotFlL", n_n05 + 4).Value = EngFmt(ConnectBotFl(idCnct).NnetRdSXMin, 3)
                         DGVDetail("ValBotFlL", n_n05 + 5).Value = Math.Round(ConnectBotFl(idCnct).cuNSXMax(iNEd), 3)
                         If (ConnectBotFl(idCnct).cuNSXMax(iNEd) <= 1) Then
@@ -2589,7 +2589,7 @@ Partial Public Class FormBoltedConnectionsOut
 
                 If (ConnectBotFl(idCnct).NEdDX(iNEd) > 0) Then
                     DGVDetail("ValBotFlR", n_n05 + 3).Value = EngFmt(ConnectBotFl(idCnct).NuRdDXMin, 3)
-                    If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                    If (Materials.IdCategory = 2) Then
                         DGVDetail("ValBotFlR", n_n05 + 4).Value = EngFmt(ConnectBotFl(idCnct).NnetRdDXMin, 3)
                         DGVDetail("ValBotFlR", n_n05 + 5).Value = Math.Round(ConnectBotFl(idCnct).cuNDXMax(iNEd), 3)
                         If (ConnectBotFl(idCnct).cuNDXMax(iNEd) <= 1) Then
@@ -2619,7 +2619,7 @@ Partial Public Class FormBoltedConnectionsOut
                     For [iF] As Integer = 0 To ConnectBotFl(idCnct).Nfile - 1
                         DGVDetail("ValBotFlL", n_n05 + 3 + [iF] * str_fyk).Value = EngFmt(ConnectBotFl(idCnct).NEdFlSXLine(iNEd, [iF]), 3)      'NEdmax
                         DGVDetail("ValBotFlL", n_n05 + 4 + [iF] * str_fyk).Value = EngFmt(ConnectBotFl(idCnct).NuRdSX([iF]), 3)      'NuRd
-                        If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                        If (Materials.IdCategory = 2) Then
                             DGVDetail("ValBotFlL", n_n05 + 5 + [iF] * str_fyk).Value = EngFmt(ConnectBotFl(idCnct).NnetRdSX([iF]), 3)     'NnetRd
                             DGVDetail("ValBotFlL", n_n05 + 6 + [iF] * str_fyk).Value = Math.Round(ConnectBotFl(idCnct).cuNSX(iNEd, [iF]), 3)
                             If (ConnectBotFl(idCnct).cuNSX(iNEd, [iF]) <= 1) Then
@@ -2650,7 +2650,7 @@ Partial Public Class FormBoltedConnectionsOut
                     For [iF] As Integer = 0 To ConnectBotFl(idCnct).Nfile - 1
                         DGVDetail("ValBotFlR", n_n05 + 3 + [iF] * str_fyk).Value = EngFmt(ConnectBotFl(idCnct).NEdFlDXLine(iNEd, [iF]), 3)      'NEdmax
                         DGVDetail("ValBotFlR", n_n05 + 4 + [iF] * str_fyk).Value = EngFmt(ConnectBotFl(idCnct).NuRdDX([iF]), 3)      'NuRd
-                        If (Materials.IdCategory = Acciaio.CategoryFasteners.EN14399_3) Then
+                        If (Materials.IdCategory = 2) Then
                             DGVDetail("ValBotFlR", n_n05 + 5 + [iF] * str_fyk).Value = EngFmt(ConnectBotFl(idCnct).NnetRdDX([iF]), 3)     'NnetRd
                             DGVDetail("ValBotFlR", n_n05 + 6 + [iF] * str_fyk).Value = Math.Round(ConnectBotFl(idCnct).cuNDX(iNEd, [iF]), 3)
                             If (ConnectBotFl(idCnct).cuNDX(iNEd, [iF]) <= 1) Then
@@ -2759,7 +2759,7 @@ Partial Public Class FormBoltedConnectionsOut
         Next
 
         ' Same condition as NpreSer and Nf_Ser; only here do the bolt rows 9 to 12 get filled.
-        If (Materials.IdCategory = Acciaio.CategoryFasteners.E116 Or Materials.IdCategory = Acciaio.CategoryFasteners.EN1993) And _
+        If (Materials.IdCategory = 0 Or Materials.IdCategory = 1) And _
            Materials.IsTaglioParteFilet = False And _
            (Materials.Classe = "5.6" Or Materials.Classe = "8.8" Or Materials.Classe = "10.9") Then
 
@@ -2899,7 +2899,7 @@ Partial Public Class FormBoltedConnectionsOut
         End If
 
         ' Same condition as the bolt labels, so the values fill only rows that were reserved.
-        If (Materials.IdCategory = Acciaio.CategoryFasteners.E116 Or Materials.IdCategory = Acciaio.CategoryFasteners.EN1993) And _
+        If (Materials.IdCategory = 0 Or Materials.IdCategory = 1) And _
           Materials.IsTaglioParteFilet = False And _
           (Materials.Classe = "5.6" Or Materials.Classe = "8.8" Or Materials.Classe = "10.9") Then
 

@@ -266,7 +266,7 @@ Partial Public Class FormEsportaSezioniLorvilor
         If Sez.NomeFase <> "Fase1" Then
             Fibre.AddRange({"Fib 5 Slab", "Fib 6 Slab"})
             yFibre.AddRange({Sez.hmet + Sez.hcop, Sez.hmet + Sez.hcop + Sez.tcls})
-            zFibre.AddRange({0, 0})
+            zFibre.AddRange({0.0, 0.0})
         End If
         For i As Integer = 0 To Fibre.Count - 1
             vbsfile.writeline("call attr.addFibre(""" & Fibre(i) & """," & Funzioni.ValW((yFibre(i) - Sez.zG) * Scale) & "," & Funzioni.ValW(zFibre(i) * Scale) & ")")

@@ -23,6 +23,7 @@ Public Class FormGrigliaInpShearLag
         ' This call is required by the designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
+        InitializeLanguage()
     End Sub
     Public Sub InitializeComponent(ByRef inpConcio As CSezioneFase,
                                    cmpnt As Integer,

@@ -353,7 +353,7 @@ Partial Public Class FormInpGeometria
 
         If Not CheckPosZeroNumber(TxtLambda1V.Text) Then
             CheckData = False
-            Errore(64) = True
+            Errore(72) = True
         End If
 
     End Function

@@ -60,9 +60,9 @@ Partial Public Class FormInpGeometria
         ' exist under RefAppPath\Bmp.
         Dim NomeFile As String = CType(Me.MdiParent, FormPrincipale).RefAppPath
         If ChkIsInclined.Checked = True Then
-            NomeFile = NomeFile & "\Bmp\InputGeometriaObliqua.bmp"
+            NomeFile = NomeFile & "/Bmp/InputGeometriaObliqua.bmp"
         Else
-            NomeFile = NomeFile & "\Bmp\InputGeometria.bmp"
+            NomeFile = NomeFile & "/Bmp/InputGeometria.bmp"
         End If
         ' Image.FromFile keeps the file open for as long as the image is alive.
         PicSez.Image = Image.FromFile(NomeFile)

@@ -176,7 +176,7 @@ Partial Class FormInpGeometria
         'ChkIsVertStiffToCheck
         '
         resources.ApplyResources(Me.ChkIsVertStiffToCheck, "ChkIsVertStiffToCheck")
-        Me.ChkIsVertStiffToCheck.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.CSezioneFaseBindingSource, "IsVertStiffToCheck", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ChkIsVertStiffToCheck.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.CSezioneFaseBindingSource, "IsVertStiffToCheck", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ChkIsVertStiffToCheck.Name = "ChkIsVertStiffToCheck"
         Me.ChkIsVertStiffToCheck.UseVisualStyleBackColor = True
         '
@@ -189,7 +189,7 @@ Partial Class FormInpGeometria
         'ChkIsRigidEndPost
         '
         resources.ApplyResources(Me.ChkIsRigidEndPost, "ChkIsRigidEndPost")
-        Me.ChkIsRigidEndPost.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.CSezioneFaseBindingSource, "IsRigidEndPost", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ChkIsRigidEndPost.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.CSezioneFaseBindingSource, "IsRigidEndPost", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ChkIsRigidEndPost.Name = "ChkIsRigidEndPost"
         Me.ChkIsRigidEndPost.UseVisualStyleBackColor = True
         '
@@ -217,14 +217,14 @@ Partial Class FormInpGeometria
         'ChkIsApplyAdvOptBottomFlange
         '
         resources.ApplyResources(Me.ChkIsApplyAdvOptBottomFlange, "ChkIsApplyAdvOptBottomFlange")
-        Me.ChkIsApplyAdvOptBottomFlange.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.CSezioneFaseBindingSource, "IsApplyAdvOptBottomFlange", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ChkIsApplyAdvOptBottomFlange.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.CSezioneFaseBindingSource, "IsApplyAdvOptBottomFlange", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ChkIsApplyAdvOptBottomFlange.Name = "ChkIsApplyAdvOptBottomFlange"
         Me.ChkIsApplyAdvOptBottomFlange.UseVisualStyleBackColor = True
         '
         'ChkIsApplyAdvOptTopFlange
         '
         resources.ApplyResources(Me.ChkIsApplyAdvOptTopFlange, "ChkIsApplyAdvOptTopFlange")
-        Me.ChkIsApplyAdvOptTopFlange.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.CSezioneFaseBindingSource, "IsApplyAdvOptTopFlange", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ChkIsApplyAdvOptTopFlange.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.CSezioneFaseBindingSource, "IsApplyAdvOptTopFlange", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ChkIsApplyAdvOptTopFlange.Name = "ChkIsApplyAdvOptTopFlange"
         Me.ChkIsApplyAdvOptTopFlange.UseVisualStyleBackColor = True
         '
@@ -461,7 +461,7 @@ Partial Class FormInpGeometria
         'ChkValutaCoppella
         '
         resources.ApplyResources(Me.ChkValutaCoppella, "ChkValutaCoppella")
-        Me.ChkValutaCoppella.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.CSezioneFaseBindingSource, "IsCalcCoppella", True))
+        Me.ChkValutaCoppella.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.CSezioneFaseBindingSource, "IsCalcCoppella", True))
         Me.ChkValutaCoppella.Name = "ChkValutaCoppella"
         Me.ChkValutaCoppella.UseVisualStyleBackColor = True
         '
@@ -539,21 +539,21 @@ Partial Class FormInpGeometria
         'ChkIsInclined
         '
         resources.ApplyResources(Me.ChkIsInclined, "ChkIsInclined")
-        Me.ChkIsInclined.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.CSezioneFaseBindingSource, "IsInclinedWeb", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ChkIsInclined.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.CSezioneFaseBindingSource, "IsInclinedWeb", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ChkIsInclined.Name = "ChkIsInclined"
         Me.ChkIsInclined.UseVisualStyleBackColor = True
         '
         'ChkIsBottomFlangeDw40
         '
         resources.ApplyResources(Me.ChkIsBottomFlangeDw40, "ChkIsBottomFlangeDw40")
-        Me.ChkIsBottomFlangeDw40.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.CSezioneFaseBindingSource, "IsBottomFlangeDw40", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ChkIsBottomFlangeDw40.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.CSezioneFaseBindingSource, "IsBottomFlangeDw40", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ChkIsBottomFlangeDw40.Name = "ChkIsBottomFlangeDw40"
         Me.ChkIsBottomFlangeDw40.UseVisualStyleBackColor = True
         '
         'ChkIsTopFlangeDw40
         '
         resources.ApplyResources(Me.ChkIsTopFlangeDw40, "ChkIsTopFlangeDw40")
-        Me.ChkIsTopFlangeDw40.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.CSezioneFaseBindingSource, "IsTopFlangeDw40", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ChkIsTopFlangeDw40.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.CSezioneFaseBindingSource, "IsTopFlangeDw40", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ChkIsTopFlangeDw40.Name = "ChkIsTopFlangeDw40"
         Me.ChkIsTopFlangeDw40.UseVisualStyleBackColor = True
         '
@@ -571,7 +571,7 @@ Partial Class FormInpGeometria
         'ChkIsAlwaysTfCl1
         '
         resources.ApplyResources(Me.ChkIsAlwaysTfCl1, "ChkIsAlwaysTfCl1")
-        Me.ChkIsAlwaysTfCl1.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.CSezioneFaseBindingSource, "IsAlwaysTfCl1", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ChkIsAlwaysTfCl1.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.CSezioneFaseBindingSource, "IsAlwaysTfCl1", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ChkIsAlwaysTfCl1.Name = "ChkIsAlwaysTfCl1"
         Me.ChkIsAlwaysTfCl1.UseVisualStyleBackColor = True
         '
@@ -858,7 +858,7 @@ Partial Class FormInpGeometria
         'ChkIsLam1AutoCalc
         '
         resources.ApplyResources(Me.ChkIsLam1AutoCalc, "ChkIsLam1AutoCalc")
-        Me.ChkIsLam1AutoCalc.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.CSezioneFaseBindingSource, "IsLam1AutoCalc", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.ChkIsLam1AutoCalc.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.CSezioneFaseBindingSource, "IsLam1AutoCalc", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.ChkIsLam1AutoCalc.Name = "ChkIsLam1AutoCalc"
         Me.ChkIsLam1AutoCalc.UseVisualStyleBackColor = True
         '

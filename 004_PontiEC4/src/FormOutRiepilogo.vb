@@ -365,7 +365,7 @@ Public Class FormOutRiepilogo
                 ' entries.
                 For j = 12 To 15
                     DGVRiepFatica.Item("Sezione1", m).Value = .SezioneF3b(k).Nome
-                    DGVRiepFatica.Item("Sezione1Bis", m).Value = .SezioneF3b(k).Nome
+                    DGVRiepFatica.Item("Sezione1bis", m).Value = .SezioneF3b(k).Nome
                     DGVRiepFatica.Item("Comb1", m).Value = StringCombFat(j - 12)
                     DGVRiepFatica.Item("Ascissa1", m).Value = .SezioneF3b(k).X
 

@@ -570,9 +570,9 @@ Partial Public Class FormOutput
                 If .IsToEvalShearBuckling <> 0 Then
                     ' The image is read from disk on every refresh, from the Bmp folder under
                     ' RefAppPath.
-                    PicVRd.Image = Image.FromFile(CType(Me.MdiParent, FormPrincipale).RefAppPath & "\Bmp\VRdShBuck.jpg")
+                    PicVRd.Image = Image.FromFile(CType(Me.MdiParent, FormPrincipale).RefAppPath & "/Bmp/VRdShBuck.jpg")
                 Else
-                    PicVRd.Image = Image.FromFile(CType(Me.MdiParent, FormPrincipale).RefAppPath & "\Bmp\VRdNOShBuck.jpg")
+                    PicVRd.Image = Image.FromFile(CType(Me.MdiParent, FormPrincipale).RefAppPath & "/Bmp/VRdNOShBuck.jpg")
                 End If
 
                 LblVbwRd.Text = "= " & EngFmt(.VbwRd, 3) & " N"

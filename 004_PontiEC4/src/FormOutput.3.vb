@@ -18,16 +18,16 @@ Partial Public Class FormOutput
             ' classes show the elastic one and eta1. Image.FromFile throws if the file is not
             ' found under RefAppPath\Bmp.
             If DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).Classe <= 2 Then
-                Me.PicInteraz.Image = Image.FromFile(DirectCast(Me.MdiParent, FormPrincipale).RefAppPath & "\Bmp\InterazioneVMpl.jpg")
-                Me.PicEta1.Image = Image.FromFile(DirectCast(Me.MdiParent, FormPrincipale).RefAppPath & "\Bmp\eta1segnato.jpg")
+                Me.PicInteraz.Image = Image.FromFile(DirectCast(Me.MdiParent, FormPrincipale).RefAppPath & "/Bmp/InterazioneVMpl.jpg")
+                Me.PicEta1.Image = Image.FromFile(DirectCast(Me.MdiParent, FormPrincipale).RefAppPath & "/Bmp/eta1segnato.jpg")
                 Me.LblEta1sg.Text = "= " & Math.Round(DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).eta1sg, 3)
                 ' In this branch Mplf is divided by 1000 before the ratio, while the Else branch
                 ' divides MEdtoteq by Mplf as it is. The suffix repeats the same ratio test, so a
                 ' ratio of exactly 1 is shown as "<1".
                 Me.LblMedMfplratio.Text = "= " & Math.Round(DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).MEdtot / (DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).Mplf / 1000), 2) & IIf(DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).MEdtot / (DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).Mplf / 1000) <= 1, "<1", ">1")
             Else
-                Me.PicInteraz.Image = Image.FromFile(DirectCast(Me.MdiParent, FormPrincipale).RefAppPath & "\Bmp\InterazioneVMel.jpg")
-                Me.PicEta1.Image = Image.FromFile(DirectCast(Me.MdiParent, FormPrincipale).RefAppPath & "\Bmp\eta1.jpg")
+                Me.PicInteraz.Image = Image.FromFile(DirectCast(Me.MdiParent, FormPrincipale).RefAppPath & "/Bmp/InterazioneVMel.jpg")
+                Me.PicEta1.Image = Image.FromFile(DirectCast(Me.MdiParent, FormPrincipale).RefAppPath & "/Bmp/eta1.jpg")
                 Me.LblEta1sg.Text = "= " & Math.Round(DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).eta1, 3)
                 Me.LblMedMfplratio.Text = "= " & Math.Round(DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).MEdtoteq / DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).Mplf, 2) & IIf(DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).MEdtoteq / DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).Mplf <= 1, "<1", ">1")
             End If

@@ -213,7 +213,7 @@ Partial Public Class FormOutput
                     End If
 
                     'SM: adotto immagini auto-esplicative
-                    PicnPrd.Image = Image.FromFile(CType(MdiParent, FormPrincipale).RefAppPath & "\Bmp\vLRdSLU.jpg")
+                    PicnPrd.Image = Image.FromFile(CType(MdiParent, FormPrincipale).RefAppPath & "/Bmp/vLRdSLU.jpg")
                 Else
                     'Massimo valore di taglio allo SLE agente sui pioli
                     Dim isSLE As Boolean = (Math.Abs(Sez.VerComb(idRow).vLEdTot4) <= tmpPRdSLE)
@@ -225,7 +225,7 @@ Partial Public Class FormOutput
                     LblPioliSluOk.ForeColor = CType(IIf(isSLE, Color.Green,
                                                         Color.Red), Color)
                     'SM: adotto immagini auto-esplicative
-                    PicnPrd.Image = Image.FromFile(CType(MdiParent, FormPrincipale).RefAppPath & "\Bmp\vLRdSLS.jpg")
+                    PicnPrd.Image = Image.FromFile(CType(MdiParent, FormPrincipale).RefAppPath & "/Bmp/vLRdSLS.jpg")
                 End If
                 'Flusso di taglio lungo il piolo
                 DGVFlussoEl.Rows.Clear()

@@ -156,6 +156,17 @@ Public Class FormStiffLongFlange
         AddHandler GridCoefBetaToolStripMenuItem.Click, AddressOf GridCoefBetaToolStripMenuItem_Click
     End Sub
 
+    ''' <summary>
+    ''' The beta values of this flange, one row per section of the segment; OK in the grid writes
+    ''' them to the segment, and the boxes here show them again.
+    ''' </summary>
+    Private Sub GridCoefBetaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim FrmGriglia As New FormGrigliaInpShearLag
+        FrmGriglia.InitializeComponent(Concio, Component, TxtBetaSLESX.Text, TxtBetaSLEDX.Text, TxtBetaSLUSX.Text, TxtBetaSLUDX.Text)
+        FrmGriglia.ShowDialog()
+        AggiornaStringheBeta()
+    End Sub
+
     Private Sub OptIsLshapedDX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptIsTshapedDX.Click, OptIsNoStiffenedDX.Click, OptIsInternalDX.Click, OptIsVshapedDX.Click, OptIsOutstandDX.Click, OptIsLshapedDX.Click
         ManageFormObject("DX", Me.OptIsVshapedDX.Checked, Me.OptIsLshapedDX.Checked, Me.OptIsTshapedDX.Checked, Me.OptIsNoStiffenedDX.Checked, Me.OptIsInternalDX.Checked, _
                          Me.GrbGeometricDX, _
@@ -319,7 +330,7 @@ Public Class FormStiffLongFlange
         Dim FlangeLetter As String = StrDXSX
         ' The image file name is built from four parts. For example,
         ' RefAppPath\Bmp\Flange_TOP_L_INT_SX.bmp. Image.FromFile throws if that file is absent.
-        Dim pathBmp As String = RefAppPath & "\Bmp\" & "Flange_" & CompType & "_" & FlangeShape & "_" & FlangePosition & "_" & FlangeLetter & ".bmp"
+        Dim pathBmp As String = RefAppPath & "/Bmp/" & "Flange_" & CompType & "_" & FlangeShape & "_" & FlangePosition & "_" & FlangeLetter & ".bmp"
         If FlangeLetter = "SX" Then
             PicFlangeSX.Image = System.Drawing.Image.FromFile(pathBmp)
         Else

@@ -377,28 +377,28 @@ Public Class FormStiffLongWeb
     ''' </summary>
     Private Sub ManagePicture(ByVal IsNosx As Boolean, ByVal IsRsx As Boolean, ByVal IsLsx As Boolean, ByVal IsTsx As Boolean, _
                                 ByVal IsNodx As Boolean, ByVal IsRdx As Boolean, ByVal IsLdx As Boolean, ByVal IsTdx As Boolean)
-        Dim strBmpPathSX As String = RefAppPath & "\Bmp\Stiff_No_sx.bmp"
-        Dim strBmpPathDX As String = RefAppPath & "\Bmp\Stiff_No_dx.bmp"
+        Dim strBmpPathSX As String = RefAppPath & "/Bmp/Stiff_No_sx.bmp"
+        Dim strBmpPathDX As String = RefAppPath & "/Bmp/Stiff_No_dx.bmp"
         If IsRsx = True Then
-            strBmpPathSX = RefAppPath & "\Bmp\Stiff_R_sx.bmp"
+            strBmpPathSX = RefAppPath & "/Bmp/Stiff_R_sx.bmp"
             Txtbslsx.Enabled = True
             Txttbslsx.Enabled = True
             Txthslsx.Enabled = False
             Txtthslsx.Enabled = False
         ElseIf IsLsx = True Then
-            strBmpPathSX = RefAppPath & "\Bmp\Stiff_L_sx.bmp"
+            strBmpPathSX = RefAppPath & "/Bmp/Stiff_L_sx.bmp"
             Txtbslsx.Enabled = True
             Txttbslsx.Enabled = True
             Txthslsx.Enabled = True
             Txtthslsx.Enabled = True
         ElseIf IsTsx = True Then
-            strBmpPathSX = RefAppPath & "\Bmp\Stiff_T_sx.bmp"
+            strBmpPathSX = RefAppPath & "/Bmp/Stiff_T_sx.bmp"
             Txtbslsx.Enabled = True
             Txttbslsx.Enabled = True
             Txthslsx.Enabled = True
             Txtthslsx.Enabled = True
         ElseIf IsNosx = True Then
-            strBmpPathSX = RefAppPath & "\Bmp\Stiff_No_sx.bmp"
+            strBmpPathSX = RefAppPath & "/Bmp/Stiff_No_sx.bmp"
             Txtbslsx.Enabled = False
             Txttbslsx.Enabled = False
             Txthslsx.Enabled = False
@@ -406,25 +406,25 @@ Public Class FormStiffLongWeb
         End If
 
         If IsRdx = True Then
-            strBmpPathDX = RefAppPath & "\Bmp\Stiff_R_dx.bmp"
+            strBmpPathDX = RefAppPath & "/Bmp/Stiff_R_dx.bmp"
             Txtbsldx.Enabled = True
             Txttbsldx.Enabled = True
             Txthsldx.Enabled = False
             Txtthsldx.Enabled = False
         ElseIf IsLdx = True Then
-            strBmpPathDX = RefAppPath & "\Bmp\Stiff_L_dx.bmp"
+            strBmpPathDX = RefAppPath & "/Bmp/Stiff_L_dx.bmp"
             Txtbsldx.Enabled = True
             Txttbsldx.Enabled = True
             Txthsldx.Enabled = True
             Txtthsldx.Enabled = True
         ElseIf IsTdx = True Then
-            strBmpPathDX = RefAppPath & "\Bmp\Stiff_T_dx.bmp"
+            strBmpPathDX = RefAppPath & "/Bmp/Stiff_T_dx.bmp"
             Txtbsldx.Enabled = True
             Txttbsldx.Enabled = True
             Txthsldx.Enabled = True
             Txtthsldx.Enabled = True
         ElseIf IsNodx = True Then
-            strBmpPathDX = RefAppPath & "\Bmp\Stiff_No_dx.bmp"
+            strBmpPathDX = RefAppPath & "/Bmp/Stiff_No_dx.bmp"
             Txtbsldx.Enabled = False
             Txttbsldx.Enabled = False
             Txthsldx.Enabled = False

@@ -165,28 +165,28 @@ Public Class FormVerticStiff
     ''' TxtNstex is never disabled.
     ''' </summary>
     Private Sub ManagePicture(ByVal IsDouble As Boolean, ByVal IsNoStiff As Boolean, ByVal IsR As Boolean, ByVal IsL As Boolean, ByVal IsT As Boolean)
-        Dim NomeFile As String = RefAppPath & "\Bmp\VertStiff_NoStiffeners.bmp"
+        Dim NomeFile As String = RefAppPath & "/Bmp/VertStiff_NoStiffeners.bmp"
         If IsDouble Then
             If IsR Then
-                NomeFile = RefAppPath & "\Bmp\VertStiff_Double_R.bmp"
+                NomeFile = RefAppPath & "/Bmp/VertStiff_Double_R.bmp"
                 Txtb1.Enabled = True
                 Txtt1.Enabled = True
                 Txtb2.Enabled = False
                 Txtt2.Enabled = False
             ElseIf IsL Then
-                NomeFile = RefAppPath & "\Bmp\VertStiff_Double_L.bmp"
+                NomeFile = RefAppPath & "/Bmp/VertStiff_Double_L.bmp"
                 Txtb1.Enabled = True
                 Txtt1.Enabled = True
                 Txtb2.Enabled = True
                 Txtt2.Enabled = True
             ElseIf IsT Then
-                NomeFile = RefAppPath & "\Bmp\VertStiff_Double_T.bmp"
+                NomeFile = RefAppPath & "/Bmp/VertStiff_Double_T.bmp"
                 Txtb1.Enabled = True
                 Txtt1.Enabled = True
                 Txtb2.Enabled = True
                 Txtt2.Enabled = True
             ElseIf IsNoStiff Then
-                NomeFile = RefAppPath & "\Bmp\VertStiff_NoStiffeners.bmp"
+                NomeFile = RefAppPath & "/Bmp/VertStiff_NoStiffeners.bmp"
                 Txtb1.Enabled = False
                 Txtt1.Enabled = False
                 Txtb2.Enabled = False
@@ -194,25 +194,25 @@ Public Class FormVerticStiff
             End If
         Else
             If IsR Then
-                NomeFile = RefAppPath & "\Bmp\VertStiff_Single_R.bmp"
+                NomeFile = RefAppPath & "/Bmp/VertStiff_Single_R.bmp"
                 Txtb1.Enabled = True
                 Txtt1.Enabled = True
                 Txtb2.Enabled = False
                 Txtt2.Enabled = False
             ElseIf IsL Then
-                NomeFile = RefAppPath & "\Bmp\VertStiff_Single_L.bmp"
+                NomeFile = RefAppPath & "/Bmp/VertStiff_Single_L.bmp"
                 Txtb1.Enabled = True
                 Txtt1.Enabled = True
                 Txtb2.Enabled = True
                 Txtt2.Enabled = True
             ElseIf IsT Then
-                NomeFile = RefAppPath & "\Bmp\VertStiff_Single_T.bmp"
+                NomeFile = RefAppPath & "/Bmp/VertStiff_Single_T.bmp"
                 Txtb1.Enabled = True
                 Txtt1.Enabled = True
                 Txtb2.Enabled = True
                 Txtt2.Enabled = True
             ElseIf IsNoStiff Then
-                NomeFile = RefAppPath & "\Bmp\VertStiff_NoStiffeners.bmp"
+                NomeFile = RefAppPath & "/Bmp/VertStiff_NoStiffeners.bmp"
                 Txtb1.Enabled = False
                 Txtt1.Enabled = False
                 Txtb2.Enabled = False

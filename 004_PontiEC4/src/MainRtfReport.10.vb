@@ -156,7 +156,7 @@ Partial Module MainRtfReport
         RTFUtils.newLine(RTF)
 
         'PIOLI ZONA PLASTICA
-        strFile = RfAppPath & "\Bmp\PioliZonaPlastica.jpg"
+        strFile = RfAppPath & "/Bmp/PioliZonaPlastica.jpg"
         ' The figure is loaded from the Bmp folder under RfAppPath.
         RTFUtils.appendImage(RTF, strFile, 3)
         RTFUtils.newLine(RTF)

@@ -5,6 +5,14 @@ Imports Lorvilor.Utils.RTF
 Partial Module MainRtfReport
 
     ''' <summary>
+    ''' Fibre of SigmaTotF3_max/min read by the stud fatigue check: the top of the steel section
+    ''' (fibre 4), where the studs are.
+    ''' </summary>
+    Public Enum SigTf3
+        Studs = 4
+    End Enum
+
+    ''' <summary>
     ''' Writes the shear check of ULS combination idComb (0-3): the shear buckling test, the shear
     ''' resistance (plastic, or VbRd = VbwRd + VbfRd with shear buckling), eta3 and, where it
     ''' applies, the shear-bending interaction, as FormOutput shows them.
@@ -43,7 +51,7 @@ Partial Module MainRtfReport
 
             'SHEAR RESISTANCE
             RTFUtils.writeLine(RTF, My.Resources.ResourceManager.GetString("RtfShear_05", resCult), True, False, False, False, "", True, True)
-            RTFUtils.appendImage(RTF, RfAppPath & "\Bmp\" & IIf(IsShBuck, "VRdShBuck.jpg", "VRdNOShBuck.jpg"), 3)
+            RTFUtils.appendImage(RTF, RfAppPath & "/Bmp/" & IIf(IsShBuck, "VRdShBuck.jpg", "VRdNOShBuck.jpg"), 3)
             RTFUtils.newLine(RTF)
 
             Dim Tab2(,) As String
@@ -92,7 +100,7 @@ Partial Module MainRtfReport
             'SHEAR - BENDING INTERACTION
             RTFUtils.writeLine(RTF, My.Resources.ResourceManager.GetString("RtfShear_09", resCult), True, False, False, False, "", True, True)
             If VC.IsShearBendInteraction Then
-                RTFUtils.appendImage(RTF, RfAppPath & "\Bmp\" & IIf(VC.Classe <= 2, "InterazioneVMpl.jpg", "InterazioneVMel.jpg"), 3)
+                RTFUtils.appendImage(RTF, RfAppPath & "/Bmp/" & IIf(VC.Classe <= 2, "InterazioneVMpl.jpg", "InterazioneVMel.jpg"), 3)
                 RTFUtils.newLine(RTF)
                 Dim Tab4(3, 1) As String
                 Tab4(0, 0) = IIf(VC.Classe <= 2, eta1sg(), eta1())

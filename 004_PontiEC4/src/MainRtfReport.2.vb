@@ -374,20 +374,20 @@ Partial Module MainRtfReport
         ' The path has the form RfAppPath\Bmp\Flange_TOP + GetStiffType result + INT or OUT +
         ' _SX.bmp. It is built on every call, but the file is appended only when a flange
         ' optimisation flag is set.
-        imageFlangeTopSX = RfAppPath & "\Bmp\Flange_TOP" _
+        imageFlangeTopSX = RfAppPath & "/Bmp/Flange_TOP" _
             & GetStiffType(SezF3b.TopFlangeSX) _
             & IIf(SezF3b.TopFlangeSX.IsInternal, "INT", "OUT") _
             & "_SX.bmp"
-        imageFlangeTopDX = RfAppPath & "\Bmp\Flange_TOP" _
+        imageFlangeTopDX = RfAppPath & "/Bmp/Flange_TOP" _
             & GetStiffType(SezF3b.TopFlangeDX) _
             & IIf(SezF3b.TopFlangeDX.IsInternal, "INT", "OUT") _
             & "_DX.bmp"
 
-        imageFlangeBottomSX = RfAppPath & "\Bmp\Flange_BOTTOM" _
+        imageFlangeBottomSX = RfAppPath & "/Bmp/Flange_BOTTOM" _
             & GetStiffType(SezF3b.BottomFlangeSX) _
             & IIf(SezF3b.BottomFlangeSX.IsInternal, "INT", "OUT") _
             & "_SX.bmp"
-        imageFlangeBottomDX = RfAppPath & "\Bmp\Flange_BOTTOM" _
+        imageFlangeBottomDX = RfAppPath & "/Bmp/Flange_BOTTOM" _
             & GetStiffType(SezF3b.BottomFlangeDX) _
             & IIf(SezF3b.BottomFlangeDX.IsInternal, "INT", "OUT") _
             & "_DX.bmp"

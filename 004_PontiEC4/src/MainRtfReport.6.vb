@@ -887,7 +887,7 @@ Partial Module MainRtfReport
       sStr7(i, 0) = DeltaPsi(i)
     Next i
     For i = 0 To VerPsi - 1
-      sStr7(i, 1) = CStr(Math.Round(SezF3b.VerComb(idComb).SPsi(i + 1), 4))
+      sStr7(i, 1) = CStr(Math.Round(SezF3b.VerComb(idComb).ErrPsi(i + 1), 4))
     Next i
 
     ReDim sTypeF7(nrighe - 1, ncolonne - 1)     'format testo

@@ -362,7 +362,7 @@ Partial Module Service
         'Dipendentemente che il pannello sia scarico o meno, vengono 
         'presi i valori con/senza correzione per shearlag 
         bsup = SezFase3b.bsup
-        Ap = PI * SezFase3b.dPioli ^ 2 / 4
+        Ap = Math.PI * SezFase3b.dPioli ^ 2 / 4
         ' Example: dPioli 22 gives Ap 380.1, and NPioliMetro 10 gives npioli 0.01.
         npioli = SezFase3b.NPioliMetro / 1000
 

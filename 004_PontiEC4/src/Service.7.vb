@@ -534,7 +534,7 @@ Module Service
         End If
 
         'Calcolo del momento di inerzia necessario al fine di garantire la resistenza allo sforzo assiale delle irrigidimento verticale
-        VrCmb.IvstminStrenght = Abs(VrCmb.Sigma_m) / VrtclStff.E * (VrtclStff.hw / PI) ^ 4 * (1 + w0 * 300 / VrtclStff.hw * VrtclStff.u)
+        VrCmb.IvstminStrenght = Abs(VrCmb.Sigma_m) / VrtclStff.E * (VrtclStff.hw / Math.PI) ^ 4 * (1 + w0 * 300 / VrtclStff.hw * VrtclStff.u)
 
     End Sub
 

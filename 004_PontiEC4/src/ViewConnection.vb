@@ -1575,8 +1575,6 @@ Friend Module ViewConnection
             tw.writeline("0")
             ' Close must run once after the last entity; afterwards tw is Nothing, so any later
             ' write fails.
-            tw.writeline("ENDSEC")
-            tw.writeline("0")
             tw.writeline("EOF")
 
             fso = Nothing

@@ -1,0 +1,142 @@
+Imports System.Linq
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports PontiEC4
+
+' Bolted splices (issue 12) on the analysed project of AnalysisTests (flanges 400x20, web 960x10,
+' S355: fu 510 up to 40 mm, 470 above), begun behind the licence check: the input and results
+' screens are opened from their menus of the main window.
+Public Class BoltedConnectionTests
+    Implements IClassFixture(Of AnalysisFixture)
+
+    Private ReadOnly P As FormPrincipale
+
+    Public Sub New(ByVal fx As AnalysisFixture)
+        P = fx.P
+    End Sub
+
+    ' A splice between C1_S3 and C2_S1 (x = 10) with the default bolts (M20 10.9, gammaM2 1.25):
+    ' flanges 3 rows of 4 bolts under a 20 mm cover plate, web 2 rows of 8 under a 10 mm plate.
+    Private Function Giunto() As Integer
+        P.BoltInputToolStripMenuItem.PerformClick()
+        Dim frm = P.frmBoltConnections
+        frm.CmdDefault.PerformClick()
+        frm.LstCSections.ClearSelected()
+        frm.LstCSections.SetSelected(2, True)
+        frm.LstCSections.SetSelected(3, True)
+        frm.CmdAddConnections.PerformClick()
+        Dim i As Integer = P.ConnectTopFl.Count - 1
+        For Each c In {P.ConnectTopFl(i), P.ConnectBotFl(i)}
+            c.StrArrayNbxFila = "4" : c.Nfile = 3 : c.d = 20 : c.d0 = 22 : c.e1I = 40 : c.p1 = 70
+            c.e2I = 50 : c.e2II = 50 : c.p2 = 100 : c.tc = 20
+        Next
+        With P.ConnectWeb(i)
+            .StrArrayNbxFila = "8" : .Nfile = 2 : .d = 20 : .d0 = 22 : .e1I = 40 : .e1II = 40 : .p1 = 70
+            .e2I = 60 : .p2 = 110 : .w = 10 : .tc = 10
+        End With
+        Return i
+    End Function
+
+    ' Runs a window's private method and closes each message it shows meanwhile.
+    Private Shared Sub Esegue(ByVal frm As Form, ByVal Metodo As String, ByVal ParamArray Args() As Object)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   m.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            frm.GetType().GetMethod(Metodo, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, Args)
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SplicesAreAddedAndRemovedOnTheInputScreen()
+        Dim n As Integer = P.ConnectTopFl.Count
+        Dim i As Integer = Giunto()
+        Assert.Equal(n + 1, P.ConnectWeb.Count)
+        Assert.Equal(n + 1, P.ConnectBotFl.Count)
+        Assert.Equal(n + 1, P.frmReport.ReportConnectOptions.Count)
+        Assert.Same(P.SezioneF3b(2), P.ConnectWeb(i).SezL)
+        Assert.Same(P.SezioneF3b(3), P.ConnectWeb(i).SezR)
+
+        ' No section chosen: nothing is added
+        Dim frm = P.frmBoltConnections
+        frm.LstCSections.ClearSelected()
+        frm.CmdAddConnections.PerformClick()
+        Assert.Equal(n + 1, P.ConnectTopFl.Count)
+
+        frm.LstConnections.SelectedIndex = i
+        frm.CmdRemoveConnections.PerformClick()
+        Assert.Equal(n, P.ConnectTopFl.Count)
+        Assert.Equal(n, P.ConnectWeb.Count)
+        Assert.Equal(n, P.frmReport.ReportConnectOptions.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ChecksOfASpliceFillTheSummaryAndTheDetail()
+        Dim i As Integer = Giunto()
+        Dim tf = P.ConnectTopFl(i)
+        ' Bolt shear, thread in the shear plane: 0.5 * 1000 * (0.8 * pi * 20^2 / 4) / 1.25
+        Assert.Equal(100530.96, tf.FvRd, 2)
+        ' Bearing on the cover plate at its end: min(40/66, 1000/510, 1) * min(2.8*50/22 - 1.7, 2.5) * 510 * 20 * 20 / 1.25
+        Assert.Equal(40 / 66 * 2.5 * 510 * 20 * 20 / 1.25, tf.FbRdPiattoLongAlfaBkB, 6)
+
+        P.BoltOutputToolStripMenuItem.PerformClick()
+        Dim frm = P.frmBoltConnectionsOut
+        Application.DoEvents()
+        With frm.DGVSummary
+            Assert.Equal(12 * P.ConnectTopFl.Count, .RowCount)
+            Assert.Equal(tf.Nome, .Item("ConnectName", 12 * i).Value)
+            ' Flange bolt shear under Mmax: |NEd| / 2 planes / 12 bolts over FvRd
+            Dim NEd As Double = Math.Max(Math.Abs(tf.NEdSX(0)), Math.Abs(tf.NEdDX(0)))
+            Assert.True(NEd > 0)
+            Assert.Equal(Math.Round(NEd / 2 / 12 / 100530.96, 3), .Item("cuFv", 12 * i).Value)
+        End With
+
+        ' Row 7 of the splice: its web under Vmax
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm.DGVSummary, {New DataGridViewCellEventArgs(4, 12 * i + 7)})
+        Dim g = frm.DGVDetail
+        Dim r As Integer = g.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells("PropTopFl").Value) = "FvRd = βp*αV*fub*AVb/γM2 (N)").Index
+        Assert.Equal(EngFmt(100530.96, 3), g("ValTopFlL", r).Value)
+        Assert.Equal(Math.Round(tf.cuFvSX(2), 3), g("ValTopFlL", r + 1).Value)
+        Assert.NotEqual(Math.Round(tf.cuFvSX(0), 3), g("ValTopFlL", r + 1).Value)
+    End Sub
+
+    <Fact>
+    Public Sub DrawingOfASpliceIsWrittenAsAWellFormedDxf()
+        Dim i As Integer = Giunto()
+        Dim v As New FormBoltedConnectionsView(P.ConnectTopFl(i), P.ConnectWeb(i), P.ConnectBotFl(i), P.Materials)
+        v.Show()
+        Assert.NotNull(v.PicViewConnection.Image)
+        Dim f As String = Path.Combine(Path.GetTempPath(), "giunto12.dxf")
+        Esegue(v, "EsportaDxf", f)
+        v.Close()
+
+        Dim righe() As String = File.ReadAllLines(f)
+        Assert.Equal(0, righe.Length Mod 2)
+        Dim Aperte As Integer = 0
+        For k As Integer = 0 To righe.Length - 1 Step 2
+            If righe(k) = "0" And righe(k + 1) = "SECTION" Then Aperte += 1
+            If righe(k) = "0" And righe(k + 1) = "ENDSEC" Then Aperte -= 1
+            Assert.InRange(Aperte, 0, 1)
+        Next
+        Assert.Equal(0, Aperte)
+        Assert.Equal({"0", "EOF"}, righe.Skip(righe.Length - 2).ToArray())
+        Assert.Contains("CIRCLE", righe)
+    End Sub
+
+    <Fact>
+    Public Sub NetFractureOfTheRightSideUsesTheRightSection()
+        Dim L As CSezioneFase = P.SezioneF3b(2)
+        Dim R As New CSezioneFase With {.bsup = 400, .tsup = 50, .AccCarp = L.AccCarp}
+        Dim c As New CConnection(New CConnectMaterials With {.GammaM2 = 1.25}, L, R, CConnection.ComponentType.TopFlange) With {.StrArrayNbxFila = "4", .Nfile = 2, .d0 = 22}
+        ' 0.9 * (400 - 4*22) * 50 * 470 / 1.25, the fu of the 50 mm flange on the right
+        Assert.Equal(0.9 * 312 * 50 * 470 / 1.25, c.NuRdDX(1), 6)
+        Assert.Equal(0.9 * 312 * 50 * 470 / 1.25, c.NuRdDXMin, 6)
+    End Sub
+
+End Class

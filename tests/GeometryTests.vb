@@ -1,0 +1,79 @@
+Imports System.Linq
+Imports System.Windows.Forms
+Imports PontiEC4
+
+' Geometry input (issue 8), begun behind the licence check with BuildShowForms. The main window is
+' the program's own default instance, which the geometry code reaches for connections and forces.
+Public Class GeometryTests
+
+    Private Shared Function Progetto() As FormPrincipale
+        Dim f As FormPrincipale = PontiEC4.My.MyProject.Forms.FormPrincipale
+        f.Show()
+        f.BuildShowForms()
+        Return f
+    End Function
+
+    Private Shared Sub Chiude(ByVal f As FormPrincipale)
+        f.IsClosing = True
+        f.Dispose()
+    End Sub
+
+    ' The new segment's data go into the form's fields, then "Save segment".
+    Private Shared Sub Aggiunge(ByVal g As FormInpGeometria, ByVal Nome As String, ByVal Sezioni As String, ByVal Ascisse As String)
+        g.CmdClearForm.PerformClick()
+        With g.ConcioTemp
+            .Nome = Nome : .StringaElencoSezioni = Sezioni : .StringaElencoAscisse = Ascisse
+            .StringaElencohmet = "1000" : .StringaElencobcls = "2000" : .StringaElencobclsSX = "1000"
+            .binf = 400 : .tinf = 20 : .bsup = 400 : .tsup = 20 : .twr = 10 : .a = 5000
+        End With
+        g.CSezioneFaseBindingSource.ResetBindings(False)
+        g.CmdAdd.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub SegmentsAddedRenamedAndASectionDeletedKeepTreeAndLoadEffectsInStep()
+        Dim f = Progetto()
+        Try
+            Dim g = f.frmGeometria
+            Aggiunge(g, "C1", "S1 S2 S3", "0 5 10")
+            Aggiunge(g, "C2", "S1 S2 S3", "10 15 20")
+            Assert.True(g.RinominaNodo(g.TrvSezioni.Nodes(0), "A"))
+            g.EliminaNodo(g.TrvSezioni.Nodes(1).Nodes(1))
+
+            Assert.Equal({"A", "C2"}, g.ConcioInput.Select(Function(c) c.Nome))
+            Assert.Equal("S1 S3", g.ConcioInput(1).StringaElencoSezioni)
+            Assert.Equal("10 20", g.ConcioInput(1).StringaElencoAscisse)
+            Assert.Equal({"A", "C2"}, g.TrvSezioni.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+            Assert.Equal({"S1", "S3"}, g.TrvSezioni.Nodes(1).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
+            Dim Attese = {"A_S1", "A_S2", "A_S3", "C2_S1", "C2_S3"}
+            Assert.Equal(Attese, f.frmReport.OpzioniReport.Select(Function(o) o.NomeSezione))
+            Assert.Equal(Attese, f.frmSollec.SLF_InpSollF3b_Vmin_Vmin.Select(Function(s) s.NomeSezione))
+        Finally
+            Chiude(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ANameInUseOrEmptyIsRefused()
+        Dim f = Progetto()
+        Try
+            Dim g = f.frmGeometria
+            Aggiunge(g, "C1", "S1 S2", "0 5")
+            g.CmdClearForm.PerformClick()
+            g.TxtNome.Text = "C1"
+            Assert.False(g.CmdAdd.Enabled)
+            g.TxtNome.Text = ""
+            Assert.False(g.CmdAdd.Enabled)
+            g.TxtNome.Text = "C2"
+            Assert.True(g.CmdAdd.Enabled)
+
+            Assert.False(g.RinominaNodo(g.TrvSezioni.Nodes(0).Nodes(0), "S2"))
+            Assert.False(g.RinominaNodo(g.TrvSezioni.Nodes(0), ""))
+            Assert.Equal("S1 S2", g.ConcioInput(0).StringaElencoSezioni)
+            Assert.Equal("C1_S1", f.frmReport.OpzioniReport(0).NomeSezione)
+        Finally
+            Chiude(f)
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,191 @@
+Imports System.Linq
+Imports System.Windows.Forms
+Imports PontiEC4
+
+' The reports (issue 11), the copy of load effects (issue 9) and the effective width (issue 8),
+' begun behind the licence check on the project of AnalysisTests.Progetto (two segments of three
+' sections, analysed by GetDatiDiInput and EseguiAnalisi).
+Public Class ReportTests
+
+    ' Runs Azione and closes each modal message the program shows meanwhile; returns how many.
+    Private Shared Function ChiudeMessaggi(ByVal Azione As Action) As Integer
+        Dim Messaggi As Integer = 0
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   Messaggi += 1
+                                   m.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Azione()
+        Finally
+            t.Dispose()
+        End Try
+        Return Messaggi
+    End Function
+
+    Private Shared Function Analizzato() As FormPrincipale
+        Dim f = AnalysisTests.Progetto()
+        f.RefAppPath = Path.GetDirectoryName(GetType(FormPrincipale).Assembly.Location)
+        f.GetDatiDiInput()
+        f.EseguiAnalisi()
+        Return f
+    End Function
+
+    Private Shared Sub Chiude(ByVal f As FormPrincipale)
+        f.IsClosing = True
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ReportOfTwoSectionsHoldsTheirChosenChaptersWithTheirNumbers()
+        Dim f = Analizzato()
+        Dim NomeFile = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".rtf")
+        Try
+            With f.frmReport
+                .OpzioniReport(0).IsCarattGenerali = True
+                .OpzioniReport(0).IsVerificheSLU_Vmax = True
+                .OpzioniReport(4).IsCarpenteriaFatica_Mmax = True
+                .ChkConcrete.Checked = False
+                .WriteReport(NomeFile)
+            End With
+            Dim Testo = File.ReadAllText(NomeFile)
+
+            Assert.StartsWith("{\rtf1", Testo)
+            Assert.Contains("C1_S1", Testo)
+            Assert.Contains("C2_S2", Testo)
+            Assert.DoesNotContain("C1_S2", Testo)
+            ' The shear check of C1_S1 (Vmax) and the steel details of C2_S2 (fatigue Mmax)
+            Assert.Contains(Funzioni.EngFmt(f.SezioneF3b(0).VerComb(2).VRd, 3), Testo)
+            Assert.Contains("1 - Upper flange, flange plate", Testo)
+            Assert.Contains(CStr(Math.Round(f.SezioneF3b(4).VerComb(12).CfSicFat_Psup, 3)), Testo)
+        Finally
+            Chiude(f)
+            File.Delete(NomeFile)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConnectionReportHoldsTheConnectionWithItsPlatesAndBearingChecks()
+        Dim f = Analizzato()
+        Dim NomeFile = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".rtf")
+        Try
+            With f.Materials
+                .Classe = "10.9" : .ks = 1 : .mu = 0.3 : .GammaM2 = 1.25 : .IdCategory = 0
+                .SteelTablePlates.SteelGrade = "S355" : .SteelTablePlates.tmin_fy.Add(0) : .SteelTablePlates.tmax_fy.Add(40) : .SteelTablePlates.fy.Add(355)
+                .SteelTablePlates.tmin_fu.Add(0) : .SteelTablePlates.tmax_fu.Add(40) : .SteelTablePlates.fu.Add(510)
+            End With
+            Dim Parti = {CConnection.ComponentType.TopFlange, CConnection.ComponentType.Web, CConnection.ComponentType.BottomFlange}
+            Dim Liste = {f.ConnectTopFl, f.ConnectWeb, f.ConnectBotFl}
+            For i = 0 To 2
+                Dim c As New CConnection(f.Materials, "C1_S3", "C2_S1", Parti(i), CConnection.DistributionType.RectangularAligned)
+                c.StrArrayNbxFila = "3" : c.Nfile = 2 : c.d = 22 : c.d0 = 24 : c.e1I = 50 : c.e1II = 60 : c.p1 = 80
+                c.e2I = 45 : c.e2II = 55 : c.p2 = 90 : c.w = 120 : c.timbSX = 2 : c.timbDX = 3 : c.tc = 20 + i
+                Liste(i).Add(c)
+                Service.UpdateConnections(f.SezioneF3b, Liste(i))
+            Next
+            f.frmReport.ReportConnectOptions.Add(New CReportConnectOptions(f.ConnectTopFl(0).Nome) With {.IsVmax = True})
+
+            Dim Messaggi = ChiudeMessaggi(Sub() ConnectionsRtfReport.CreateReportConnection(NomeFile, f.ConnectTopFl, f.ConnectBotFl, f.ConnectWeb, f.Materials,
+                                                                                            f.frmReport.ReportConnectOptions, 2, f.frmReport.GetReportSettings()))
+            Dim Testo = File.ReadAllText(NomeFile)
+
+            Assert.Equal(1, Messaggi)
+            Assert.Contains(f.ConnectTopFl(0).Nome, Testo)
+            Assert.Contains("C1_S3", Testo)
+            ' Plates (cover plate thickness of the bottom flange, net area) and bearing of the web for Vmax
+            Assert.Contains(CStr(Math.Round(f.ConnectBotFl(0).tc, 1)), Testo)
+            Assert.Contains(CStr(Math.Round(f.ConnectWeb(0).AnetSXMin, 0)), Testo)
+            Assert.Contains(Funzioni.EngFmt(f.ConnectWeb(0).FbRdPiattoLong, 3), Testo)
+            Assert.Contains(CStr(Math.Round(f.ConnectWeb(0).cuFbPiattoSXLong(2), 3)), Testo)
+        Finally
+            Chiude(f)
+            File.Delete(NomeFile)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CloningCopiesOneSectionsLoadEffectsToAnother()
+        Dim f = AnalysisTests.Progetto()
+        Try
+            Dim frm As New FormClonaSollecitazioni(f.Lingua) With {.MdiParent = f}
+            frm.Show()
+            f.frmSollec.SLUf_InpSollF2b_Mmax(0).M = 777
+            f.frmSollec.SLF_InpSollF3b_Vmin_Vmin(0).GammaPsiRit = 0.4
+            frm.CmbOrigine.SelectedIndex = 0
+            frm.ChkLstDestinazione.SetItemChecked(4, True)
+            frm.CmdClona.PerformClick()
+
+            Assert.Equal(777, f.frmSollec.SLUf_InpSollF2b_Mmax(4).M)
+            Assert.Equal(0.4, f.frmSollec.SLF_InpSollF3b_Vmin_Vmin(4).GammaPsiRit)
+            Assert.Equal("C2_S2", f.frmSollec.SLUf_InpSollF2b_Mmax(4).NomeSezione)
+            Assert.NotEqual(777, f.frmSollec.SLUf_InpSollF2b_Mmax(1).M)
+            Assert.True(frm.IsDisposed)
+        Finally
+            Chiude(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CloningWithoutATargetSectionIsRefused()
+        Dim f = AnalysisTests.Progetto()
+        Try
+            Dim frm As New FormClonaSollecitazioni(f.Lingua) With {.MdiParent = f}
+            frm.Show()
+            f.frmSollec.SLUf_InpSollF2b_Mmax(0).M = 777
+            frm.CmbOrigine.SelectedIndex = 0
+            frm.ChkLstDestinazione.SetItemChecked(0, True)
+
+            Assert.Equal(1, ChiudeMessaggi(Sub() frm.CmdClona.PerformClick()))
+            Assert.False(frm.IsDisposed)
+            Assert.NotEqual(777, f.frmSollec.SLUf_InpSollF2b_Mmax(4).M)
+        Finally
+            Chiude(f)
+        End Try
+    End Sub
+
+    ' Spans 20 and 30 m, b0 400, bsx 3000, bdx 1500 (b1 = 2800, b2 = 1300 mm):
+    ' X 25 in the internal span: Le = 0.7*30000 = 21000, be1 = min(2625, 2800), be2 = 1300, beff = 2625 + 400 + 1300
+    ' X 0 at the end support: Le = 0.85*20000 = 17000, be1 = 2125, beta1 = 0.55 + 0.025*17000/2125 = 0.75,
+    '   be2 = 1300, beta2 = 0.55 + 0.025*17000/1300; beff = 0.75*2125 + 400 + beta2*1300
+    <Fact>
+    Public Sub EffectiveWidthOfTheSlabMatchesTheHandCalculation()
+        Dim Lista As New List(Of CBeff)
+        Dim frm As New FormCalcBeff(Lista)
+        Try
+            frm.Show()
+            frm.TxtLuci.Text = "20 30"
+            frm.DGVBeff.Rows.Add(25, "Internal span", 400, 3000, 1500)
+            frm.DGVBeff.Rows.Add(0, "End support", 400, 3000, 1500)
+            frm.CmdOK.PerformClick()
+
+            Assert.Equal(2, Lista.Count)
+            Assert.Equal("20 30", Lista(0).StringaLuci)
+            Assert.Equal(4325, Lista(0).beff, 6)
+            Assert.Equal(0.75 * 2125 + 400 + (0.55 + 0.025 * 17000 / 1300) * 1300, Lista(1).beff, 6)
+        Finally
+            frm.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EffectiveWidthBeyondTheSpansOrWithoutPositionIsRefused()
+        Dim Lista As New List(Of CBeff) From {New CBeff(5, CBeff.TipoPosizione.Corrente, 400, 2000, 2000, "20")}
+        Dim frm As New FormCalcBeff(Lista)
+        Try
+            frm.Show()
+            frm.TxtLuci.Text = "20 30"
+            frm.DGVBeff.Rows.Add(60, "Internal span", 400, 3000, 1500)
+            frm.DGVBeff.Rows.Add(10, Nothing, 400, 3000, 1500)
+
+            Assert.Equal(1, ChiudeMessaggi(Sub() frm.CmdOK.PerformClick()))
+            Assert.Equal(1, Lista.Count)
+            Assert.Equal(5, Lista(0).X)
+        Finally
+            frm.Dispose()
+        End Try
+    End Sub
+
+End Class
