@@ -18,6 +18,8 @@ Public Class BoltedConnectionTests
     ' A splice between C1_S3 and C2_S1 (x = 10) with the default bolts (M20 10.9, gammaM2 1.25):
     ' flanges 3 rows of 4 bolts under a 20 mm cover plate, web 2 rows of 8 under a 10 mm plate.
     Private Function Giunto() As Integer
+        P.NecessarioRicalcolo = False   ' analysed by the fixture
+        P.RefAppPath = AppDomain.CurrentDomain.BaseDirectory
         P.BoltInputToolStripMenuItem.PerformClick()
         Dim frm = P.frmBoltConnections
         frm.CmdDefault.PerformClick()
@@ -63,9 +65,9 @@ Public Class BoltedConnectionTests
         Assert.Same(P.SezioneF3b(2), P.ConnectWeb(i).SezL)
         Assert.Same(P.SezioneF3b(3), P.ConnectWeb(i).SezR)
 
-        ' No section chosen: nothing is added
+        ' Three sections chosen: nothing is added
         Dim frm = P.frmBoltConnections
-        frm.LstCSections.ClearSelected()
+        frm.LstCSections.SetSelected(4, True)
         frm.CmdAddConnections.PerformClick()
         Assert.Equal(n + 1, P.ConnectTopFl.Count)
 

@@ -126,19 +126,28 @@ Public Class FileInputTests
     End Sub
 
     <Fact>
-    Public Sub RecentFilesKeepTheFourLatestNewestFirst()
-        Dim f As New FormPrincipale
+    Public Sub RecentFileItemsKeepTheFourLatestAndOpenTheirFile()
+        Dim f = ApreProgetto()
+        Dim file1 = Path.GetTempFileName()
         Try
+            AggiungeConcio(f, New CSezioneFase With {.Nome = "C1", .StringaElencoSezioni = "S1"})
+            f.ScriveFileInputDati(file1)
+            f.IsClosing = True
+            f.ChiudiProgetto()
             f.MRUFileList.Clear()
-            For Each nome In {"a.csv", "b.csv", "c.csv", "d.csv", "e.csv", "c.csv"}
+            For Each nome In {"a.csv", file1, "c.csv", "d.csv", "e.csv", "c.csv"}
                 f.UpdateMRUFileList(nome)
             Next
-            Assert.Equal({"c.csv", "e.csv", "d.csv", "b.csv"}, f.MRUFileList.ToArray())
-            Assert.Equal("e.csv", f.MRUsedFile1ToolStripMenuItem.Text)
-            f.EnabledMRUFileList(False)
-            Assert.False(f.MRUsedFile3ToolStripMenuItem.Enabled)
+            Assert.Equal({"c.csv", "e.csv", "d.csv", file1}, f.MRUFileList.ToArray())
+            Assert.True(f.MRUsedFile3ToolStripMenuItem.Enabled)
+
+            f.ApreFileRecente(f.MRUsedFile3ToolStripMenuItem.Text)
+            Assert.Equal("C1", f.frmGeometria.ConcioInput(0).Nome)
+            Assert.Equal(file1, f.MRUsedFile0ToolStripMenuItem.Text)
+            Assert.False(f.MRUsedFile0ToolStripMenuItem.Enabled)
         Finally
-            f.Dispose()
+            Chiude(f)
+            File.Delete(file1)
         End Try
     End Sub
 

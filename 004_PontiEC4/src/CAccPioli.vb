@@ -163,7 +163,7 @@ Public Class CAccPioli
     End Property
 
     ''' <summary>
-    ''' Uses the same 0 to 4 index range as Q.
+    ''' Uses the same 0 to 4 index range as Qvk.
     ''' </summary>
     Property PercQ(ByVal i As Integer) As Double
         Get

@@ -227,25 +227,27 @@ Public Class FormDBSteel
         OpenFileDialog.InitialDirectory = FormPrincipale.RefAppPath & "\DBSteel"
         OpenFileDialog.Filter = My.Resources.FileDialog_FilterCSV
         If OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+            ImportaCSV(OpenFileDialog.FileName)
+        End If
+    End Sub
+
+    Friend Sub ImportaCSV(FileName As String)
             DataSetSteel.Clear()
 
             Try
-                Dim sr As New StreamReader(OpenFileDialog.FileName)
+                Dim sr As New StreamReader(FileName)
 
                 'skip comments
-                Do
-                    'Read comments
-                Loop While sr.ReadLine.StartsWith("*")
+                Do While sr.Peek = AscW("*")
+                    sr.ReadLine() 'Read comments
+                Loop
 
                 'Read db
 
                 Dim ErrMsg As String = ""
                 Dim FlagError As Boolean = False
                 Dim ImportedSteelGrades As New List(Of String)
-                ' Data starts after the first line that does not begin with "*". The comment loop
-                ' has already read that line, so it is never imported. A file made only of "*"
-                ' lines makes ReadLine return Nothing, and the resulting exception is reported by
-                ' the handler below.
+                ' Data starts at the first line that does not begin with "*".
                 Do Until sr.EndOfStream
                     ' Row layout: s(0) is the grade, s(1) is the number n of yield triples
                     ' (tmin;tmax;fy), and the triples follow. The ultimate-strength count sits at
@@ -286,7 +288,7 @@ Public Class FormDBSteel
                 ' The XML is written next to the CSV under the same base name, replacing any file
                 ' already there, and becomes the current database. For example, C:\db\grades.csv
                 ' gives C:\db\grades.xml.
-                Dim xmlname As String = Path.GetDirectoryName(OpenFileDialog.FileName) & "\" & Path.GetFileNameWithoutExtension(OpenFileDialog.FileName) & ".xml"
+                Dim xmlname As String = Path.GetDirectoryName(FileName) & "\" & Path.GetFileNameWithoutExtension(FileName) & ".xml"
                 DataSetSteel.WriteXml(xmlname)
                 My.Settings.CurrentXMLdb = xmlname
                 ChkIsEditable.Enabled = True
@@ -296,7 +298,6 @@ Public Class FormDBSteel
             Catch ex As Exception
                 MsgBox("PontiEC4 has not been able to import the file." & vbLf & "Details: " & ex.Message, MsgBoxStyle.Critical, Application.ProductName)
             End Try
-        End If
     End Sub
     Private Sub ReadXML(FileName As String)
         Dim FileDB As New IO.FileInfo(FileName)

@@ -456,19 +456,7 @@ Partial Public Class FormPrincipale
     Private Sub MRUsedFileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MRUsedFile0ToolStripMenuItem.Click, MRUsedFile1ToolStripMenuItem.Click, MRUsedFile2ToolStripMenuItem.Click, MRUsedFile3ToolStripMenuItem.Click
         If Protezione.HASP_CHECK Then
             If Protezione.PcAbilitato Then
-                IsClosing = False
-                Dim lNomeProg As String = CType(sender, ToolStripMenuItem).Text
-                NomeProgetto = lNomeProg
-                NomeProgettoNoExtension = IO.Path.GetDirectoryName(lNomeProg) & "\" & _
-                                          IO.Path.GetFileNameWithoutExtension(lNomeProg)
-
-                Me.Text = "Ponti EC4   (" + NomeProgetto + ")"
-                BuildShowForms()
-
-                LeggeFileInput(lNomeProg)
-
-                UpdateMRUFileList(lNomeProg)
-                EnabledMRUFileList(False)
+                ApreFileRecente(CType(sender, ToolStripMenuItem).Text)
 
                 If Now <= Protezione.ExpireDate And DateDiff(DateInterval.Day, Now, Protezione.ExpireDate) < 7 Then
                     MsgBox(-DateDiff(DateInterval.Day, Now, Protezione.ExpireDate) & " " & My.Resources.FormPrincipale_Msg7, MsgBoxStyle.Information, Application.ProductName)
@@ -482,6 +470,21 @@ Partial Public Class FormPrincipale
                 MsgBox(Protezione.MsgPcNonAbilitato, MsgBoxStyle.Critical, NomeApp)
             End If
         End If
+    End Sub
+
+    Friend Sub ApreFileRecente(ByVal lNomeProg As String)
+        IsClosing = False
+        NomeProgetto = lNomeProg
+        NomeProgettoNoExtension = IO.Path.GetDirectoryName(lNomeProg) & "\" & _
+                                  IO.Path.GetFileNameWithoutExtension(lNomeProg)
+
+        Me.Text = "Ponti EC4   (" + NomeProgetto + ")"
+        BuildShowForms()
+
+        LeggeFileInput(lNomeProg)
+
+        UpdateMRUFileList(lNomeProg)
+        EnabledMRUFileList(False)
     End Sub
 
     'un progetto nuovo ha ancora il nome dato da New: si salva con nome
@@ -508,10 +511,13 @@ Partial Public Class FormPrincipale
 
     ''' <summary>
     ''' Closes the project: child windows closed, input lists emptied, menus as with no project.
-    ''' The callers set IsClosing first, so that the output windows let themselves be closed.
+    ''' The callers set IsClosing first, so that the windows activated meanwhile do not recompute.
     ''' </summary>
     Public Sub ChiudiProgetto()
-        CloseAllToolStripMenuItem_Click(Me, EventArgs.Empty)
+        'Dispose e non Close: le finestre si chiudono senza i controlli (Validating) dei loro campi
+        For Each ChildForm As Form In Me.MdiChildren
+            ChildForm.Dispose()
+        Next
 
         ClearClassiInpSoll()
         ConnectTopFl.Clear()
