@@ -579,7 +579,7 @@ Friend Module ViewConnection
         ' Web depth is measured along the inclined web as hmet / cos(alfaw), with alfaw in
         ' degrees. 0 gives hmet and 10 gives about 1.0154 * hmet. Near 90 the cosine tends to zero
         ' and the depth grows without bound.
-        Dim HghtWb As Double = SzL.hmet / Cos(SzL.alfaw * PI / 180)
+        Dim HghtWb As Double = SzL.hmet / Cos(SzL.alfaw * Math.PI / 180)
 
         'Disegna la wb nel piano ortogonale alla piastra
         Dim Lt As Double
@@ -1076,11 +1076,11 @@ Friend Module ViewConnection
         For Each Ln As Cline In Lns
             ' Scaling is about the local origin and comes before the shift by (X0, Y0). Example:
             ' (100, 50) with X0 = 400, Y0 = 300, scale 0.5, alfay = 180 gives (450, 275).
-            Dim X1 As Double = X0 + Ln.pi.X * ScaleFactor * Cos(alfax * PI / 180)
-            Dim Y1 As Double = Y0 + Ln.pi.Y * ScaleFactor * Cos(alfay * PI / 180)
+            Dim X1 As Double = X0 + Ln.pi.X * ScaleFactor * Cos(alfax * Math.PI / 180)
+            Dim Y1 As Double = Y0 + Ln.pi.Y * ScaleFactor * Cos(alfay * Math.PI / 180)
 
-            Dim X2 As Double = X0 + Ln.pj.X * ScaleFactor * Cos(alfax * PI / 180)
-            Dim Y2 As Double = Y0 + Ln.pj.Y * ScaleFactor * Cos(alfay * PI / 180)
+            Dim X2 As Double = X0 + Ln.pj.X * ScaleFactor * Cos(alfax * Math.PI / 180)
+            Dim Y2 As Double = Y0 + Ln.pj.Y * ScaleFactor * Cos(alfay * Math.PI / 180)
             Dim p1 As New CPoint(X1, Y1), p2 As New CPoint(X2, Y2)
 
             newLns.Add(New Cline(p1, p2, Ln.TypePen))
@@ -1106,8 +1106,8 @@ Friend Module ViewConnection
         Dim newHls As New List(Of CHoles)
 
         For Each h As CHoles In Hols
-            Dim X0h As Double = X0 + h.Center.X * ScaleFactor * Cos(alfax * PI / 180)
-            Dim Y0h As Double = Y0 + h.Center.Y * ScaleFactor * Cos(alfay * PI / 180)
+            Dim X0h As Double = X0 + h.Center.X * ScaleFactor * Cos(alfax * Math.PI / 180)
+            Dim Y0h As Double = Y0 + h.Center.Y * ScaleFactor * Cos(alfay * Math.PI / 180)
             Dim p1 As CPoint = New CPoint(X0h, Y0h)
             ' The diameter uses ScaleFactor but not the angles, so a flip never makes it negative.
             Dim Diamh As Double = h.Diameter * ScaleFactor
@@ -1723,7 +1723,7 @@ Friend Module ViewConnection
                 Me._CostX = P.X
             Else
                 Me._IsVerticale = False
-                Me._m = Math.Tan(alfa / 180 * PI)
+                Me._m = Math.Tan(alfa / 180 * Math.PI)
                 Me._q = P.Y - P.X * Me._m
             End If
 
@@ -1750,7 +1750,7 @@ Friend Module ViewConnection
                 Me._CostX = xi
             Else
                 Me._IsVerticale = False
-                Me._m = Math.Tan(alfa / 180 * PI)
+                Me._m = Math.Tan(alfa / 180 * Math.PI)
                 Me._q = yi - xi * Me._m
             End If
 
