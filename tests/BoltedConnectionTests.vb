@@ -109,6 +109,22 @@ Public Class BoltedConnectionTests
     End Sub
 
     <Fact>
+    Public Sub CopyTakesTheGridThatOpenedTheMenu()
+        Giunto()
+        P.BoltOutputToolStripMenuItem.PerformClick()
+        Dim frm = P.frmBoltConnectionsOut
+        frm.DGVDetail.ClearSelection()
+        frm.DGVDetail("PropWeb", 2).Selected = True
+        ' A right click on the grid (WM_CONTEXTMENU) opens the menu over it
+        Dim pt = frm.DGVDetail.PointToScreen(New Drawing.Point(5, 5))
+        Dim m = Message.Create(frm.DGVDetail.Handle, &H7B, frm.DGVDetail.Handle, New IntPtr(pt.Y << 16 Or pt.X))
+        GetType(DataGridView).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm.DGVDetail, {m})
+        Clipboard.Clear()
+        Esegue(frm, "CopyToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(CStr(frm.DGVDetail("PropWeb", 2).Value), Clipboard.GetText().Trim())
+    End Sub
+
+    <Fact>
     Public Sub DrawingOfASpliceIsWrittenAsAWellFormedDxf()
         Dim i As Integer = Giunto()
         Dim v As New FormBoltedConnectionsView(P.ConnectTopFl(i), P.ConnectWeb(i), P.ConnectBotFl(i), P.Materials)

@@ -28,7 +28,7 @@ Public Class ReportTests
 
     Private Shared Function Analizzato() As FormPrincipale
         Dim f = AnalysisTests.Progetto()
-        f.RefAppPath = Path.GetDirectoryName(GetType(FormPrincipale).Assembly.Location)
+        f.RefAppPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
         f.GetDatiDiInput()
         f.EseguiAnalisi()
         Return f
@@ -87,6 +87,8 @@ Public Class ReportTests
                 Service.UpdateConnections(f.SezioneF3b, Liste(i))
             Next
             f.frmReport.ReportConnectOptions.Add(New CReportConnectOptions(f.ConnectTopFl(0).Nome) With {.IsVmax = True})
+            ' The connection report takes its pictures from the main window (My.Forms)
+            PontiEC4.My.MyProject.Forms.FormPrincipale.RefAppPath = f.RefAppPath
 
             Dim Messaggi = ChiudeMessaggi(Sub() ConnectionsRtfReport.CreateReportConnection(NomeFile, f.ConnectTopFl, f.ConnectBotFl, f.ConnectWeb, f.Materials,
                                                                                             f.frmReport.ReportConnectOptions, 2, f.frmReport.GetReportSettings()))

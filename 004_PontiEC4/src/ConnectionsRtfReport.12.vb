@@ -159,6 +159,11 @@ Partial Module ConnectionsRtfReport
                 TabSymbol(ii, jj) = ""
                 If jj <= UBound(Rows(ii)) Then strTabTxt(ii, jj) = CStr(Rows(ii)(jj))
             Next
+            If CStr(Rows(ii)(0)) = My.Resources.FormBoltedConnectionsOut_Msg167 Then
+                For jj As Integer = 0 To 8
+                    TabStyle(ii, jj) = "Bold;Italic"
+                Next
+            End If
             If UBound(Rows(ii)) = 0 Then
                 TabStyle(ii, 0) = "Bold"
                 Merge(ii, 0) = 1

@@ -290,6 +290,7 @@ Public Class FormDBSteel
                 ' gives C:\db\grades.xml.
                 Dim xmlname As String = Path.GetDirectoryName(FileName) & "\" & Path.GetFileNameWithoutExtension(FileName) & ".xml"
                 DataSetSteel.WriteXml(xmlname)
+                LegaTabelle()
                 My.Settings.CurrentXMLdb = xmlname
                 ChkIsEditable.Enabled = True
                 SaveAsToolStripMenuItem.Enabled = True
@@ -298,6 +299,19 @@ Public Class FormDBSteel
             Catch ex As Exception
                 MsgBox("PontiEC4 has not been able to import the file." & vbLf & "Details: " & ex.Message, MsgBoxStyle.Critical, Application.ProductName)
             End Try
+    End Sub
+    Private Sub LegaTabelle()
+        ' Mono drops the DataMember of the two child sources while the designer code runs, keeps their
+        ' rows stale after the grades change and binds grid columns only to rows it sees: bind all
+        ' again, so fy and fu follow the selected grade.
+        FKDataTableGradeDataTablefyBindingSource.DataMember = ""
+        FKDataTableGradeDataTablefyBindingSource.DataMember = "FK_DataTableGrade_DataTablefy"
+        FKDataTableGradeDataTablefuBindingSource.DataMember = ""
+        FKDataTableGradeDataTablefuBindingSource.DataMember = "FK_DataTableGrade_DataTablefu"
+        DGVSteelfy.DataSource = Nothing
+        DGVSteelfy.DataSource = FKDataTableGradeDataTablefyBindingSource
+        DGVSteelfu.DataSource = Nothing
+        DGVSteelfu.DataSource = FKDataTableGradeDataTablefuBindingSource
     End Sub
     Private Sub ReadXML(FileName As String)
         Dim FileDB As New IO.FileInfo(FileName)
@@ -314,6 +328,7 @@ Public Class FormDBSteel
         ' ReadXml merges into existing rows, so the set is emptied first.
         DataSetSteel.Clear()
         DataSetSteel.ReadXml(FileName)
+        LegaTabelle()
         My.Settings.CurrentXMLdb = FileName
         LblStandard.Text = Path.GetFileNameWithoutExtension(FileName)
     End Sub

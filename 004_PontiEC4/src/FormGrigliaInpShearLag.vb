@@ -134,24 +134,24 @@ Public Class FormGrigliaInpShearLag
             ' A list with a single item is repeated down every row. Any other list must have at
             ' least as many items as there are section names.
             If UBound(strBetaSLEsxV) = 0 Then
-                DGVInputBetaShLag("betaSLEsx", j).Value = strBetaSLEsxV(0)
+                DGVInputBetaShLag("BetaSLEsx", j).Value = strBetaSLEsxV(0)
             Else
-                DGVInputBetaShLag("betaSLEsx", j).Value = strBetaSLEsxV(j)
+                DGVInputBetaShLag("BetaSLEsx", j).Value = strBetaSLEsxV(j)
             End If
             If UBound(strBetaSLEdxV) = 0 Then
-                DGVInputBetaShLag("betaSLEdx", j).Value = strBetaSLEdxV(0)
+                DGVInputBetaShLag("BetaSLEdx", j).Value = strBetaSLEdxV(0)
             Else
-                DGVInputBetaShLag("betaSLEdx", j).Value = strBetaSLEdxV(j)
+                DGVInputBetaShLag("BetaSLEdx", j).Value = strBetaSLEdxV(j)
             End If
             If UBound(strBetaSLUsxV) = 0 Then
-                DGVInputBetaShLag("betaSLUsx", j).Value = strBetaSLUsxV(0)
+                DGVInputBetaShLag("BetaSLUsx", j).Value = strBetaSLUsxV(0)
             Else
-                DGVInputBetaShLag("betaSLUsx", j).Value = strBetaSLUsxV(j)
+                DGVInputBetaShLag("BetaSLUsx", j).Value = strBetaSLUsxV(j)
             End If
             If UBound(strBetaSLUdxV) = 0 Then
-                DGVInputBetaShLag("betaSLUdx", j).Value = strBetaSLUdxV(0)
+                DGVInputBetaShLag("BetaSLUdx", j).Value = strBetaSLUdxV(0)
             Else
-                DGVInputBetaShLag("betaSLUdx", j).Value = strBetaSLUdxV(j)
+                DGVInputBetaShLag("BetaSLUdx", j).Value = strBetaSLUdxV(j)
             End If
         Next
 

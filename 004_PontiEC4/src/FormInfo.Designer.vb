@@ -61,7 +61,7 @@ Partial Class FormInfo
         '
         Me.LblVersione.Location = New System.Drawing.Point(150, 50)
         Me.LblVersione.Name = "LblVersione"
-        Me.LblVersione.Size = New System.Drawing.Size(310, 20)
+        Me.LblVersione.Size = New System.Drawing.Size(450, 20)
         '
         'LblTitoloLicenza
         '
@@ -74,90 +74,90 @@ Partial Class FormInfo
         '
         Me.LblLicenza.Location = New System.Drawing.Point(150, 74)
         Me.LblLicenza.Name = "LblLicenza"
-        Me.LblLicenza.Size = New System.Drawing.Size(310, 20)
+        Me.LblLicenza.Size = New System.Drawing.Size(450, 20)
         '
         'LblTitoloStato
         '
         Me.LblTitoloStato.Location = New System.Drawing.Point(12, 98)
         Me.LblTitoloStato.Name = "LblTitoloStato"
-        Me.LblTitoloStato.Size = New System.Drawing.Size(130, 20)
+        Me.LblTitoloStato.Size = New System.Drawing.Size(130, 36)
         Me.LblTitoloStato.Text = "Licence state"
         '
         'LblStato
         '
         Me.LblStato.Location = New System.Drawing.Point(150, 98)
         Me.LblStato.Name = "LblStato"
-        Me.LblStato.Size = New System.Drawing.Size(310, 20)
+        Me.LblStato.Size = New System.Drawing.Size(450, 36)
         '
         'LblTitoloScadenza
         '
-        Me.LblTitoloScadenza.Location = New System.Drawing.Point(12, 122)
+        Me.LblTitoloScadenza.Location = New System.Drawing.Point(12, 138)
         Me.LblTitoloScadenza.Name = "LblTitoloScadenza"
         Me.LblTitoloScadenza.Size = New System.Drawing.Size(130, 20)
         Me.LblTitoloScadenza.Text = "Expiry date"
         '
         'LblScadenza
         '
-        Me.LblScadenza.Location = New System.Drawing.Point(150, 122)
+        Me.LblScadenza.Location = New System.Drawing.Point(150, 138)
         Me.LblScadenza.Name = "LblScadenza"
-        Me.LblScadenza.Size = New System.Drawing.Size(310, 20)
+        Me.LblScadenza.Size = New System.Drawing.Size(450, 20)
         '
         'LblTitoloDaVersione
         '
-        Me.LblTitoloDaVersione.Location = New System.Drawing.Point(12, 146)
+        Me.LblTitoloDaVersione.Location = New System.Drawing.Point(12, 162)
         Me.LblTitoloDaVersione.Name = "LblTitoloDaVersione"
         Me.LblTitoloDaVersione.Size = New System.Drawing.Size(130, 20)
         Me.LblTitoloDaVersione.Text = "Licence from version"
         '
         'LblDaVersione
         '
-        Me.LblDaVersione.Location = New System.Drawing.Point(150, 146)
+        Me.LblDaVersione.Location = New System.Drawing.Point(150, 162)
         Me.LblDaVersione.Name = "LblDaVersione"
-        Me.LblDaVersione.Size = New System.Drawing.Size(310, 20)
+        Me.LblDaVersione.Size = New System.Drawing.Size(450, 20)
         '
         'LblTitoloHaspId
         '
-        Me.LblTitoloHaspId.Location = New System.Drawing.Point(12, 170)
+        Me.LblTitoloHaspId.Location = New System.Drawing.Point(12, 186)
         Me.LblTitoloHaspId.Name = "LblTitoloHaspId"
         Me.LblTitoloHaspId.Size = New System.Drawing.Size(130, 20)
         Me.LblTitoloHaspId.Text = "Key ID"
         '
         'LblHaspId
         '
-        Me.LblHaspId.Location = New System.Drawing.Point(150, 170)
+        Me.LblHaspId.Location = New System.Drawing.Point(150, 186)
         Me.LblHaspId.Name = "LblHaspId"
-        Me.LblHaspId.Size = New System.Drawing.Size(310, 20)
+        Me.LblHaspId.Size = New System.Drawing.Size(450, 20)
         '
         'LblTitoloHaspType
         '
-        Me.LblTitoloHaspType.Location = New System.Drawing.Point(12, 194)
+        Me.LblTitoloHaspType.Location = New System.Drawing.Point(12, 210)
         Me.LblTitoloHaspType.Name = "LblTitoloHaspType"
         Me.LblTitoloHaspType.Size = New System.Drawing.Size(130, 20)
         Me.LblTitoloHaspType.Text = "Key type"
         '
         'LblHaspType
         '
-        Me.LblHaspType.Location = New System.Drawing.Point(150, 194)
+        Me.LblHaspType.Location = New System.Drawing.Point(150, 210)
         Me.LblHaspType.Name = "LblHaspType"
-        Me.LblHaspType.Size = New System.Drawing.Size(310, 20)
+        Me.LblHaspType.Size = New System.Drawing.Size(450, 20)
         '
         'LblTitoloHaspIp
         '
-        Me.LblTitoloHaspIp.Location = New System.Drawing.Point(12, 218)
+        Me.LblTitoloHaspIp.Location = New System.Drawing.Point(12, 234)
         Me.LblTitoloHaspIp.Name = "LblTitoloHaspIp"
         Me.LblTitoloHaspIp.Size = New System.Drawing.Size(130, 20)
         Me.LblTitoloHaspIp.Text = "Key address"
         '
         'LblHaspIp
         '
-        Me.LblHaspIp.Location = New System.Drawing.Point(150, 218)
+        Me.LblHaspIp.Location = New System.Drawing.Point(150, 234)
         Me.LblHaspIp.Name = "LblHaspIp"
-        Me.LblHaspIp.Size = New System.Drawing.Size(310, 20)
+        Me.LblHaspIp.Size = New System.Drawing.Size(450, 20)
         '
         'CmdOK
         '
         Me.CmdOK.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.CmdOK.Location = New System.Drawing.Point(385, 250)
+        Me.CmdOK.Location = New System.Drawing.Point(527, 290)
         Me.CmdOK.Name = "CmdOK"
         Me.CmdOK.Size = New System.Drawing.Size(75, 25)
         Me.CmdOK.TabIndex = 0
@@ -169,7 +169,7 @@ Partial Class FormInfo
         Me.AcceptButton = Me.CmdOK
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(472, 287)
+        Me.ClientSize = New System.Drawing.Size(614, 327)
         Me.Controls.Add(Me.CmdOK)
         Me.Controls.Add(Me.LblNomeApp)
         Me.Controls.Add(Me.LblTitoloVersione)

@@ -8,7 +8,7 @@ Public Class FormInfo
         InitializeComponent()
 
         LblNomeApp.Text = NomeApp
-        LblVersione.Text = Application.ProductVersion
+        LblVersione.Text = My.Application.Info.Version.ToString
         If TypeOf Protezione Is LorvilorLicensing Then
             LblLicenza.Text = My.Resources.FormInfo_LorvilorLicence
         Else

@@ -384,25 +384,25 @@ Partial Public Class FormOutput
 
 #Region "CaratteristicheGeometriche"
 
-    Private Sub CmdUnZoom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CmdUnZoom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdUnZoom.Click
         ' Unzooming just redraws the chart.
         GrafMplN.Redraw()
     End Sub
 
-    Private Sub TabPage4_Paint(ByVal sender As Object, ByVal e As PaintEventArgs)
+    Private Sub TabPage4_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles TabMplN.Paint
         ' The chart is redrawn on every paint of its tab.
         GrafMplN.Redraw()
     End Sub
 #End Region
 
 #Region "RidisegnaGrafici"
-    Private Sub TabPage1_Paint(ByVal sender As System.Object, ByVal e As PaintEventArgs)
+    Private Sub TabPage1_Paint(ByVal sender As System.Object, ByVal e As PaintEventArgs) Handles PicDiagrammaPL.Paint
         Me.DisegmaDiagrammaTensioni()
     End Sub
 
 #End Region
 
-    Private Sub CopyCMnuSigmaItem_Click(sender As Object, e As EventArgs)
+    Private Sub CopyCMnuSigmaItem_Click(sender As Object, e As EventArgs) Handles CopyCMnuSigmaItem.Click
         Funzioni.CopyDatagridView(DGVTensioni)
     End Sub
 

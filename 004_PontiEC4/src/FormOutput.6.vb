@@ -85,11 +85,11 @@ Partial Public Class FormOutput
     End Sub
 
 
-    Private Sub CopyCMnuCarGeomItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CopyCMnuCarGeomItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyCMnuCarGeomItem.Click
         Funzioni.CopyDatagridView(DGVCarattGeometriche)
     End Sub
 
-    Private Sub OptIsLorde_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OptIsLorde_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptIsLorde.Click
         Dim tempIdSezione As Integer = LstSezioni.SelectedIndex
 
         If tempIdSezione > -1 Then
@@ -98,7 +98,7 @@ Partial Public Class FormOutput
         End If
     End Sub
 
-    Private Sub OptIsEfficaci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OptIsEfficaci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptIsEfficaci.Click
         Dim tempIdComb As Integer = ListComb.SelectedIndex
         Dim tempIdSezione As Integer = LstSezioni.SelectedIndex
         ' Both a combination and a section must be selected.

@@ -242,10 +242,9 @@ Partial Public Class FormOutput
             DirectCast(MdiParent, FormPrincipale).ToolStripStatusLabel.Text = LstSezioni.SelectedItem & ", " & ListComb.SelectedItem
         End If
     End Sub
-    Private Sub CMnuServDGVCopy_Click(sender As Object, e As EventArgs)
+    Private Sub CMnuServDGVCopy_Click(sender As Object, e As EventArgs) Handles CMnuServDGVCopy.Click
         ' The sender must be a ToolStripMenuItem owned by a ContextMenuStrip whose SourceControl
-        ' is a DataGridView; otherwise the casts throw. This handler has no Handles clause, so it
-        ' runs only where it is attached to a menu item.
+        ' is a DataGridView; otherwise the casts throw.
         Dim dgv As DataGridView = CType(CType(CType(sender, ToolStripMenuItem).Owner, ContextMenuStrip).SourceControl, DataGridView)
         Funzioni.CopyDatagridView(dgv)
 

@@ -548,6 +548,7 @@ Partial Public Class FormPrincipale
         MnuEsportaLorvilor.Enabled = False
         MnuEsportaVarTermLorvilor.Enabled = False
         MnuEsportaSAP2000.Enabled = False
+        OptionsToolStripMenuItem.Enabled = False
 
         EnabledMRUFileList(True)
     End Sub

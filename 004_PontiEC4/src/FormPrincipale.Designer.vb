@@ -238,6 +238,7 @@ Partial Public Class FormPrincipale
         Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
         Me.OptionsToolStripMenuItem.Name = "OptionsToolStripMenuItem"
         Me.OptionsToolStripMenuItem.Text = "&Options..."
+        Me.OptionsToolStripMenuItem.Enabled = False
         Me.RegTestsToolStripMenuItem.Name = "RegTestsToolStripMenuItem"
         Me.RegTestsToolStripMenuItem.Text = "&Regression tests..."
         Me.CascadeToolStripMenuItem.Name = "CascadeToolStripMenuItem"

@@ -29,6 +29,12 @@ Public Class FormReport
         InitializeComponent()
         CurrentLanguage = Language
 
+        CmdSelectAll.Text = My.Resources.FormReport_Msg9
+        CmdDeselectAll.Text = My.Resources.FormReport_Msg10
+        ColNomeSezione.HeaderText = My.Resources.FormReport_Msg11
+        ChkConcrete.Text = My.Resources.FormReport_Msg23
+        GrbFonts.Text = My.Resources.FormReport_Msg24
+        SaveFileDialog.Title = My.Resources.FormReport_Msg6
         CmbLingua.Items.AddRange(New Object() {My.Resources.FormReport_LinguaReport0, My.Resources.FormReport_LinguaReport1, My.Resources.FormReport_LinguaReport2})
         LstStructure.Items.AddRange(New Object() {My.Resources.FormReport_Structure0, My.Resources.FormReport_Structure1, My.Resources.FormReport_Structure2, _
                                                   My.Resources.FormReport_Structure3, My.Resources.FormReport_Structure4, My.Resources.FormReport_Structure5})
@@ -54,24 +60,32 @@ Public Class FormReport
         'impostazioni del report salvate
         With My.Settings
             CmbLingua.SelectedIndex = .idReportLanguage
-            CmbFontBody.Text = .Body_FontName
+            ImpostaFont(CmbFontBody, .Body_FontName)
             NudSizeBody.Value = .Body_FontSize
-            CmbFontTitle1.Text = .Title1_FontName
+            ImpostaFont(CmbFontTitle1, .Title1_FontName)
             NudSizeTitle1.Value = .Title1_FontSize
             CmbStyleTitle1.SelectedIndex = .Title1_IdFontStyle - 1
             ChkUnderlineTitle1.Checked = .Title1_IsUnderline
-            CmbFontTitle2.Text = .Title2_FontName
+            ImpostaFont(CmbFontTitle2, .Title2_FontName)
             NudSizeTitle2.Value = .Title2_FontSize
             CmbStyleTitle2.SelectedIndex = .Title2_IdFontStyle - 1
             ChkUnderlineTitle2.Checked = .Title2_IsUnderline
-            CmbFontTitle3.Text = .Title3_FontName
+            ImpostaFont(CmbFontTitle3, .Title3_FontName)
             NudSizeTitle3.Value = .Title3_FontSize
             CmbStyleTitle3.SelectedIndex = .Title3_IdFontStyle - 1
             ChkUnderlineTitle3.Checked = .Title3_IsUnderline
-            CmbFontLeg.Text = .LegFontName
-            CmbFontRes.Text = .ResFontName
+            ImpostaFont(CmbFontLeg, .LegFontName)
+            ImpostaFont(CmbFontRes, .ResFontName)
         End With
 
+    End Sub
+
+    ''' <summary>
+    ''' The font of the settings is chosen even if it is not installed here.
+    ''' </summary>
+    Private Sub ImpostaFont(ByVal Cmb As ComboBox, ByVal NomeFont As String)
+        If Not Cmb.Items.Contains(NomeFont) Then Cmb.Items.Add(NomeFont)
+        Cmb.SelectedItem = NomeFont
     End Sub
 
     ''' <summary>
@@ -215,7 +229,7 @@ Public Class FormReport
                 WriteReport(SaveFileDialog.FileName)
                 MsgBox(My.Resources.FormReport_Msg2 & vbLf & SaveFileDialog.FileName, MsgBoxStyle.Information, NomeApp)
             Catch ex As IO.IOException
-                MsgBox(My.Resources.FormReport_Msg3 & vbLf & ex.Message, MsgBoxStyle.Critical, NomeApp)
+                MsgBox(My.Resources.FormReport_Msg3 & " " & SaveFileDialog.FileName & vbLf & My.Resources.FormReport_Msg7, MsgBoxStyle.Critical, NomeApp)
             End Try
         End If
     End Sub

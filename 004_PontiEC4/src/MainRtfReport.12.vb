@@ -106,12 +106,12 @@ Partial Module MainRtfReport
 
         ' Shrinkage strain is shown with 6 decimals and only from RitViscPerm.
         RTFUtils.writeLine(RTFfile, Epss() + "(t," + t0() + ") = " + Epscd() + "(t) + " + Epsca() + "(t) = " + FormatNumber(RitViscPerm.epstto, 6),
-                           RepSettings.Body_FontName, RepSettings.Body_FontSize, , , True, True)
+                           RepSettings.Body_FontName, RepSettings.Body_FontSize, "", , True, True)
 
         'Deformazione visc.
         RTFUtils.newLine(RTFfile)
         RTFUtils.writeLine(RTFfile, My.Resources.ResourceManager.GetString("RtfReportConcr_43", resCult),
-                           RepSettings.Body_FontName, RepSettings.Body_FontSize, , , , True)
+                           RepSettings.Body_FontName, RepSettings.Body_FontSize, "", , , True)
 
 
         'Tabella valori deformazioni ritiro
@@ -120,7 +120,7 @@ Partial Module MainRtfReport
 
         RTFUtils.newLine(RTFfile)
         RTFUtils.writeLine(RTFfile, My.Resources.ResourceManager.GetString("RtfReportConcr_50", resCult) & kh(),
-                           RepSettings.Body_FontName, RepSettings.Body_FontSize, , , , True)
+                           RepSettings.Body_FontName, RepSettings.Body_FontSize, "", , , True)
         RTFUtils.newLine(RTFfile)
 
         WriteTablekh(RTFfile)

@@ -224,7 +224,7 @@ Partial Module MainRtfReport
                 ColWidthsPerc(i, 3) = 1
                 ColWidthsPerc(i, 4) = 1
                 ColWidthsPerc(i, 5) = 2
-                ColWidthsPerc(i, 6) = 1
+                ColWidthsPerc(i, 6) = 2
             Next
             RTFUtils.insertTable(RTF, StrTable, ColWidthsPerc, FontStyle, BorderStyle, VertAlign, 100, "LEFT", 1)
             RTFUtils.writeLine(RTF, GammaFf() & " = " & Math.Round(AccCarp.gammaFf, 2), False, False, False, False, "", False, False)
