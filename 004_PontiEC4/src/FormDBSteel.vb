@@ -284,13 +284,14 @@ Public Class FormDBSteel
 
                 Loop
                 sr.Close()
+                ' Mono leaves the fy and fu rows of the current grade stale after rows added one by one.
+                DataTableGradeBindingSource.ResetBindings(False)
 
                 ' The XML is written next to the CSV under the same base name, replacing any file
                 ' already there, and becomes the current database. For example, C:\db\grades.csv
                 ' gives C:\db\grades.xml.
                 Dim xmlname As String = Path.GetDirectoryName(FileName) & "\" & Path.GetFileNameWithoutExtension(FileName) & ".xml"
                 DataSetSteel.WriteXml(xmlname)
-                LegaTabelle()
                 My.Settings.CurrentXMLdb = xmlname
                 ChkIsEditable.Enabled = True
                 SaveAsToolStripMenuItem.Enabled = True
@@ -301,12 +302,10 @@ Public Class FormDBSteel
             End Try
     End Sub
     Private Sub LegaTabelle()
-        ' Mono drops the DataMember of the two child sources while the designer code runs, keeps their
-        ' rows stale after the grades change and binds grid columns only to rows it sees: bind all
-        ' again, so fy and fu follow the selected grade.
-        FKDataTableGradeDataTablefyBindingSource.DataMember = ""
+        ' Mono drops the DataMember of the two child sources while the designer code runs, and binds
+        ' grid columns only to rows it can see: set them again and bind the grids anew, so fy and fu
+        ' follow the selected grade.
         FKDataTableGradeDataTablefyBindingSource.DataMember = "FK_DataTableGrade_DataTablefy"
-        FKDataTableGradeDataTablefuBindingSource.DataMember = ""
         FKDataTableGradeDataTablefuBindingSource.DataMember = "FK_DataTableGrade_DataTablefu"
         DGVSteelfy.DataSource = Nothing
         DGVSteelfy.DataSource = FKDataTableGradeDataTablefyBindingSource

@@ -528,7 +528,7 @@ Public Class FormInpGeomGriglia
         DGVStarting.Columns.Add("Ascissa", "Col2")
         DGVStarting.Columns.Add("Altezza", "Col3")
         DGVStarting.Columns.Add("Base", "Col4")
-        DGVStarting.Columns.Add("BclsSX", "Col5")
+        DGVStarting.Columns.Add("bclsSX", "Col5")
         DGVStarting.Columns.Add("IsConnectDefining", "Col6")
 
 
