@@ -38,7 +38,7 @@ Partial Public Class FormBoltedConnections
                         .GetDatiDiInput()
                         .Main()
                         Dim tstop As Object = DateAndTime.Timer
-                        .ToolStripStatusLabel.Text = My.Resources.BoltConnectType0 & hhmmss(tstop - tstart)
+                        .ToolStripStatusLabel.Text = My.Resources.FormOutput_Msg35 & hhmmss(tstop - tstart)
                         CType(Me.MdiParent, FormPrincipale).NecessarioRicalcolo = False
                     Else
                         MsgBox(My.Resources.MsgInfoPEC4AbortList + vbLf + MsgErr, MsgBoxStyle.Critical, NomeApp)

@@ -52,7 +52,7 @@ Partial Public Class FormGrafici
                     mf.GetDatiDiInput()
                     mf.Main()
                     Dim t3 = DateAndTime.Timer
-                    mf.ToolStripStatusLabel.Text = My.Resources.BoltConnectType0 & hhmmss(t3 - t1)
+                    mf.ToolStripStatusLabel.Text = My.Resources.FormOutput_Msg35 & hhmmss(t3 - t1)
                     ' The flag is cleared only after a successful run. After an input error it
                     ' stays set, so the next activation checks and reruns again.
                     CType(Me.MdiParent, FormPrincipale).NecessarioRicalcolo = False

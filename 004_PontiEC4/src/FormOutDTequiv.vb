@@ -64,7 +64,7 @@ Public Class FormOutDTequiv
                 Call pform1.GetDatiDiInput()
                 Call pform1.Main()
                 Dim vartime1 As Object = DateAndTime.Timer
-                pform1.ToolStripStatusLabel.Text = My.Resources.BoltConnectType0 & Funzioni.hhmmss(vartime1 - vartime0)
+                pform1.ToolStripStatusLabel.Text = My.Resources.FormOutput_Msg35 & Funzioni.hhmmss(vartime1 - vartime0)
                 ' Cleared only after a completed run, so an aborted verification retries on the
                 ' next activation.
                 CType(MdiParent, FormPrincipale).NecessarioRicalcolo = False

@@ -54,7 +54,7 @@ Public Class FormOutFessurazione
                         frmPrinc.Main()
 
                         Dim MyStopTimer As Object = DateAndTime.Timer
-                        frmPrinc.ToolStripStatusLabel.Text = My.Resources.BoltConnectType0 & Funzioni.hhmmss(MyStopTimer - MyStartTimer)
+                        frmPrinc.ToolStripStatusLabel.Text = My.Resources.FormOutput_Msg35 & Funzioni.hhmmss(MyStopTimer - MyStartTimer)
                         ' The flag is cleared only after Main completes, so plain re-activations
                         ' only refill the table.
                         CType(MdiParent, FormPrincipale).NecessarioRicalcolo = False

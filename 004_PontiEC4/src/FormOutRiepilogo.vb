@@ -69,7 +69,7 @@ Public Class FormOutRiepilogo
                         .Main()
 
                         Dim tempo_finale As Double = DateAndTime.Timer()
-                        .ToolStripStatusLabel.Text = My.Resources.BoltConnectType0 & hhmmss(tempo_finale - tempo_iniziale)
+                        .ToolStripStatusLabel.Text = My.Resources.FormOutput_Msg35 & hhmmss(tempo_finale - tempo_iniziale)
                         ' The flag is cleared only on success. After failed input checks,
                         ' NecessarioRicalcolo stays True and the analysis is tried again on the
                         ' next activation.

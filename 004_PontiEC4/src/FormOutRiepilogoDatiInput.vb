@@ -79,7 +79,7 @@ Public Class FormOutRiepilogoDatiInput
                 Dim tEnd As Object = Microsoft.VisualBasic.Timer
 
                 'Barra di stato
-                MenÚ.ToolStripStatusLabel.Text = My.Resources.Resources.BoltConnectType0 & Funzioni.hhmmss(tEnd - tStart)
+                MenÚ.ToolStripStatusLabel.Text = My.Resources.Resources.FormOutput_Msg35 & Funzioni.hhmmss(tEnd - tStart)
 
                 ' The flag is cleared only after Main succeeds. The failure branch keeps it set,
                 ' so the next activation checks again.
