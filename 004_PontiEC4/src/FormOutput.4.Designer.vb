@@ -9,6 +9,7 @@ Partial Class FormOutput
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FormOutput))
         Me.DGVTensioni = New System.Windows.Forms.DataGridView()
         Me.LstSezioni = New System.Windows.Forms.ListBox()
         Me.CSigmaOutputBindingSource = New System.Windows.Forms.BindingSource(Me.components)
@@ -1071,11 +1072,11 @@ Partial Class FormOutput
         Me.GrpClassVerPlast.Controls.Add(Me.LblSiNoVerPlastica)
         Me.GrpClassVerPlast.Location = New System.Drawing.Point(6, 6)
         Me.GrpClassVerPlast.Name = "GrpClassVerPlast"
-        Me.GrpClassVerPlast.Size = New System.Drawing.Size(842, 274)
+        Me.GrpClassVerPlast.Size = New System.Drawing.Size(824, 274)
         Me.GrpClassVerPlast.Text = "Classification and plastic resistance"
         Me.TblLayoutPanelClassif.ColumnCount = 4
         Me.TblLayoutPanelClassif.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 106.0!))
-        Me.TblLayoutPanelClassif.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 141.0!))
+        Me.TblLayoutPanelClassif.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 123.0!))
         Me.TblLayoutPanelClassif.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 66.0!))
         Me.TblLayoutPanelClassif.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 66.0!))
         Me.TblLayoutPanelClassif.Controls.Add(Me.Label1, 1, 0)
@@ -1105,11 +1106,11 @@ Partial Class FormOutput
         Me.TblLayoutPanelClassif.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TblLayoutPanelClassif.Location = New System.Drawing.Point(8, 20)
         Me.TblLayoutPanelClassif.Name = "TblLayoutPanelClassif"
-        Me.TblLayoutPanelClassif.Size = New System.Drawing.Size(379, 144)
+        Me.TblLayoutPanelClassif.Size = New System.Drawing.Size(361, 144)
         Me.Label1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(135, 18)
+        Me.Label1.Size = New System.Drawing.Size(117, 18)
         Me.Label1.Text = "c/t"
         Me.Label2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -1124,7 +1125,7 @@ Partial Class FormOutput
         Me.LblctrTf.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblctrTf.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblctrTf.Name = "LblctrTf"
-        Me.LblctrTf.Size = New System.Drawing.Size(135, 18)
+        Me.LblctrTf.Size = New System.Drawing.Size(117, 18)
         Me.LblClasseTf.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblClasseTf.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblClasseTf.Name = "LblClasseTf"
@@ -1137,7 +1138,7 @@ Partial Class FormOutput
         Me.LblctrW.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblctrW.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblctrW.Name = "LblctrW"
-        Me.LblctrW.Size = New System.Drawing.Size(135, 18)
+        Me.LblctrW.Size = New System.Drawing.Size(117, 18)
         Me.LblClasseW.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblClasseW.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblClasseW.Name = "LblClasseW"
@@ -1150,7 +1151,7 @@ Partial Class FormOutput
         Me.LblctrBf.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblctrBf.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblctrBf.Name = "LblctrBf"
-        Me.LblctrBf.Size = New System.Drawing.Size(135, 18)
+        Me.LblctrBf.Size = New System.Drawing.Size(117, 18)
         Me.LBlClasseBf.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LBlClasseBf.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LBlClasseBf.Name = "LBlClasseBf"
@@ -1163,7 +1164,7 @@ Partial Class FormOutput
         Me.LblZpl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblZpl.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblZpl.Name = "LblZpl"
-        Me.LblZpl.Size = New System.Drawing.Size(135, 18)
+        Me.LblZpl.Size = New System.Drawing.Size(117, 18)
         Me.Lblalfa.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Lblalfa.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Lblalfa.Name = "Lblalfa"
@@ -1180,8 +1181,8 @@ Partial Class FormOutput
         Me.LblClasseInt.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblClasseInt.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblClasseInt.Name = "LblClasseInt"
-        Me.LblClasseInt.Size = New System.Drawing.Size(135, 18)
-        Me.LblClasseInt.Text = "Class of the section"
+        Me.LblClasseInt.Size = New System.Drawing.Size(117, 18)
+        Me.LblClasseInt.Text = "(with axial force)"
         Me.LblClasse.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblClasse.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblClasse.Name = "LblClasse"
@@ -1214,7 +1215,7 @@ Partial Class FormOutput
         Me.TblLayoutPanelVerPl1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TblLayoutPanelVerPl1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TblLayoutPanelVerPl1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
-        Me.TblLayoutPanelVerPl1.Location = New System.Drawing.Point(393, 20)
+        Me.TblLayoutPanelVerPl1.Location = New System.Drawing.Point(375, 20)
         Me.TblLayoutPanelVerPl1.Name = "TblLayoutPanelVerPl1"
         Me.TblLayoutPanelVerPl1.Size = New System.Drawing.Size(441, 96)
         Me.LblAzAssiale.Dock = System.Windows.Forms.DockStyle.Fill
@@ -1395,7 +1396,7 @@ Partial Class FormOutput
         Me.GrbCarattGeom.Controls.Add(Me.DGVCarattGeometriche)
         Me.GrbCarattGeom.Location = New System.Drawing.Point(6, 6)
         Me.GrbCarattGeom.Name = "GrbCarattGeom"
-        Me.GrbCarattGeom.Size = New System.Drawing.Size(556, 474)
+        Me.GrbCarattGeom.Size = New System.Drawing.Size(456, 474)
         Me.GrbCarattGeom.Text = "Section properties"
         Me.OptIsLorde.Location = New System.Drawing.Point(8, 20)
         Me.OptIsLorde.Name = "OptIsLorde"
@@ -1413,11 +1414,11 @@ Partial Class FormOutput
         Me.DGVCarattGeometriche.RowHeadersWidth = 24
         Me.DGVCarattGeometriche.Location = New System.Drawing.Point(8, 46)
         Me.DGVCarattGeometriche.Name = "DGVCarattGeometriche"
-        Me.DGVCarattGeometriche.Size = New System.Drawing.Size(540, 420)
+        Me.DGVCarattGeometriche.Size = New System.Drawing.Size(440, 420)
         Me.DGVCarattGeometriche.TabIndex = 2
-        Me.PicDiagrammaPL.Location = New System.Drawing.Point(568, 6)
+        Me.PicDiagrammaPL.Location = New System.Drawing.Point(468, 6)
         Me.PicDiagrammaPL.Name = "PicDiagrammaPL"
-        Me.PicDiagrammaPL.Size = New System.Drawing.Size(400, 360)
+        Me.PicDiagrammaPL.Size = New System.Drawing.Size(510, 360)
         Me.PicDiagrammaPL.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.TableLayoutPanel3.ColumnCount = 1
         Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 413.0!))
@@ -1428,7 +1429,7 @@ Partial Class FormOutput
         Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
-        Me.TableLayoutPanel3.Location = New System.Drawing.Point(568, 372)
+        Me.TableLayoutPanel3.Location = New System.Drawing.Point(468, 372)
         Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
         Me.TableLayoutPanel3.Size = New System.Drawing.Size(413, 72)
         Me.Label44.Dock = System.Windows.Forms.DockStyle.Fill
@@ -1527,7 +1528,7 @@ Partial Class FormOutput
         Me.GroupBox1.Controls.Add(Me.DGVCoeffBuckFlange)
         Me.GroupBox1.Location = New System.Drawing.Point(6, 6)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(956, 153)
+        Me.GroupBox1.Size = New System.Drawing.Size(956, 178)
         Me.GroupBox1.Text = "Flanges: local buckling and shear lag"
         Me.DGVCoeffBuckFlange.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGVCoeffBuckFlange.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Componente, Me.c, Me.t, Me.lambdap, Me.rho, Me.Aceff, Me.BetaShLag, Me.AeffShlBuck})
@@ -1535,11 +1536,11 @@ Partial Class FormOutput
         Me.DGVCoeffBuckFlange.RowHeadersWidth = 24
         Me.DGVCoeffBuckFlange.Location = New System.Drawing.Point(8, 20)
         Me.DGVCoeffBuckFlange.Name = "DGVCoeffBuckFlange"
-        Me.DGVCoeffBuckFlange.Size = New System.Drawing.Size(940, 125)
+        Me.DGVCoeffBuckFlange.Size = New System.Drawing.Size(940, 150)
         Me.DGVCoeffBuckFlange.TabIndex = 0
         Me.GroupBox2.Controls.Add(Me.LblInfoSubPanel)
         Me.GroupBox2.Controls.Add(Me.DGVSubPanelsFlange)
-        Me.GroupBox2.Location = New System.Drawing.Point(6, 165)
+        Me.GroupBox2.Location = New System.Drawing.Point(6, 190)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Size = New System.Drawing.Size(466, 252)
         Me.GroupBox2.Text = "Sub-panels of the stiffened flanges"
@@ -1556,7 +1557,7 @@ Partial Class FormOutput
         Me.DGVSubPanelsFlange.TabIndex = 1
         Me.GroupBox13.Controls.Add(Me.LblInfoSubPanel1)
         Me.GroupBox13.Controls.Add(Me.DGVStiffFlange)
-        Me.GroupBox13.Location = New System.Drawing.Point(478, 165)
+        Me.GroupBox13.Location = New System.Drawing.Point(478, 190)
         Me.GroupBox13.Name = "GroupBox13"
         Me.GroupBox13.Size = New System.Drawing.Size(466, 252)
         Me.GroupBox13.Text = "Longitudinal stiffeners of the flanges"
@@ -1573,7 +1574,7 @@ Partial Class FormOutput
         Me.DGVStiffFlange.TabIndex = 1
         Me.GroupBox14.Controls.Add(Me.LblInfoSubPanel2)
         Me.GroupBox14.Controls.Add(Me.DGVPlateColumnFlange)
-        Me.GroupBox14.Location = New System.Drawing.Point(6, 423)
+        Me.GroupBox14.Location = New System.Drawing.Point(6, 448)
         Me.GroupBox14.Name = "GroupBox14"
         Me.GroupBox14.Size = New System.Drawing.Size(466, 252)
         Me.GroupBox14.Text = "Plate and column behaviour of the flanges"
@@ -1676,15 +1677,15 @@ Partial Class FormOutput
         Me.TabMplN.Text = "M-N domain"
         Me.GrafMplN.Location = New System.Drawing.Point(6, 6)
         Me.GrafMplN.Name = "GrafMplN"
-        Me.GrafMplN.Size = New System.Drawing.Size(600, 600)
+        Me.GrafMplN.Size = New System.Drawing.Size(650, 600)
         Me.CmdUnZoom.Location = New System.Drawing.Point(6, 612)
         Me.CmdUnZoom.Name = "CmdUnZoom"
         Me.CmdUnZoom.Size = New System.Drawing.Size(75, 23)
         Me.CmdUnZoom.TabIndex = 1
         Me.CmdUnZoom.Text = "Unzoom"
-        Me.LblSezIntera.Location = New System.Drawing.Point(612, 6)
+        Me.LblSezIntera.Location = New System.Drawing.Point(662, 6)
         Me.LblSezIntera.Name = "LblSezIntera"
-        Me.LblSezIntera.Size = New System.Drawing.Size(330, 18)
+        Me.LblSezIntera.Size = New System.Drawing.Size(300, 18)
         Me.LblSezIntera.Text = "Whole section: Mpl,Rd"
         Me.DGVMpl.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGVMpl.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.NDataGridViewTextBoxColumn1, Me.MDataGridViewTextBoxColumn1, Me.ZplDataGridViewTextBoxColumn})
@@ -1694,13 +1695,13 @@ Partial Class FormOutput
         Me.DGVMpl.DataSource = Me.COutputMplBindingSource
         Me.DGVMpl.ReadOnly = True
         Me.DGVMpl.RowHeadersWidth = 24
-        Me.DGVMpl.Location = New System.Drawing.Point(612, 30)
+        Me.DGVMpl.Location = New System.Drawing.Point(662, 30)
         Me.DGVMpl.Name = "DGVMpl"
-        Me.DGVMpl.Size = New System.Drawing.Size(330, 280)
+        Me.DGVMpl.Size = New System.Drawing.Size(300, 280)
         Me.DGVMpl.TabIndex = 3
-        Me.LblSoloFlange.Location = New System.Drawing.Point(612, 316)
+        Me.LblSoloFlange.Location = New System.Drawing.Point(662, 316)
         Me.LblSoloFlange.Name = "LblSoloFlange"
-        Me.LblSoloFlange.Size = New System.Drawing.Size(330, 18)
+        Me.LblSoloFlange.Size = New System.Drawing.Size(300, 18)
         Me.LblSoloFlange.Text = "Flanges only: Mf,Rd"
         Me.DGVMplf.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGVMplf.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.DataGridViewTextBoxColumn2, Me.DataGridViewTextBoxColumn3})
@@ -1710,9 +1711,9 @@ Partial Class FormOutput
         Me.DGVMplf.DataSource = Me.COutputMplFBindingSource
         Me.DGVMplf.ReadOnly = True
         Me.DGVMplf.RowHeadersWidth = 24
-        Me.DGVMplf.Location = New System.Drawing.Point(612, 340)
+        Me.DGVMplf.Location = New System.Drawing.Point(662, 340)
         Me.DGVMplf.Name = "DGVMplf"
-        Me.DGVMplf.Size = New System.Drawing.Size(330, 280)
+        Me.DGVMplf.Size = New System.Drawing.Size(300, 280)
         Me.DGVMplf.TabIndex = 5
         Me.TabTaglio.Controls.Add(Me.GrpShearBuklingChk)
         Me.TabTaglio.Controls.Add(Me.GrpShearBukling)
@@ -1727,10 +1728,10 @@ Partial Class FormOutput
         Me.GrpShearBuklingChk.Controls.Add(Me.TblLayoutShearBuck1)
         Me.GrpShearBuklingChk.Location = New System.Drawing.Point(6, 6)
         Me.GrpShearBuklingChk.Name = "GrpShearBuklingChk"
-        Me.GrpShearBuklingChk.Size = New System.Drawing.Size(464, 146)
+        Me.GrpShearBuklingChk.Size = New System.Drawing.Size(479, 128)
         Me.GrpShearBuklingChk.Text = "Need of a shear buckling check"
         Me.TblLayoutShearBuck1.ColumnCount = 4
-        Me.TblLayoutShearBuck1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 166.0!))
+        Me.TblLayoutShearBuck1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 181.0!))
         Me.TblLayoutShearBuck1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 111.0!))
         Me.TblLayoutShearBuck1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 97.0!))
         Me.TblLayoutShearBuck1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 74.0!))
@@ -1748,37 +1749,38 @@ Partial Class FormOutput
         Me.TblLayoutShearBuck1.Controls.Add(Me.LblIsl, 2, 3)
         Me.TblLayoutShearBuck1.SetColumnSpan(Me.LblIsl, 2)
         Me.TblLayoutShearBuck1.RowCount = 4
-        Me.TblLayoutShearBuck1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 46.0!))
+        Me.TblLayoutShearBuck1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
         Me.TblLayoutShearBuck1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TblLayoutShearBuck1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TblLayoutShearBuck1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TblLayoutShearBuck1.Location = New System.Drawing.Point(8, 20)
         Me.TblLayoutShearBuck1.Name = "TblLayoutShearBuck1"
-        Me.TblLayoutShearBuck1.Size = New System.Drawing.Size(448, 118)
-        Me.PictureBox1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TblLayoutShearBuck1.Size = New System.Drawing.Size(463, 100)
+        Me.PictureBox1.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.PictureBox1.Name = "PictureBox1"
-        Me.PictureBox1.Size = New System.Drawing.Size(160, 40)
-        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox1.Size = New System.Drawing.Size(171, 18)
+        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.Lblhtratio.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Lblhtratio.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Lblhtratio.Name = "Lblhtratio"
-        Me.Lblhtratio.Size = New System.Drawing.Size(105, 40)
+        Me.Lblhtratio.Size = New System.Drawing.Size(105, 22)
         Me.LblChkShBuckSymb.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblChkShBuckSymb.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblChkShBuckSymb.Name = "LblChkShBuckSymb"
-        Me.LblChkShBuckSymb.Size = New System.Drawing.Size(91, 40)
+        Me.LblChkShBuckSymb.Size = New System.Drawing.Size(91, 22)
         Me.LblChkShBuck.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblChkShBuck.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblChkShBuck.Name = "LblChkShBuck"
-        Me.LblChkShBuck.Size = New System.Drawing.Size(68, 40)
+        Me.LblChkShBuck.Size = New System.Drawing.Size(68, 22)
         Me.LblNeedShearBuck.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblNeedShearBuck.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblNeedShearBuck.Name = "LblNeedShearBuck"
-        Me.LblNeedShearBuck.Size = New System.Drawing.Size(442, 18)
+        Me.LblNeedShearBuck.Size = New System.Drawing.Size(457, 18)
         Me.Lblahratio.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Lblahratio.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Lblahratio.Name = "Lblahratio"
-        Me.Lblahratio.Size = New System.Drawing.Size(160, 18)
+        Me.Lblahratio.Size = New System.Drawing.Size(175, 18)
         Me.LblEta.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblEta.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblEta.Name = "LblEta"
@@ -1790,7 +1792,7 @@ Partial Class FormOutput
         Me.LblKtau.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblKtau.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblKtau.Name = "LblKtau"
-        Me.LblKtau.Size = New System.Drawing.Size(160, 18)
+        Me.LblKtau.Size = New System.Drawing.Size(175, 18)
         Me.LblKtausl.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblKtausl.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblKtausl.Name = "LblKtausl"
@@ -1800,9 +1802,9 @@ Partial Class FormOutput
         Me.LblIsl.Name = "LblIsl"
         Me.LblIsl.Size = New System.Drawing.Size(165, 18)
         Me.GrpShearBukling.Controls.Add(Me.TblLayoutShearBuck2)
-        Me.GrpShearBukling.Location = New System.Drawing.Point(6, 158)
+        Me.GrpShearBukling.Location = New System.Drawing.Point(6, 140)
         Me.GrpShearBukling.Name = "GrpShearBukling"
-        Me.GrpShearBukling.Size = New System.Drawing.Size(522, 222)
+        Me.GrpShearBukling.Size = New System.Drawing.Size(522, 198)
         Me.GrpShearBukling.Text = "Shear buckling resistance"
         Me.TblLayoutShearBuck2.ColumnCount = 3
         Me.TblLayoutShearBuck2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 176.0!))
@@ -1825,51 +1827,54 @@ Partial Class FormOutput
         Me.TblLayoutShearBuck2.Controls.Add(Me.LblRigidEndPost, 0, 5)
         Me.TblLayoutShearBuck2.SetColumnSpan(Me.LblRigidEndPost, 3)
         Me.TblLayoutShearBuck2.RowCount = 6
-        Me.TblLayoutShearBuck2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
-        Me.TblLayoutShearBuck2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
-        Me.TblLayoutShearBuck2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.TblLayoutShearBuck2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
+        Me.TblLayoutShearBuck2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
+        Me.TblLayoutShearBuck2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
         Me.TblLayoutShearBuck2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 38.0!))
         Me.TblLayoutShearBuck2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TblLayoutShearBuck2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TblLayoutShearBuck2.Location = New System.Drawing.Point(8, 20)
         Me.TblLayoutShearBuck2.Name = "TblLayoutShearBuck2"
-        Me.TblLayoutShearBuck2.Size = New System.Drawing.Size(506, 194)
-        Me.PicVbRd.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TblLayoutShearBuck2.Size = New System.Drawing.Size(506, 170)
+        Me.PicVbRd.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.PicVbRd.Name = "PicVbRd"
-        Me.PicVbRd.Size = New System.Drawing.Size(170, 30)
-        Me.PicVbRd.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PicVbRd.Size = New System.Drawing.Size(39, 18)
+        Me.PicVbRd.Image = CType(resources.GetObject("PicVbRd.Image"), System.Drawing.Image)
+        Me.PicVbRd.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.LblVbRd.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblVbRd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblVbRd.Name = "LblVbRd"
-        Me.LblVbRd.Size = New System.Drawing.Size(160, 30)
+        Me.LblVbRd.Size = New System.Drawing.Size(160, 22)
         Me.Lblchiw.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Lblchiw.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Lblchiw.Name = "Lblchiw"
-        Me.Lblchiw.Size = New System.Drawing.Size(158, 30)
-        Me.PicVbwRd.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Lblchiw.Size = New System.Drawing.Size(158, 22)
+        Me.PicVbwRd.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.PicVbwRd.Name = "PicVbwRd"
-        Me.PicVbwRd.Size = New System.Drawing.Size(170, 30)
-        Me.PicVbwRd.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PicVbwRd.Size = New System.Drawing.Size(50, 18)
+        Me.PicVbwRd.Image = CType(resources.GetObject("PicVbwRd.Image"), System.Drawing.Image)
+        Me.PicVbwRd.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.LblVbwRd.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblVbwRd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblVbwRd.Name = "LblVbwRd"
-        Me.LblVbwRd.Size = New System.Drawing.Size(160, 30)
+        Me.LblVbwRd.Size = New System.Drawing.Size(160, 22)
         Me.LblTaucr.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblTaucr.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblTaucr.Name = "LblTaucr"
-        Me.LblTaucr.Size = New System.Drawing.Size(158, 30)
-        Me.PicVbfRd.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LblTaucr.Size = New System.Drawing.Size(158, 22)
+        Me.PicVbfRd.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.PicVbfRd.Name = "PicVbfRd"
-        Me.PicVbfRd.Size = New System.Drawing.Size(170, 30)
-        Me.PicVbfRd.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PicVbfRd.Size = New System.Drawing.Size(44, 18)
+        Me.PicVbfRd.Image = CType(resources.GetObject("PicVbfRd.Image"), System.Drawing.Image)
+        Me.PicVbfRd.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.LblVbfRd.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblVbfRd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblVbfRd.Name = "LblVbfRd"
-        Me.LblVbfRd.Size = New System.Drawing.Size(160, 30)
+        Me.LblVbfRd.Size = New System.Drawing.Size(160, 22)
         Me.Lblc.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Lblc.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Lblc.Name = "Lblc"
-        Me.Lblc.Size = New System.Drawing.Size(158, 30)
+        Me.Lblc.Size = New System.Drawing.Size(158, 22)
         Me.LblLambdaw.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblLambdaw.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblLambdaw.Name = "LblLambdaw"
@@ -1893,7 +1898,7 @@ Partial Class FormOutput
         Me.GrbTaglioPlastico.Controls.Add(Me.TblLayoutTaglioPlastico)
         Me.GrbTaglioPlastico.Location = New System.Drawing.Point(534, 6)
         Me.GrbTaglioPlastico.Name = "GrbTaglioPlastico"
-        Me.GrbTaglioPlastico.Size = New System.Drawing.Size(264, 88)
+        Me.GrbTaglioPlastico.Size = New System.Drawing.Size(264, 80)
         Me.GrbTaglioPlastico.Text = "Plastic shear resistance"
         Me.TblLayoutTaglioPlastico.ColumnCount = 2
         Me.TblLayoutTaglioPlastico.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 130.0!))
@@ -1903,19 +1908,20 @@ Partial Class FormOutput
         Me.TblLayoutTaglioPlastico.Controls.Add(Me.Lblfyaw, 0, 1)
         Me.TblLayoutTaglioPlastico.Controls.Add(Me.LblGammaM0, 1, 1)
         Me.TblLayoutTaglioPlastico.RowCount = 2
-        Me.TblLayoutTaglioPlastico.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.TblLayoutTaglioPlastico.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
         Me.TblLayoutTaglioPlastico.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TblLayoutTaglioPlastico.Location = New System.Drawing.Point(8, 20)
         Me.TblLayoutTaglioPlastico.Name = "TblLayoutTaglioPlastico"
-        Me.TblLayoutTaglioPlastico.Size = New System.Drawing.Size(248, 60)
-        Me.PictureBox5.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TblLayoutTaglioPlastico.Size = New System.Drawing.Size(248, 52)
+        Me.PictureBox5.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.PictureBox5.Name = "PictureBox5"
-        Me.PictureBox5.Size = New System.Drawing.Size(124, 30)
-        Me.PictureBox5.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox5.Size = New System.Drawing.Size(55, 18)
+        Me.PictureBox5.Image = CType(resources.GetObject("PictureBox5.Image"), System.Drawing.Image)
+        Me.PictureBox5.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.LblVplRd.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblVplRd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblVplRd.Name = "LblVplRd"
-        Me.LblVplRd.Size = New System.Drawing.Size(112, 30)
+        Me.LblVplRd.Size = New System.Drawing.Size(112, 22)
         Me.Lblfyaw.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Lblfyaw.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Lblfyaw.Name = "Lblfyaw"
@@ -1925,7 +1931,7 @@ Partial Class FormOutput
         Me.LblGammaM0.Name = "LblGammaM0"
         Me.LblGammaM0.Size = New System.Drawing.Size(112, 18)
         Me.GrbVerTaglio.Controls.Add(Me.TblVerificaTaglio)
-        Me.GrbVerTaglio.Location = New System.Drawing.Point(534, 100)
+        Me.GrbVerTaglio.Location = New System.Drawing.Point(534, 92)
         Me.GrbVerTaglio.Name = "GrbVerTaglio"
         Me.GrbVerTaglio.Size = New System.Drawing.Size(432, 94)
         Me.GrbVerTaglio.Text = "Shear check"
@@ -1950,38 +1956,44 @@ Partial Class FormOutput
         Me.GrpInterazioneTaglioMomento.Controls.Add(Me.TblInterazioneVM)
         Me.GrpInterazioneTaglioMomento.Controls.Add(Me.TblLayoutEta1)
         Me.GrpInterazioneTaglioMomento.Controls.Add(Me.TblChekInterazioneVM)
-        Me.GrpInterazioneTaglioMomento.Location = New System.Drawing.Point(534, 200)
+        Me.GrpInterazioneTaglioMomento.Location = New System.Drawing.Point(534, 192)
         Me.GrpInterazioneTaglioMomento.Name = "GrpInterazioneTaglioMomento"
-        Me.GrpInterazioneTaglioMomento.Size = New System.Drawing.Size(434, 282)
+        Me.GrpInterazioneTaglioMomento.Size = New System.Drawing.Size(386, 266)
         Me.GrpInterazioneTaglioMomento.Text = "Shear and bending interaction"
         Me.TblInterazioneVM.ColumnCount = 2
-        Me.TblInterazioneVM.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 126.0!))
-        Me.TblInterazioneVM.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 244.0!))
+        Me.TblInterazioneVM.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 87.0!))
+        Me.TblInterazioneVM.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 283.0!))
         Me.TblInterazioneVM.Controls.Add(Me.PicMedMfplratio, 0, 0)
         Me.TblInterazioneVM.Controls.Add(Me.LblMedMfplratio, 1, 0)
-        Me.TblInterazioneVM.Controls.Add(Me.LblEta3sg, 0, 1)
-        Me.TblInterazioneVM.SetColumnSpan(Me.LblEta3sg, 2)
+        Me.TblInterazioneVM.Controls.Add(Me.PictureBox9, 0, 1)
+        Me.TblInterazioneVM.Controls.Add(Me.LblEta3sg, 1, 1)
         Me.TblInterazioneVM.Controls.Add(Me.LblSiNoInterazioneVM, 0, 2)
         Me.TblInterazioneVM.SetColumnSpan(Me.LblSiNoInterazioneVM, 2)
         Me.TblInterazioneVM.RowCount = 3
-        Me.TblInterazioneVM.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
-        Me.TblInterazioneVM.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TblInterazioneVM.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
+        Me.TblInterazioneVM.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
         Me.TblInterazioneVM.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
         Me.TblInterazioneVM.Location = New System.Drawing.Point(8, 20)
         Me.TblInterazioneVM.Name = "TblInterazioneVM"
-        Me.TblInterazioneVM.Size = New System.Drawing.Size(370, 84)
-        Me.PicMedMfplratio.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TblInterazioneVM.Size = New System.Drawing.Size(370, 80)
+        Me.PicMedMfplratio.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.PicMedMfplratio.Name = "PicMedMfplratio"
-        Me.PicMedMfplratio.Size = New System.Drawing.Size(120, 30)
-        Me.PicMedMfplratio.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PicMedMfplratio.Size = New System.Drawing.Size(77, 18)
+        Me.PicMedMfplratio.Image = CType(resources.GetObject("PicMedMfplratio.Image"), System.Drawing.Image)
+        Me.PicMedMfplratio.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.LblMedMfplratio.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblMedMfplratio.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblMedMfplratio.Name = "LblMedMfplratio"
-        Me.LblMedMfplratio.Size = New System.Drawing.Size(238, 30)
+        Me.LblMedMfplratio.Size = New System.Drawing.Size(277, 22)
+        Me.PictureBox9.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.PictureBox9.Name = "PictureBox9"
+        Me.PictureBox9.Size = New System.Drawing.Size(36, 18)
+        Me.PictureBox9.Image = CType(resources.GetObject("PictureBox9.Image"), System.Drawing.Image)
+        Me.PictureBox9.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.LblEta3sg.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblEta3sg.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblEta3sg.Name = "LblEta3sg"
-        Me.LblEta3sg.Size = New System.Drawing.Size(364, 18)
+        Me.LblEta3sg.Size = New System.Drawing.Size(277, 22)
         Me.LblSiNoInterazioneVM.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblSiNoInterazioneVM.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblSiNoInterazioneVM.Name = "LblSiNoInterazioneVM"
@@ -1993,7 +2005,7 @@ Partial Class FormOutput
         Me.TblLayoutEta1.Controls.Add(Me.LblEta1sg, 1, 0)
         Me.TblLayoutEta1.RowCount = 1
         Me.TblLayoutEta1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 56.0!))
-        Me.TblLayoutEta1.Location = New System.Drawing.Point(8, 110)
+        Me.TblLayoutEta1.Location = New System.Drawing.Point(8, 106)
         Me.TblLayoutEta1.Name = "TblLayoutEta1"
         Me.TblLayoutEta1.Size = New System.Drawing.Size(230, 56)
         Me.PicEta1.Dock = System.Windows.Forms.DockStyle.Fill
@@ -2006,17 +2018,17 @@ Partial Class FormOutput
         Me.LblEta1sg.Size = New System.Drawing.Size(58, 50)
         Me.TblChekInterazioneVM.ColumnCount = 2
         Me.TblChekInterazioneVM.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 206.0!))
-        Me.TblChekInterazioneVM.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 212.0!))
+        Me.TblChekInterazioneVM.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 107.0!))
         Me.TblChekInterazioneVM.Controls.Add(Me.PicInteraz, 0, 0)
         Me.TblChekInterazioneVM.Controls.Add(Me.LblInterazValue, 1, 0)
-        Me.TblChekInterazioneVM.Controls.Add(Me.PictureBox9, 0, 1)
-        Me.TblChekInterazioneVM.Controls.Add(Me.LblEsitoInteraz, 1, 1)
+        Me.TblChekInterazioneVM.Controls.Add(Me.LblEsitoInteraz, 0, 1)
+        Me.TblChekInterazioneVM.SetColumnSpan(Me.LblEsitoInteraz, 2)
         Me.TblChekInterazioneVM.RowCount = 2
         Me.TblChekInterazioneVM.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 66.0!))
-        Me.TblChekInterazioneVM.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
-        Me.TblChekInterazioneVM.Location = New System.Drawing.Point(8, 172)
+        Me.TblChekInterazioneVM.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TblChekInterazioneVM.Location = New System.Drawing.Point(8, 168)
         Me.TblChekInterazioneVM.Name = "TblChekInterazioneVM"
-        Me.TblChekInterazioneVM.Size = New System.Drawing.Size(418, 102)
+        Me.TblChekInterazioneVM.Size = New System.Drawing.Size(313, 90)
         Me.PicInteraz.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PicInteraz.Name = "PicInteraz"
         Me.PicInteraz.Size = New System.Drawing.Size(200, 60)
@@ -2024,15 +2036,11 @@ Partial Class FormOutput
         Me.LblInterazValue.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblInterazValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblInterazValue.Name = "LblInterazValue"
-        Me.LblInterazValue.Size = New System.Drawing.Size(206, 60)
-        Me.PictureBox9.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PictureBox9.Name = "PictureBox9"
-        Me.PictureBox9.Size = New System.Drawing.Size(200, 30)
-        Me.PictureBox9.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.LblInterazValue.Size = New System.Drawing.Size(101, 60)
         Me.LblEsitoInteraz.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblEsitoInteraz.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblEsitoInteraz.Name = "LblEsitoInteraz"
-        Me.LblEsitoInteraz.Size = New System.Drawing.Size(206, 30)
+        Me.LblEsitoInteraz.Size = New System.Drawing.Size(307, 18)
         Me.TabPage1.Controls.Add(Me.GrbTorsBuckling)
         Me.TabPage1.Controls.Add(Me.GrbIvstifmin)
         Me.TabPage1.Controls.Add(Me.GrbCheckVertStiff)
@@ -2046,20 +2054,21 @@ Partial Class FormOutput
         Me.GrbTorsBuckling.Controls.Add(Me.DGV_LTBStiff)
         Me.GrbTorsBuckling.Location = New System.Drawing.Point(6, 6)
         Me.GrbTorsBuckling.Name = "GrbTorsBuckling"
-        Me.GrbTorsBuckling.Size = New System.Drawing.Size(556, 328)
+        Me.GrbTorsBuckling.Size = New System.Drawing.Size(556, 310)
         Me.GrbTorsBuckling.Text = "Torsional buckling of the stiffeners"
         Me.PicSigcrStif1.Location = New System.Drawing.Point(8, 20)
         Me.PicSigcrStif1.Name = "PicSigcrStif1"
-        Me.PicSigcrStif1.Size = New System.Drawing.Size(200, 40)
-        Me.PicSigcrStif1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.LblTBchekNotAv.Location = New System.Drawing.Point(8, 66)
+        Me.PicSigcrStif1.Size = New System.Drawing.Size(65, 18)
+        Me.PicSigcrStif1.Image = CType(resources.GetObject("PicSigcrStif1.Image"), System.Drawing.Image)
+        Me.PicSigcrStif1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
+        Me.LblTBchekNotAv.Location = New System.Drawing.Point(8, 48)
         Me.LblTBchekNotAv.Name = "LblTBchekNotAv"
         Me.LblTBchekNotAv.Size = New System.Drawing.Size(403, 18)
         Me.DGV_LTBStiff.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV_LTBStiff.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column8, Me.LeftWeb, Me.RightWeb, Me.TopLeftFlange, Me.TopRightFlange, Me.BottomLeftFlange, Me.BottomRightFlange, Me.VerticalStiff})
         Me.DGV_LTBStiff.ContextMenuStrip = Me.CMnuServiceDGV
         Me.DGV_LTBStiff.RowHeadersWidth = 24
-        Me.DGV_LTBStiff.Location = New System.Drawing.Point(8, 90)
+        Me.DGV_LTBStiff.Location = New System.Drawing.Point(8, 72)
         Me.DGV_LTBStiff.Name = "DGV_LTBStiff"
         Me.DGV_LTBStiff.Size = New System.Drawing.Size(540, 230)
         Me.DGV_LTBStiff.TabIndex = 2
@@ -2069,19 +2078,20 @@ Partial Class FormOutput
         Me.GrbIvstifmin.Controls.Add(Me.LblCheckIstmin)
         Me.GrbIvstifmin.Location = New System.Drawing.Point(568, 6)
         Me.GrbIvstifmin.Name = "GrbIvstifmin"
-        Me.GrbIvstifmin.Size = New System.Drawing.Size(383, 196)
+        Me.GrbIvstifmin.Size = New System.Drawing.Size(383, 178)
         Me.GrbIvstifmin.Text = "Minimum stiffness of the vertical stiffener"
         Me.PictureBox16.Location = New System.Drawing.Point(8, 20)
         Me.PictureBox16.Name = "PictureBox16"
-        Me.PictureBox16.Size = New System.Drawing.Size(120, 40)
-        Me.PictureBox16.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.LblIvstG.Location = New System.Drawing.Point(8, 66)
+        Me.PictureBox16.Size = New System.Drawing.Size(81, 18)
+        Me.PictureBox16.Image = CType(resources.GetObject("PictureBox16.Image"), System.Drawing.Image)
+        Me.PictureBox16.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
+        Me.LblIvstG.Location = New System.Drawing.Point(8, 48)
         Me.LblIvstG.Name = "LblIvstG"
         Me.LblIvstG.Size = New System.Drawing.Size(367, 18)
-        Me.LblInfoah.Location = New System.Drawing.Point(8, 90)
+        Me.LblInfoah.Location = New System.Drawing.Point(8, 72)
         Me.LblInfoah.Name = "LblInfoah"
         Me.LblInfoah.Size = New System.Drawing.Size(277, 74)
-        Me.LblCheckIstmin.Location = New System.Drawing.Point(8, 170)
+        Me.LblCheckIstmin.Location = New System.Drawing.Point(8, 152)
         Me.LblCheckIstmin.Name = "LblCheckIstmin"
         Me.LblCheckIstmin.Size = New System.Drawing.Size(206, 18)
         Me.GrbCheckVertStiff.Controls.Add(Me.LblTLshape)
@@ -2095,9 +2105,9 @@ Partial Class FormOutput
         Me.GrbCheckVertStiff.Controls.Add(Me.PicSigcrStif2)
         Me.GrbCheckVertStiff.Controls.Add(Me.PictureBox18)
         Me.GrbCheckVertStiff.Controls.Add(Me.Label11)
-        Me.GrbCheckVertStiff.Location = New System.Drawing.Point(6, 340)
+        Me.GrbCheckVertStiff.Location = New System.Drawing.Point(6, 322)
         Me.GrbCheckVertStiff.Name = "GrbCheckVertStiff"
-        Me.GrbCheckVertStiff.Size = New System.Drawing.Size(674, 310)
+        Me.GrbCheckVertStiff.Size = New System.Drawing.Size(617, 310)
         Me.GrbCheckVertStiff.Text = "Strength and deflection of the vertical stiffener"
         Me.LblTLshape.Location = New System.Drawing.Point(8, 20)
         Me.LblTLshape.Name = "LblTLshape"
@@ -2126,16 +2136,19 @@ Partial Class FormOutput
         Me.LblCheckVertStiff.Size = New System.Drawing.Size(206, 18)
         Me.PicVertStiffCheck1.Location = New System.Drawing.Point(294, 20)
         Me.PicVertStiffCheck1.Name = "PicVertStiffCheck1"
-        Me.PicVertStiffCheck1.Size = New System.Drawing.Size(120, 40)
-        Me.PicVertStiffCheck1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.PicSigcrStif2.Location = New System.Drawing.Point(420, 20)
+        Me.PicVertStiffCheck1.Size = New System.Drawing.Size(109, 18)
+        Me.PicVertStiffCheck1.Image = CType(resources.GetObject("PicVertStiffCheck1.Image"), System.Drawing.Image)
+        Me.PicVertStiffCheck1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
+        Me.PicSigcrStif2.Location = New System.Drawing.Point(413, 20)
         Me.PicSigcrStif2.Name = "PicSigcrStif2"
-        Me.PicSigcrStif2.Size = New System.Drawing.Size(120, 40)
-        Me.PicSigcrStif2.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.PictureBox18.Location = New System.Drawing.Point(546, 20)
+        Me.PicSigcrStif2.Size = New System.Drawing.Size(65, 18)
+        Me.PicSigcrStif2.Image = CType(resources.GetObject("PicSigcrStif2.Image"), System.Drawing.Image)
+        Me.PicSigcrStif2.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
+        Me.PictureBox18.Location = New System.Drawing.Point(488, 20)
         Me.PictureBox18.Name = "PictureBox18"
-        Me.PictureBox18.Size = New System.Drawing.Size(120, 40)
-        Me.PictureBox18.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox18.Size = New System.Drawing.Size(86, 18)
+        Me.PictureBox18.Image = CType(resources.GetObject("PictureBox18.Image"), System.Drawing.Image)
+        Me.PictureBox18.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.Label11.Location = New System.Drawing.Point(8, 116)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(601, 186)
@@ -2163,7 +2176,7 @@ Partial Class FormOutput
         Me.GrbPioliResistenza.Controls.Add(Me.DGVFlussoEl)
         Me.GrbPioliResistenza.Location = New System.Drawing.Point(6, 6)
         Me.GrbPioliResistenza.Name = "GrbPioliResistenza"
-        Me.GrbPioliResistenza.Size = New System.Drawing.Size(536, 480)
+        Me.GrbPioliResistenza.Size = New System.Drawing.Size(536, 446)
         Me.GrbPioliResistenza.Text = "Resistance of the studs"
         Me.LblDpioli.Location = New System.Drawing.Point(8, 20)
         Me.LblDpioli.Name = "LblDpioli"
@@ -2193,36 +2206,38 @@ Partial Class FormOutput
         Me.LblNpioli.Name = "LblNpioli"
         Me.LblNpioli.Size = New System.Drawing.Size(169, 18)
         Me.TblLayoutPrd12.ColumnCount = 2
-        Me.TblLayoutPrd12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 126.0!))
+        Me.TblLayoutPrd12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 228.0!))
         Me.TblLayoutPrd12.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 89.0!))
         Me.TblLayoutPrd12.Controls.Add(Me.PictureBox6, 0, 0)
         Me.TblLayoutPrd12.Controls.Add(Me.LblPRd1, 1, 0)
         Me.TblLayoutPrd12.Controls.Add(Me.PictureBox7, 0, 1)
         Me.TblLayoutPrd12.Controls.Add(Me.LblPRd2, 1, 1)
         Me.TblLayoutPrd12.RowCount = 2
-        Me.TblLayoutPrd12.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
-        Me.TblLayoutPrd12.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.TblLayoutPrd12.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
+        Me.TblLayoutPrd12.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
         Me.TblLayoutPrd12.Location = New System.Drawing.Point(8, 92)
         Me.TblLayoutPrd12.Name = "TblLayoutPrd12"
-        Me.TblLayoutPrd12.Size = New System.Drawing.Size(215, 72)
-        Me.PictureBox6.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TblLayoutPrd12.Size = New System.Drawing.Size(317, 56)
+        Me.PictureBox6.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.PictureBox6.Name = "PictureBox6"
-        Me.PictureBox6.Size = New System.Drawing.Size(120, 30)
-        Me.PictureBox6.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox6.Size = New System.Drawing.Size(164, 18)
+        Me.PictureBox6.Image = CType(resources.GetObject("PictureBox6.Image"), System.Drawing.Image)
+        Me.PictureBox6.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.LblPRd1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblPRd1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblPRd1.Name = "LblPRd1"
-        Me.LblPRd1.Size = New System.Drawing.Size(83, 30)
-        Me.PictureBox7.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.LblPRd1.Size = New System.Drawing.Size(83, 22)
+        Me.PictureBox7.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.PictureBox7.Name = "PictureBox7"
-        Me.PictureBox7.Size = New System.Drawing.Size(120, 30)
-        Me.PictureBox7.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox7.Size = New System.Drawing.Size(218, 18)
+        Me.PictureBox7.Image = CType(resources.GetObject("PictureBox7.Image"), System.Drawing.Image)
+        Me.PictureBox7.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.LblPRd2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblPRd2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblPRd2.Name = "LblPRd2"
-        Me.LblPRd2.Size = New System.Drawing.Size(83, 30)
+        Me.LblPRd2.Size = New System.Drawing.Size(83, 22)
         Me.TblLayautFlussi.ColumnCount = 5
-        Me.TblLayautFlussi.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 86.0!))
+        Me.TblLayautFlussi.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 46.0!))
         Me.TblLayautFlussi.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 68.0!))
         Me.TblLayautFlussi.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
         Me.TblLayautFlussi.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 166.0!))
@@ -2237,13 +2252,14 @@ Partial Class FormOutput
         Me.TblLayautFlussi.RowCount = 2
         Me.TblLayautFlussi.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 46.0!))
         Me.TblLayautFlussi.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
-        Me.TblLayautFlussi.Location = New System.Drawing.Point(8, 170)
+        Me.TblLayautFlussi.Location = New System.Drawing.Point(8, 154)
         Me.TblLayautFlussi.Name = "TblLayautFlussi"
-        Me.TblLayautFlussi.Size = New System.Drawing.Size(462, 70)
-        Me.PictureBox4.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TblLayautFlussi.Size = New System.Drawing.Size(422, 70)
+        Me.PictureBox4.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.PictureBox4.Name = "PictureBox4"
-        Me.PictureBox4.Size = New System.Drawing.Size(80, 40)
-        Me.PictureBox4.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox4.Size = New System.Drawing.Size(36, 18)
+        Me.PictureBox4.Image = CType(resources.GetObject("PictureBox4.Image"), System.Drawing.Image)
+        Me.PictureBox4.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.LblVLEd.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblVLEd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblVLEd.Name = "LblVLEd"
@@ -2263,16 +2279,17 @@ Partial Class FormOutput
         Me.LblPioliSluOk.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblPioliSluOk.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblPioliSluOk.Name = "LblPioliSluOk"
-        Me.LblPioliSluOk.Size = New System.Drawing.Size(456, 18)
-        Me.PictureBox15.Location = New System.Drawing.Point(8, 246)
+        Me.LblPioliSluOk.Size = New System.Drawing.Size(416, 18)
+        Me.PictureBox15.Location = New System.Drawing.Point(8, 230)
         Me.PictureBox15.Name = "PictureBox15"
-        Me.PictureBox15.Size = New System.Drawing.Size(120, 40)
-        Me.PictureBox15.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox15.Size = New System.Drawing.Size(92, 18)
+        Me.PictureBox15.Image = CType(resources.GetObject("PictureBox15.Image"), System.Drawing.Image)
+        Me.PictureBox15.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.DGVFlussoEl.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGVFlussoEl.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Fase, Me.Taglio, Me.MomStatico, Me.MomInerzia, Me.FlussoEl})
         Me.DGVFlussoEl.ContextMenuStrip = Me.CMnuServiceDGV
         Me.DGVFlussoEl.RowHeadersWidth = 24
-        Me.DGVFlussoEl.Location = New System.Drawing.Point(8, 292)
+        Me.DGVFlussoEl.Location = New System.Drawing.Point(8, 258)
         Me.DGVFlussoEl.Name = "DGVFlussoEl"
         Me.DGVFlussoEl.Size = New System.Drawing.Size(520, 180)
         Me.DGVFlussoEl.TabIndex = 12
@@ -2446,206 +2463,13 @@ Partial Class FormOutput
         Me.LblMplRd.Name = "LblMplRd"
         Me.LblMplRd.Size = New System.Drawing.Size(18, 18)
         Me.LblMplRd.Text = "--"
-        Me.TabSLF1.Controls.Add(Me.GrbPioliFatica)
         Me.TabSLF1.Controls.Add(Me.GrbArmFatica)
+        Me.TabSLF1.Controls.Add(Me.GrbPioliFatica)
         Me.TabSLF1.Name = "TabSLF1"
         Me.TabSLF1.TabIndex = 9
         Me.TabSLF1.AutoScroll = True
         Me.TabSLF1.UseVisualStyleBackColor = True
         Me.TabSLF1.Text = "Fatigue: studs and bars"
-        Me.GrbPioliFatica.Controls.Add(Me.Label65)
-        Me.GrbPioliFatica.Controls.Add(Me.Label68)
-        Me.GrbPioliFatica.Controls.Add(Me.PictureBox10)
-        Me.GrbPioliFatica.Controls.Add(Me.Label69)
-        Me.GrbPioliFatica.Controls.Add(Me.Label40)
-        Me.GrbPioliFatica.Controls.Add(Me.LblDTauC)
-        Me.GrbPioliFatica.Controls.Add(Me.Label49)
-        Me.GrbPioliFatica.Controls.Add(Me.LblDSigmaC)
-        Me.GrbPioliFatica.Controls.Add(Me.Label50)
-        Me.GrbPioliFatica.Controls.Add(Me.LblGammaMfs)
-        Me.GrbPioliFatica.Controls.Add(Me.Label51)
-        Me.GrbPioliFatica.Controls.Add(Me.LblGammaMf)
-        Me.GrbPioliFatica.Controls.Add(Me.Label52)
-        Me.GrbPioliFatica.Controls.Add(Me.LblGammaFf_pioli)
-        Me.GrbPioliFatica.Controls.Add(Me.Label53)
-        Me.GrbPioliFatica.Controls.Add(Me.LblLambdaV)
-        Me.GrbPioliFatica.Controls.Add(Me.Label54)
-        Me.GrbPioliFatica.Controls.Add(Me.LblLambda)
-        Me.GrbPioliFatica.Controls.Add(Me.Label55)
-        Me.GrbPioliFatica.Controls.Add(Me.LblDTauP)
-        Me.GrbPioliFatica.Controls.Add(Me.Label58)
-        Me.GrbPioliFatica.Controls.Add(Me.LblDSigP)
-        Me.GrbPioliFatica.Controls.Add(Me.Label59)
-        Me.GrbPioliFatica.Controls.Add(Me.LblDTauE)
-        Me.GrbPioliFatica.Controls.Add(Me.Label60)
-        Me.GrbPioliFatica.Controls.Add(Me.LblDSigE)
-        Me.GrbPioliFatica.Controls.Add(Me.Label61)
-        Me.GrbPioliFatica.Controls.Add(Me.LblDTE_DTc)
-        Me.GrbPioliFatica.Controls.Add(Me.Label62)
-        Me.GrbPioliFatica.Controls.Add(Me.LblDSE_DSc)
-        Me.GrbPioliFatica.Controls.Add(Me.Label63)
-        Me.GrbPioliFatica.Controls.Add(Me.LblDSEDTE_DScDTc)
-        Me.GrbPioliFatica.Controls.Add(Me.Label64)
-        Me.GrbPioliFatica.Controls.Add(Me.LblChekPioliFatica)
-        Me.GrbPioliFatica.Controls.Add(Me.TblLayoutPioliFatica1)
-        Me.GrbPioliFatica.Location = New System.Drawing.Point(6, 6)
-        Me.GrbPioliFatica.Name = "GrbPioliFatica"
-        Me.GrbPioliFatica.Size = New System.Drawing.Size(375, 504)
-        Me.GrbPioliFatica.Text = "Fatigue of the studs"
-        Me.Label65.Location = New System.Drawing.Point(8, 20)
-        Me.Label65.Name = "Label65"
-        Me.Label65.Size = New System.Drawing.Size(129, 18)
-        Me.Label65.Text = "Stresses in N/mm²"
-        Me.Label68.Location = New System.Drawing.Point(266, 20)
-        Me.Label68.Name = "Label68"
-        Me.Label68.Size = New System.Drawing.Size(101, 18)
-        Me.Label68.Text = "EN 1994-2, 6.8"
-        Me.PictureBox10.Location = New System.Drawing.Point(8, 44)
-        Me.PictureBox10.Name = "PictureBox10"
-        Me.PictureBox10.Size = New System.Drawing.Size(120, 40)
-        Me.PictureBox10.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.Label69.Location = New System.Drawing.Point(266, 55)
-        Me.Label69.Name = "Label69"
-        Me.Label69.Size = New System.Drawing.Size(9, 18)
-        Me.Label69.Text = ""
-        Me.Label40.Location = New System.Drawing.Point(8, 90)
-        Me.Label40.Name = "Label40"
-        Me.Label40.Size = New System.Drawing.Size(34, 18)
-        Me.Label40.Text = "ΔτC"
-        Me.LblDTauC.Location = New System.Drawing.Point(266, 90)
-        Me.LblDTauC.Name = "LblDTauC"
-        Me.LblDTauC.Size = New System.Drawing.Size(18, 18)
-        Me.LblDTauC.Text = "--"
-        Me.Label49.Location = New System.Drawing.Point(8, 114)
-        Me.Label49.Name = "Label49"
-        Me.Label49.Size = New System.Drawing.Size(34, 18)
-        Me.Label49.Text = "ΔσC"
-        Me.LblDSigmaC.Location = New System.Drawing.Point(266, 114)
-        Me.LblDSigmaC.Name = "LblDSigmaC"
-        Me.LblDSigmaC.Size = New System.Drawing.Size(18, 18)
-        Me.LblDSigmaC.Text = "--"
-        Me.Label50.Location = New System.Drawing.Point(8, 138)
-        Me.Label50.Name = "Label50"
-        Me.Label50.Size = New System.Drawing.Size(43, 18)
-        Me.Label50.Text = "γMf,s"
-        Me.LblGammaMfs.Location = New System.Drawing.Point(266, 138)
-        Me.LblGammaMfs.Name = "LblGammaMfs"
-        Me.LblGammaMfs.Size = New System.Drawing.Size(18, 18)
-        Me.LblGammaMfs.Text = "--"
-        Me.Label51.Location = New System.Drawing.Point(8, 162)
-        Me.Label51.Name = "Label51"
-        Me.Label51.Size = New System.Drawing.Size(32, 18)
-        Me.Label51.Text = "γMf"
-        Me.LblGammaMf.Location = New System.Drawing.Point(266, 162)
-        Me.LblGammaMf.Name = "LblGammaMf"
-        Me.LblGammaMf.Size = New System.Drawing.Size(18, 18)
-        Me.LblGammaMf.Text = "--"
-        Me.Label52.Location = New System.Drawing.Point(8, 186)
-        Me.Label52.Name = "Label52"
-        Me.Label52.Size = New System.Drawing.Size(29, 18)
-        Me.Label52.Text = "γFf"
-        Me.LblGammaFf_pioli.Location = New System.Drawing.Point(266, 186)
-        Me.LblGammaFf_pioli.Name = "LblGammaFf_pioli"
-        Me.LblGammaFf_pioli.Size = New System.Drawing.Size(18, 18)
-        Me.LblGammaFf_pioli.Text = "--"
-        Me.Label53.Location = New System.Drawing.Point(8, 210)
-        Me.Label53.Name = "Label53"
-        Me.Label53.Size = New System.Drawing.Size(25, 18)
-        Me.Label53.Text = "λv"
-        Me.LblLambdaV.Location = New System.Drawing.Point(266, 210)
-        Me.LblLambdaV.Name = "LblLambdaV"
-        Me.LblLambdaV.Size = New System.Drawing.Size(18, 18)
-        Me.LblLambdaV.Text = "--"
-        Me.Label54.Location = New System.Drawing.Point(8, 234)
-        Me.Label54.Name = "Label54"
-        Me.Label54.Size = New System.Drawing.Size(17, 18)
-        Me.Label54.Text = "λ"
-        Me.LblLambda.Location = New System.Drawing.Point(266, 234)
-        Me.LblLambda.Name = "LblLambda"
-        Me.LblLambda.Size = New System.Drawing.Size(18, 18)
-        Me.LblLambda.Text = "--"
-        Me.Label55.Location = New System.Drawing.Point(8, 258)
-        Me.Label55.Name = "Label55"
-        Me.Label55.Size = New System.Drawing.Size(33, 18)
-        Me.Label55.Text = "Δτp"
-        Me.LblDTauP.Location = New System.Drawing.Point(266, 258)
-        Me.LblDTauP.Name = "LblDTauP"
-        Me.LblDTauP.Size = New System.Drawing.Size(18, 18)
-        Me.LblDTauP.Text = "--"
-        Me.Label58.Location = New System.Drawing.Point(8, 282)
-        Me.Label58.Name = "Label58"
-        Me.Label58.Size = New System.Drawing.Size(33, 18)
-        Me.Label58.Text = "Δσp"
-        Me.LblDSigP.Location = New System.Drawing.Point(266, 282)
-        Me.LblDSigP.Name = "LblDSigP"
-        Me.LblDSigP.Size = New System.Drawing.Size(18, 18)
-        Me.LblDSigP.Text = "--"
-        Me.Label59.Location = New System.Drawing.Point(8, 306)
-        Me.Label59.Name = "Label59"
-        Me.Label59.Size = New System.Drawing.Size(45, 18)
-        Me.Label59.Text = "ΔτE,2"
-        Me.LblDTauE.Location = New System.Drawing.Point(266, 306)
-        Me.LblDTauE.Name = "LblDTauE"
-        Me.LblDTauE.Size = New System.Drawing.Size(18, 18)
-        Me.LblDTauE.Text = "--"
-        Me.Label60.Location = New System.Drawing.Point(8, 330)
-        Me.Label60.Name = "Label60"
-        Me.Label60.Size = New System.Drawing.Size(45, 18)
-        Me.Label60.Text = "ΔσE,2"
-        Me.LblDSigE.Location = New System.Drawing.Point(266, 330)
-        Me.LblDSigE.Name = "LblDSigE"
-        Me.LblDSigE.Size = New System.Drawing.Size(18, 18)
-        Me.LblDSigE.Text = "--"
-        Me.Label61.Location = New System.Drawing.Point(8, 354)
-        Me.Label61.Name = "Label61"
-        Me.Label61.Size = New System.Drawing.Size(157, 18)
-        Me.Label61.Text = "γFf ΔτE,2 / (ΔτC/γMf,s)"
-        Me.LblDTE_DTc.Location = New System.Drawing.Point(266, 354)
-        Me.LblDTE_DTc.Name = "LblDTE_DTc"
-        Me.LblDTE_DTc.Size = New System.Drawing.Size(18, 18)
-        Me.LblDTE_DTc.Text = "--"
-        Me.Label62.Location = New System.Drawing.Point(8, 378)
-        Me.Label62.Name = "Label62"
-        Me.Label62.Size = New System.Drawing.Size(146, 18)
-        Me.Label62.Text = "γFf ΔσE,2 / (ΔσC/γMf)"
-        Me.LblDSE_DSc.Location = New System.Drawing.Point(266, 378)
-        Me.LblDSE_DSc.Name = "LblDSE_DSc"
-        Me.LblDSE_DSc.Size = New System.Drawing.Size(18, 18)
-        Me.LblDSE_DSc.Text = "--"
-        Me.Label63.Location = New System.Drawing.Point(8, 402)
-        Me.Label63.Name = "Label63"
-        Me.Label63.Size = New System.Drawing.Size(78, 18)
-        Me.Label63.Text = "Interaction"
-        Me.LblDSEDTE_DScDTc.Location = New System.Drawing.Point(266, 402)
-        Me.LblDSEDTE_DScDTc.Name = "LblDSEDTE_DScDTc"
-        Me.LblDSEDTE_DScDTc.Size = New System.Drawing.Size(18, 18)
-        Me.LblDSEDTE_DScDTc.Text = "--"
-        Me.Label64.Location = New System.Drawing.Point(8, 426)
-        Me.Label64.Name = "Label64"
-        Me.Label64.Size = New System.Drawing.Size(47, 18)
-        Me.Label64.Text = "Check"
-        Me.LblChekPioliFatica.Location = New System.Drawing.Point(266, 426)
-        Me.LblChekPioliFatica.Name = "LblChekPioliFatica"
-        Me.LblChekPioliFatica.Size = New System.Drawing.Size(18, 18)
-        Me.LblChekPioliFatica.Text = "--"
-        Me.TblLayoutPioliFatica1.ColumnCount = 2
-        Me.TblLayoutPioliFatica1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 126.0!))
-        Me.TblLayoutPioliFatica1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 126.0!))
-        Me.TblLayoutPioliFatica1.Controls.Add(Me.PictureBox13, 0, 0)
-        Me.TblLayoutPioliFatica1.Controls.Add(Me.PictureBox14, 1, 0)
-        Me.TblLayoutPioliFatica1.RowCount = 1
-        Me.TblLayoutPioliFatica1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 46.0!))
-        Me.TblLayoutPioliFatica1.Location = New System.Drawing.Point(8, 450)
-        Me.TblLayoutPioliFatica1.Name = "TblLayoutPioliFatica1"
-        Me.TblLayoutPioliFatica1.Size = New System.Drawing.Size(252, 46)
-        Me.PictureBox13.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PictureBox13.Name = "PictureBox13"
-        Me.PictureBox13.Size = New System.Drawing.Size(120, 40)
-        Me.PictureBox13.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
-        Me.PictureBox14.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PictureBox14.Name = "PictureBox14"
-        Me.PictureBox14.Size = New System.Drawing.Size(120, 40)
-        Me.PictureBox14.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.GrbArmFatica.Controls.Add(Me.Label124)
         Me.GrbArmFatica.Controls.Add(Me.Label125)
         Me.GrbArmFatica.Controls.Add(Me.Label126)
@@ -2681,7 +2505,7 @@ Partial Class FormOutput
         Me.GrbArmFatica.Controls.Add(Me.LblChkFaticaArmatura)
         Me.GrbArmFatica.Controls.Add(Me.Label122)
         Me.GrbArmFatica.Controls.Add(Me.TableLayoutPanel1)
-        Me.GrbArmFatica.Location = New System.Drawing.Point(387, 6)
+        Me.GrbArmFatica.Location = New System.Drawing.Point(6, 6)
         Me.GrbArmFatica.Name = "GrbArmFatica"
         Me.GrbArmFatica.Size = New System.Drawing.Size(362, 362)
         Me.GrbArmFatica.Text = "Fatigue of the reinforcing bars"
@@ -2840,6 +2664,199 @@ Partial Class FormOutput
         Me.LblDSE_DSR.Name = "LblDSE_DSR"
         Me.LblDSE_DSR.Size = New System.Drawing.Size(18, 40)
         Me.LblDSE_DSR.Text = "--"
+        Me.GrbPioliFatica.Controls.Add(Me.Label65)
+        Me.GrbPioliFatica.Controls.Add(Me.Label68)
+        Me.GrbPioliFatica.Controls.Add(Me.PictureBox10)
+        Me.GrbPioliFatica.Controls.Add(Me.Label69)
+        Me.GrbPioliFatica.Controls.Add(Me.Label40)
+        Me.GrbPioliFatica.Controls.Add(Me.LblDTauC)
+        Me.GrbPioliFatica.Controls.Add(Me.Label49)
+        Me.GrbPioliFatica.Controls.Add(Me.LblDSigmaC)
+        Me.GrbPioliFatica.Controls.Add(Me.Label50)
+        Me.GrbPioliFatica.Controls.Add(Me.LblGammaMfs)
+        Me.GrbPioliFatica.Controls.Add(Me.Label51)
+        Me.GrbPioliFatica.Controls.Add(Me.LblGammaMf)
+        Me.GrbPioliFatica.Controls.Add(Me.Label52)
+        Me.GrbPioliFatica.Controls.Add(Me.LblGammaFf_pioli)
+        Me.GrbPioliFatica.Controls.Add(Me.Label53)
+        Me.GrbPioliFatica.Controls.Add(Me.LblLambdaV)
+        Me.GrbPioliFatica.Controls.Add(Me.Label54)
+        Me.GrbPioliFatica.Controls.Add(Me.LblLambda)
+        Me.GrbPioliFatica.Controls.Add(Me.Label55)
+        Me.GrbPioliFatica.Controls.Add(Me.LblDTauP)
+        Me.GrbPioliFatica.Controls.Add(Me.Label58)
+        Me.GrbPioliFatica.Controls.Add(Me.LblDSigP)
+        Me.GrbPioliFatica.Controls.Add(Me.Label59)
+        Me.GrbPioliFatica.Controls.Add(Me.LblDTauE)
+        Me.GrbPioliFatica.Controls.Add(Me.Label60)
+        Me.GrbPioliFatica.Controls.Add(Me.LblDSigE)
+        Me.GrbPioliFatica.Controls.Add(Me.Label61)
+        Me.GrbPioliFatica.Controls.Add(Me.LblDTE_DTc)
+        Me.GrbPioliFatica.Controls.Add(Me.Label62)
+        Me.GrbPioliFatica.Controls.Add(Me.LblDSE_DSc)
+        Me.GrbPioliFatica.Controls.Add(Me.Label63)
+        Me.GrbPioliFatica.Controls.Add(Me.LblDSEDTE_DScDTc)
+        Me.GrbPioliFatica.Controls.Add(Me.Label64)
+        Me.GrbPioliFatica.Controls.Add(Me.LblChekPioliFatica)
+        Me.GrbPioliFatica.Controls.Add(Me.TblLayoutPioliFatica1)
+        Me.GrbPioliFatica.Location = New System.Drawing.Point(374, 6)
+        Me.GrbPioliFatica.Name = "GrbPioliFatica"
+        Me.GrbPioliFatica.Size = New System.Drawing.Size(375, 504)
+        Me.GrbPioliFatica.Text = "Fatigue of the studs"
+        Me.Label65.Location = New System.Drawing.Point(8, 20)
+        Me.Label65.Name = "Label65"
+        Me.Label65.Size = New System.Drawing.Size(129, 18)
+        Me.Label65.Text = "Stresses in N/mm²"
+        Me.Label68.Location = New System.Drawing.Point(266, 20)
+        Me.Label68.Name = "Label68"
+        Me.Label68.Size = New System.Drawing.Size(101, 18)
+        Me.Label68.Text = "EN 1994-2, 6.8"
+        Me.PictureBox10.Location = New System.Drawing.Point(8, 44)
+        Me.PictureBox10.Name = "PictureBox10"
+        Me.PictureBox10.Size = New System.Drawing.Size(120, 40)
+        Me.PictureBox10.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.Label69.Location = New System.Drawing.Point(266, 55)
+        Me.Label69.Name = "Label69"
+        Me.Label69.Size = New System.Drawing.Size(9, 18)
+        Me.Label69.Text = ""
+        Me.Label40.Location = New System.Drawing.Point(8, 90)
+        Me.Label40.Name = "Label40"
+        Me.Label40.Size = New System.Drawing.Size(34, 18)
+        Me.Label40.Text = "ΔτC"
+        Me.LblDTauC.Location = New System.Drawing.Point(266, 90)
+        Me.LblDTauC.Name = "LblDTauC"
+        Me.LblDTauC.Size = New System.Drawing.Size(18, 18)
+        Me.LblDTauC.Text = "--"
+        Me.Label49.Location = New System.Drawing.Point(8, 114)
+        Me.Label49.Name = "Label49"
+        Me.Label49.Size = New System.Drawing.Size(34, 18)
+        Me.Label49.Text = "ΔσC"
+        Me.LblDSigmaC.Location = New System.Drawing.Point(266, 114)
+        Me.LblDSigmaC.Name = "LblDSigmaC"
+        Me.LblDSigmaC.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSigmaC.Text = "--"
+        Me.Label50.Location = New System.Drawing.Point(8, 138)
+        Me.Label50.Name = "Label50"
+        Me.Label50.Size = New System.Drawing.Size(43, 18)
+        Me.Label50.Text = "γMf,s"
+        Me.LblGammaMfs.Location = New System.Drawing.Point(266, 138)
+        Me.LblGammaMfs.Name = "LblGammaMfs"
+        Me.LblGammaMfs.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaMfs.Text = "--"
+        Me.Label51.Location = New System.Drawing.Point(8, 162)
+        Me.Label51.Name = "Label51"
+        Me.Label51.Size = New System.Drawing.Size(32, 18)
+        Me.Label51.Text = "γMf"
+        Me.LblGammaMf.Location = New System.Drawing.Point(266, 162)
+        Me.LblGammaMf.Name = "LblGammaMf"
+        Me.LblGammaMf.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaMf.Text = "--"
+        Me.Label52.Location = New System.Drawing.Point(8, 186)
+        Me.Label52.Name = "Label52"
+        Me.Label52.Size = New System.Drawing.Size(29, 18)
+        Me.Label52.Text = "γFf"
+        Me.LblGammaFf_pioli.Location = New System.Drawing.Point(266, 186)
+        Me.LblGammaFf_pioli.Name = "LblGammaFf_pioli"
+        Me.LblGammaFf_pioli.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaFf_pioli.Text = "--"
+        Me.Label53.Location = New System.Drawing.Point(8, 210)
+        Me.Label53.Name = "Label53"
+        Me.Label53.Size = New System.Drawing.Size(25, 18)
+        Me.Label53.Text = "λv"
+        Me.LblLambdaV.Location = New System.Drawing.Point(266, 210)
+        Me.LblLambdaV.Name = "LblLambdaV"
+        Me.LblLambdaV.Size = New System.Drawing.Size(18, 18)
+        Me.LblLambdaV.Text = "--"
+        Me.Label54.Location = New System.Drawing.Point(8, 234)
+        Me.Label54.Name = "Label54"
+        Me.Label54.Size = New System.Drawing.Size(17, 18)
+        Me.Label54.Text = "λ"
+        Me.LblLambda.Location = New System.Drawing.Point(266, 234)
+        Me.LblLambda.Name = "LblLambda"
+        Me.LblLambda.Size = New System.Drawing.Size(18, 18)
+        Me.LblLambda.Text = "--"
+        Me.Label55.Location = New System.Drawing.Point(8, 258)
+        Me.Label55.Name = "Label55"
+        Me.Label55.Size = New System.Drawing.Size(33, 18)
+        Me.Label55.Text = "Δτp"
+        Me.LblDTauP.Location = New System.Drawing.Point(266, 258)
+        Me.LblDTauP.Name = "LblDTauP"
+        Me.LblDTauP.Size = New System.Drawing.Size(18, 18)
+        Me.LblDTauP.Text = "--"
+        Me.Label58.Location = New System.Drawing.Point(8, 282)
+        Me.Label58.Name = "Label58"
+        Me.Label58.Size = New System.Drawing.Size(33, 18)
+        Me.Label58.Text = "Δσp"
+        Me.LblDSigP.Location = New System.Drawing.Point(266, 282)
+        Me.LblDSigP.Name = "LblDSigP"
+        Me.LblDSigP.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSigP.Text = "--"
+        Me.Label59.Location = New System.Drawing.Point(8, 306)
+        Me.Label59.Name = "Label59"
+        Me.Label59.Size = New System.Drawing.Size(45, 18)
+        Me.Label59.Text = "ΔτE,2"
+        Me.LblDTauE.Location = New System.Drawing.Point(266, 306)
+        Me.LblDTauE.Name = "LblDTauE"
+        Me.LblDTauE.Size = New System.Drawing.Size(18, 18)
+        Me.LblDTauE.Text = "--"
+        Me.Label60.Location = New System.Drawing.Point(8, 330)
+        Me.Label60.Name = "Label60"
+        Me.Label60.Size = New System.Drawing.Size(45, 18)
+        Me.Label60.Text = "ΔσE,2"
+        Me.LblDSigE.Location = New System.Drawing.Point(266, 330)
+        Me.LblDSigE.Name = "LblDSigE"
+        Me.LblDSigE.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSigE.Text = "--"
+        Me.Label61.Location = New System.Drawing.Point(8, 354)
+        Me.Label61.Name = "Label61"
+        Me.Label61.Size = New System.Drawing.Size(157, 18)
+        Me.Label61.Text = "γFf ΔτE,2 / (ΔτC/γMf,s)"
+        Me.LblDTE_DTc.Location = New System.Drawing.Point(266, 354)
+        Me.LblDTE_DTc.Name = "LblDTE_DTc"
+        Me.LblDTE_DTc.Size = New System.Drawing.Size(18, 18)
+        Me.LblDTE_DTc.Text = "--"
+        Me.Label62.Location = New System.Drawing.Point(8, 378)
+        Me.Label62.Name = "Label62"
+        Me.Label62.Size = New System.Drawing.Size(146, 18)
+        Me.Label62.Text = "γFf ΔσE,2 / (ΔσC/γMf)"
+        Me.LblDSE_DSc.Location = New System.Drawing.Point(266, 378)
+        Me.LblDSE_DSc.Name = "LblDSE_DSc"
+        Me.LblDSE_DSc.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSE_DSc.Text = "--"
+        Me.Label63.Location = New System.Drawing.Point(8, 402)
+        Me.Label63.Name = "Label63"
+        Me.Label63.Size = New System.Drawing.Size(78, 18)
+        Me.Label63.Text = "Interaction"
+        Me.LblDSEDTE_DScDTc.Location = New System.Drawing.Point(266, 402)
+        Me.LblDSEDTE_DScDTc.Name = "LblDSEDTE_DScDTc"
+        Me.LblDSEDTE_DScDTc.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSEDTE_DScDTc.Text = "--"
+        Me.Label64.Location = New System.Drawing.Point(8, 426)
+        Me.Label64.Name = "Label64"
+        Me.Label64.Size = New System.Drawing.Size(47, 18)
+        Me.Label64.Text = "Check"
+        Me.LblChekPioliFatica.Location = New System.Drawing.Point(266, 426)
+        Me.LblChekPioliFatica.Name = "LblChekPioliFatica"
+        Me.LblChekPioliFatica.Size = New System.Drawing.Size(18, 18)
+        Me.LblChekPioliFatica.Text = "--"
+        Me.TblLayoutPioliFatica1.ColumnCount = 2
+        Me.TblLayoutPioliFatica1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 126.0!))
+        Me.TblLayoutPioliFatica1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 126.0!))
+        Me.TblLayoutPioliFatica1.Controls.Add(Me.PictureBox13, 0, 0)
+        Me.TblLayoutPioliFatica1.Controls.Add(Me.PictureBox14, 1, 0)
+        Me.TblLayoutPioliFatica1.RowCount = 1
+        Me.TblLayoutPioliFatica1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 46.0!))
+        Me.TblLayoutPioliFatica1.Location = New System.Drawing.Point(8, 450)
+        Me.TblLayoutPioliFatica1.Name = "TblLayoutPioliFatica1"
+        Me.TblLayoutPioliFatica1.Size = New System.Drawing.Size(252, 46)
+        Me.PictureBox13.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PictureBox13.Name = "PictureBox13"
+        Me.PictureBox13.Size = New System.Drawing.Size(120, 40)
+        Me.PictureBox13.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox14.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PictureBox14.Name = "PictureBox14"
+        Me.PictureBox14.Size = New System.Drawing.Size(120, 40)
+        Me.PictureBox14.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.TabSLF2.Controls.Add(Me.Label10)
         Me.TabSLF2.Controls.Add(Me.GrbDatiFaticaCarpenteria)
         Me.TabSLF2.Controls.Add(Me.Label101)
@@ -2980,7 +2997,7 @@ Partial Class FormOutput
         Me.Label101.Name = "Label101"
         Me.Label101.Size = New System.Drawing.Size(129, 18)
         Me.Label101.Text = "Stresses in N/mm²"
-        Me.Label102.Location = New System.Drawing.Point(688, 30)
+        Me.Label102.Location = New System.Drawing.Point(705, 30)
         Me.Label102.Name = "Label102"
         Me.Label102.Size = New System.Drawing.Size(87, 18)
         Me.Label102.Text = "EN 1993-1-9"
@@ -2988,11 +3005,11 @@ Partial Class FormOutput
         Me.Label84.Name = "Label84"
         Me.Label84.Size = New System.Drawing.Size(24, 18)
         Me.Label84.Text = "γF"
-        Me.LblGammaFCarpenteria.Location = New System.Drawing.Point(583, 54)
+        Me.LblGammaFCarpenteria.Location = New System.Drawing.Point(705, 54)
         Me.LblGammaFCarpenteria.Name = "LblGammaFCarpenteria"
         Me.LblGammaFCarpenteria.Size = New System.Drawing.Size(18, 18)
         Me.LblGammaFCarpenteria.Text = "--"
-        Me.Label91.Location = New System.Drawing.Point(607, 54)
+        Me.Label91.Location = New System.Drawing.Point(798, 54)
         Me.Label91.Name = "Label91"
         Me.Label91.Size = New System.Drawing.Size(9, 18)
         Me.Label91.Text = ""
@@ -3000,11 +3017,11 @@ Partial Class FormOutput
         Me.Label85.Name = "Label85"
         Me.Label85.Size = New System.Drawing.Size(32, 18)
         Me.Label85.Text = "γMf"
-        Me.LblGammaMCarpenteria.Location = New System.Drawing.Point(591, 78)
+        Me.LblGammaMCarpenteria.Location = New System.Drawing.Point(705, 78)
         Me.LblGammaMCarpenteria.Name = "LblGammaMCarpenteria"
         Me.LblGammaMCarpenteria.Size = New System.Drawing.Size(18, 18)
         Me.LblGammaMCarpenteria.Text = "--"
-        Me.Label92.Location = New System.Drawing.Point(615, 78)
+        Me.Label92.Location = New System.Drawing.Point(798, 78)
         Me.Label92.Name = "Label92"
         Me.Label92.Size = New System.Drawing.Size(9, 18)
         Me.Label92.Text = ""
@@ -3012,11 +3029,11 @@ Partial Class FormOutput
         Me.Label86.Name = "Label86"
         Me.Label86.Size = New System.Drawing.Size(82, 18)
         Me.Label86.Text = "λ (bending)"
-        Me.LblLambdaCarpMom.Location = New System.Drawing.Point(641, 102)
+        Me.LblLambdaCarpMom.Location = New System.Drawing.Point(705, 102)
         Me.LblLambdaCarpMom.Name = "LblLambdaCarpMom"
         Me.LblLambdaCarpMom.Size = New System.Drawing.Size(18, 18)
         Me.LblLambdaCarpMom.Text = "--"
-        Me.Label93.Location = New System.Drawing.Point(665, 102)
+        Me.Label93.Location = New System.Drawing.Point(798, 102)
         Me.Label93.Name = "Label93"
         Me.Label93.Size = New System.Drawing.Size(9, 18)
         Me.Label93.Text = ""
@@ -3024,11 +3041,11 @@ Partial Class FormOutput
         Me.Label87.Name = "Label87"
         Me.Label87.Size = New System.Drawing.Size(66, 18)
         Me.Label87.Text = "λ (shear)"
-        Me.LblLambdaCarpShear.Location = New System.Drawing.Point(625, 126)
+        Me.LblLambdaCarpShear.Location = New System.Drawing.Point(705, 126)
         Me.LblLambdaCarpShear.Name = "LblLambdaCarpShear"
         Me.LblLambdaCarpShear.Size = New System.Drawing.Size(18, 18)
         Me.LblLambdaCarpShear.Text = "--"
-        Me.Label94.Location = New System.Drawing.Point(649, 126)
+        Me.Label94.Location = New System.Drawing.Point(798, 126)
         Me.Label94.Name = "Label94"
         Me.Label94.Size = New System.Drawing.Size(9, 18)
         Me.Label94.Text = ""
@@ -3036,11 +3053,11 @@ Partial Class FormOutput
         Me.Label88.Name = "Label88"
         Me.Label88.Size = New System.Drawing.Size(121, 18)
         Me.Label88.Text = "ks ΔσC top flange"
-        Me.LblksDsigRskPsup.Location = New System.Drawing.Point(680, 150)
+        Me.LblksDsigRskPsup.Location = New System.Drawing.Point(705, 150)
         Me.LblksDsigRskPsup.Name = "LblksDsigRskPsup"
         Me.LblksDsigRskPsup.Size = New System.Drawing.Size(18, 18)
         Me.LblksDsigRskPsup.Text = "--"
-        Me.Label95.Location = New System.Drawing.Point(704, 150)
+        Me.Label95.Location = New System.Drawing.Point(798, 150)
         Me.Label95.Name = "Label95"
         Me.Label95.Size = New System.Drawing.Size(55, 18)
         Me.Label95.Text = "N/mm²"
@@ -3052,7 +3069,7 @@ Partial Class FormOutput
         Me.LblksDsigRskPinf.Name = "LblksDsigRskPinf"
         Me.LblksDsigRskPinf.Size = New System.Drawing.Size(18, 18)
         Me.LblksDsigRskPinf.Text = "--"
-        Me.Label96.Location = New System.Drawing.Point(729, 174)
+        Me.Label96.Location = New System.Drawing.Point(798, 174)
         Me.Label96.Name = "Label96"
         Me.Label96.Size = New System.Drawing.Size(55, 18)
         Me.Label96.Text = "N/mm²"
@@ -3060,11 +3077,11 @@ Partial Class FormOutput
         Me.Label90.Name = "Label90"
         Me.Label90.Size = New System.Drawing.Size(29, 18)
         Me.Label90.Text = "γFf"
-        Me.LblGammaFf_carp.Location = New System.Drawing.Point(588, 198)
+        Me.LblGammaFf_carp.Location = New System.Drawing.Point(705, 198)
         Me.LblGammaFf_carp.Name = "LblGammaFf_carp"
         Me.LblGammaFf_carp.Size = New System.Drawing.Size(18, 18)
         Me.LblGammaFf_carp.Text = "--"
-        Me.Label97.Location = New System.Drawing.Point(612, 198)
+        Me.Label97.Location = New System.Drawing.Point(798, 198)
         Me.Label97.Name = "Label97"
         Me.Label97.Size = New System.Drawing.Size(9, 18)
         Me.Label97.Text = ""
@@ -3150,26 +3167,27 @@ Partial Class FormOutput
         Me.GrbWebBreathingLocalGlobal.Controls.Add(Me.TableLayoutPanel2)
         Me.GrbWebBreathingLocalGlobal.Location = New System.Drawing.Point(6, 460)
         Me.GrbWebBreathingLocalGlobal.Name = "GrbWebBreathingLocalGlobal"
-        Me.GrbWebBreathingLocalGlobal.Size = New System.Drawing.Size(671, 84)
+        Me.GrbWebBreathingLocalGlobal.Size = New System.Drawing.Size(680, 56)
         Me.GrbWebBreathingLocalGlobal.Text = "Result"
         Me.TableLayoutPanel2.ColumnCount = 2
-        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 206.0!))
+        Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 215.0!))
         Me.TableLayoutPanel2.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 449.0!))
         Me.TableLayoutPanel2.Controls.Add(Me.PictureBox8, 0, 0)
         Me.TableLayoutPanel2.Controls.Add(Me.LblCheckWebBreathing, 1, 0)
         Me.TableLayoutPanel2.RowCount = 1
-        Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 56.0!))
+        Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 28.0!))
         Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 20)
         Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
-        Me.TableLayoutPanel2.Size = New System.Drawing.Size(655, 56)
-        Me.PictureBox8.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel2.Size = New System.Drawing.Size(664, 28)
+        Me.PictureBox8.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.PictureBox8.Name = "PictureBox8"
-        Me.PictureBox8.Size = New System.Drawing.Size(200, 50)
-        Me.PictureBox8.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me.PictureBox8.Size = New System.Drawing.Size(205, 18)
+        Me.PictureBox8.Image = CType(resources.GetObject("PictureBox8.Image"), System.Drawing.Image)
+        Me.PictureBox8.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Normal
         Me.LblCheckWebBreathing.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblCheckWebBreathing.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblCheckWebBreathing.Name = "LblCheckWebBreathing"
-        Me.LblCheckWebBreathing.Size = New System.Drawing.Size(443, 50)
+        Me.LblCheckWebBreathing.Size = New System.Drawing.Size(443, 22)
         Me.NomeFibraDataGridViewTextBoxColumn.DataPropertyName = "NomeFibra"
         Me.NomeFibraDataGridViewTextBoxColumn.HeaderText = "Fibre"
         Me.NomeFibraDataGridViewTextBoxColumn.Name = "NomeFibraDataGridViewTextBoxColumn"
@@ -3324,7 +3342,7 @@ Partial Class FormOutput
         Me.DataGridViewTextBoxColumn3.Width = 77
         Me.Componente.HeaderText = "Flange"
         Me.Componente.Name = "Componente"
-        Me.Componente.Width = 63
+        Me.Componente.Width = 170
         Me.c.HeaderText = "c [mm]"
         Me.c.Name = "c"
         Me.c.Width = 65
@@ -3348,7 +3366,7 @@ Partial Class FormOutput
         Me.AeffShlBuck.Width = 129
         Me.DataGridViewTextBoxColumn21.HeaderText = ""
         Me.DataGridViewTextBoxColumn21.Name = "DataGridViewTextBoxColumn21"
-        Me.DataGridViewTextBoxColumn21.Width = 60
+        Me.DataGridViewTextBoxColumn21.Width = 140
         Me.SubPI.HeaderText = "I"
         Me.SubPI.Name = "SubPI"
         Me.SubPI.Width = 60
@@ -3372,7 +3390,7 @@ Partial Class FormOutput
         Me.SubPVII.Width = 60
         Me.DataGridViewTextBoxColumn22.HeaderText = ""
         Me.DataGridViewTextBoxColumn22.Name = "DataGridViewTextBoxColumn22"
-        Me.DataGridViewTextBoxColumn22.Width = 60
+        Me.DataGridViewTextBoxColumn22.Width = 80
         Me.TopSX.HeaderText = "Top left"
         Me.TopSX.Name = "TopSX"
         Me.TopSX.Width = 70
@@ -3387,7 +3405,7 @@ Partial Class FormOutput
         Me.BotDX.Width = 101
         Me.DataGridViewTextBoxColumn23.HeaderText = ""
         Me.DataGridViewTextBoxColumn23.Name = "DataGridViewTextBoxColumn23"
-        Me.DataGridViewTextBoxColumn23.Width = 60
+        Me.DataGridViewTextBoxColumn23.Width = 120
         Me.DataGridViewTextBoxColumn24.HeaderText = "Top left"
         Me.DataGridViewTextBoxColumn24.Name = "DataGridViewTextBoxColumn24"
         Me.DataGridViewTextBoxColumn24.Width = 70
@@ -3402,7 +3420,7 @@ Partial Class FormOutput
         Me.DataGridViewTextBoxColumn33.Width = 101
         Me.Label.HeaderText = ""
         Me.Label.Name = "Label"
-        Me.Label.Width = 60
+        Me.Label.Width = 90
         Me.WebPanel.HeaderText = "Web panel"
         Me.WebPanel.Name = "WebPanel"
         Me.WebPanel.Width = 88
@@ -3417,7 +3435,7 @@ Partial Class FormOutput
         Me.Column3.Width = 97
         Me.DataGridViewTextBoxColumn4.HeaderText = "Part"
         Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
-        Me.DataGridViewTextBoxColumn4.Width = 60
+        Me.DataGridViewTextBoxColumn4.Width = 110
         Me.DataGridViewTextBoxColumn5.HeaderText = "A [mm²]"
         Me.DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
         Me.DataGridViewTextBoxColumn5.Width = 76
@@ -3429,7 +3447,7 @@ Partial Class FormOutput
         Me.DataGridViewTextBoxColumn7.Width = 71
         Me.DataGridViewTextBoxColumn8.HeaderText = "Part"
         Me.DataGridViewTextBoxColumn8.Name = "DataGridViewTextBoxColumn8"
-        Me.DataGridViewTextBoxColumn8.Width = 60
+        Me.DataGridViewTextBoxColumn8.Width = 110
         Me.DataGridViewTextBoxColumn9.HeaderText = "A [mm²]"
         Me.DataGridViewTextBoxColumn9.Name = "DataGridViewTextBoxColumn9"
         Me.DataGridViewTextBoxColumn9.Width = 76
@@ -3441,7 +3459,7 @@ Partial Class FormOutput
         Me.DataGridViewTextBoxColumn11.Width = 71
         Me.DataGridViewTextBoxColumn12.HeaderText = ""
         Me.DataGridViewTextBoxColumn12.Name = "DataGridViewTextBoxColumn12"
-        Me.DataGridViewTextBoxColumn12.Width = 60
+        Me.DataGridViewTextBoxColumn12.Width = 100
         Me.DataGridViewTextBoxColumn13.HeaderText = "Stiffener 1"
         Me.DataGridViewTextBoxColumn13.Name = "DataGridViewTextBoxColumn13"
         Me.DataGridViewTextBoxColumn13.Width = 88
@@ -3453,19 +3471,19 @@ Partial Class FormOutput
         Me.DataGridViewTextBoxColumn15.Width = 71
         Me.DataGridViewTextBoxColumn16.HeaderText = "Plate"
         Me.DataGridViewTextBoxColumn16.Name = "DataGridViewTextBoxColumn16"
-        Me.DataGridViewTextBoxColumn16.Width = 60
+        Me.DataGridViewTextBoxColumn16.Width = 90
         Me.DataGridViewTextBoxColumn17.HeaderText = ""
         Me.DataGridViewTextBoxColumn17.Name = "DataGridViewTextBoxColumn17"
         Me.DataGridViewTextBoxColumn17.Width = 60
         Me.DataGridViewTextBoxColumn18.HeaderText = "Column"
         Me.DataGridViewTextBoxColumn18.Name = "DataGridViewTextBoxColumn18"
-        Me.DataGridViewTextBoxColumn18.Width = 69
+        Me.DataGridViewTextBoxColumn18.Width = 90
         Me.DataGridViewTextBoxColumn19.HeaderText = ""
         Me.DataGridViewTextBoxColumn19.Name = "DataGridViewTextBoxColumn19"
         Me.DataGridViewTextBoxColumn19.Width = 60
         Me.Column4.HeaderText = "Part"
         Me.Column4.Name = "Column4"
-        Me.Column4.Width = 60
+        Me.Column4.Width = 90
         Me.Column5.HeaderText = "A [mm²]"
         Me.Column5.Name = "Column5"
         Me.Column5.Width = 76
@@ -3477,7 +3495,7 @@ Partial Class FormOutput
         Me.Column7.Width = 71
         Me.Comp.HeaderText = "Part"
         Me.Comp.Name = "Comp"
-        Me.Comp.Width = 60
+        Me.Comp.Width = 140
         Me.A.HeaderText = "ΔA [mm²]"
         Me.A.Name = "A"
         Me.A.Width = 84
@@ -3489,7 +3507,7 @@ Partial Class FormOutput
         Me.Jy.Width = 71
         Me.DataGridViewTextBoxColumn20.HeaderText = ""
         Me.DataGridViewTextBoxColumn20.Name = "DataGridViewTextBoxColumn20"
-        Me.DataGridViewTextBoxColumn20.Width = 60
+        Me.DataGridViewTextBoxColumn20.Width = 90
         Me.F1.HeaderText = "Phase 1"
         Me.F1.Name = "F1"
         Me.F1.Width = 71
@@ -3510,7 +3528,7 @@ Partial Class FormOutput
         Me.Column9.Width = 132
         Me.Column8.HeaderText = ""
         Me.Column8.Name = "Column8"
-        Me.Column8.Width = 60
+        Me.Column8.Width = 70
         Me.LeftWeb.HeaderText = "Web left"
         Me.LeftWeb.Name = "LeftWeb"
         Me.LeftWeb.Width = 74
@@ -3537,25 +3555,25 @@ Partial Class FormOutput
         Me.Fase.Width = 60
         Me.Taglio.HeaderText = "V"
         Me.Taglio.Name = "Taglio"
-        Me.Taglio.Width = 60
+        Me.Taglio.Width = 90
         Me.MomStatico.HeaderText = "S"
         Me.MomStatico.Name = "MomStatico"
-        Me.MomStatico.Width = 60
+        Me.MomStatico.Width = 90
         Me.MomInerzia.HeaderText = "J"
         Me.MomInerzia.Name = "MomInerzia"
-        Me.MomInerzia.Width = 60
+        Me.MomInerzia.Width = 90
         Me.FlussoEl.HeaderText = "vL,Ed"
         Me.FlussoEl.Name = "FlussoEl"
-        Me.FlussoEl.Width = 60
+        Me.FlussoEl.Width = 80
         Me.DataGridViewTextBoxColumn26.HeaderText = ""
         Me.DataGridViewTextBoxColumn26.Name = "DataGridViewTextBoxColumn26"
-        Me.DataGridViewTextBoxColumn26.Width = 60
+        Me.DataGridViewTextBoxColumn26.Width = 110
         Me.DataGridViewTextBoxColumn30.HeaderText = "Web panel"
         Me.DataGridViewTextBoxColumn30.Name = "DataGridViewTextBoxColumn30"
         Me.DataGridViewTextBoxColumn30.Width = 88
         Me.DataGridViewTextBoxColumn25.HeaderText = ""
         Me.DataGridViewTextBoxColumn25.Name = "DataGridViewTextBoxColumn25"
-        Me.DataGridViewTextBoxColumn25.Width = 60
+        Me.DataGridViewTextBoxColumn25.Width = 110
         Me.DataGridViewTextBoxColumn27.HeaderText = "Sub-panel 1"
         Me.DataGridViewTextBoxColumn27.Name = "DataGridViewTextBoxColumn27"
         Me.DataGridViewTextBoxColumn27.Width = 97

@@ -396,7 +396,7 @@ Partial Public Class FormOutput
 #End Region
 
 #Region "RidisegnaGrafici"
-    Private Sub TabPage1_Paint(ByVal sender As System.Object, ByVal e As PaintEventArgs) Handles PicDiagrammaPL.Paint
+    Private Sub TabPage1_Paint(ByVal sender As System.Object, ByVal e As PaintEventArgs) Handles TabCarGeom2.Paint
         Me.DisegmaDiagrammaTensioni()
     End Sub
 
