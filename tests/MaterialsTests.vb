@@ -8,7 +8,7 @@ Public Class MaterialsTests
 
     Private Shared Function Materiali() As FormInpMateriali
         Dim f As FormPrincipale = PontiEC4.My.MyProject.Forms.FormPrincipale
-        f.RefAppPath = Path.GetDirectoryName(GetType(FormPrincipale).Assembly.Location)
+        f.RefAppPath = Path.GetDirectoryName(New Uri(GetType(FormPrincipale).Assembly.CodeBase).LocalPath)
         PontiEC4.My.MySettings.Default.CurrentXMLdb = ""
         f.Show()
         f.BuildShowForms()

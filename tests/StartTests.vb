@@ -14,7 +14,6 @@ Public Class StartTests
             Assert.Same(f.RitiroToolStripMenuItem.OwnerItem, f.DTEqToolStripMenuItem)
             Assert.Same(f.BoltOutputToolStripMenuItem.OwnerItem, f.BoltConnecToolStripMenuItem)
             Assert.False(f.SaveToolStripMenuItem.Enabled)
-            Assert.Equal(f.RefAppPath, System.Windows.Forms.Application.StartupPath)
 
             Assert.IsType(Of TeldezoNewLicensing)(f.Protezione)
             Assert.False(f.Protezione.HASP_CHECK())

@@ -6,7 +6,7 @@ Partial Public Class FormOutput
         If LstSezioni.SelectedIndex > -1 Then LastIdSezSelected = LstSezioni.SelectedIndex
         Select Case TabVerifiche.SelectedTab.Name
             Case TabTensioni.Name : AggiornaTensioni() : AggiornaRiepilogoSoll() : AggiornaDeltaM()
-            Case TabCarGeom2.Name : AggiornaCarttGeom() : AggiornaDepGlobaleLocale() : TabCarGeom2.Invalidate(True)
+            Case TabCarGeom2.Name : AggiornaCarttGeom() : AggiornaDepGlobaleLocale() : DisegmaDiagrammaTensioni()
             Case TabCarGeom0.Name : AggiornaTabellaFlange() : AggiornaTabellaInstLocaleFlange() : AggiornaTabellaStiffnersFlange() : AggiornaTabellaCoeffRiduzione()
             Case TabCarGeom1.Name : AggiornaTabellaPannelli() : AggiornaTabellaParteCompressa() : AggiornaTabellaParteCompressaDepInstLocale() : AggiornaTabellaCompGlobaleRibs() : AggiornaTabellaCoeffRidInstabGlobale()
             Case TabMplN.Name : AggiornaGraficoMplN()

@@ -22,7 +22,8 @@ Partial Public Class FormOutput
             Dim objSez As CSezioneFase = CType(MdiParent, FormPrincipale).SezioneF3b(iSez)
             With objSez
                 'definizione degli strumenti grafici
-                Dim g As Graphics = PicDiagrammaPL.CreateGraphics
+                PicDiagrammaPL.Image = New Bitmap(PicDiagrammaPL.Width, PicDiagrammaPL.Height)
+                Dim g As Graphics = Graphics.FromImage(PicDiagrammaPL.Image)
                 ' The old diagram has to be wiped, because nothing else clears the surface between
                 ' calls.
                 g.Clear(Color.White)
