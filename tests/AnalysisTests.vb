@@ -139,8 +139,8 @@ Public Class AnalysisTests
         Assert.Equal(3, P.SezioneF3b(0).preClassTFMneg)
         Assert.Equal(3, P.SezioneF1(0).VerComb(0).Classe)
 
-        ' The summary table: four rows a section, three for the last
-        Assert.Equal(23, Righe(P.frmRiepilogo.DGVRiepSLU))
+        ' The summary table: four rows a section
+        Assert.Equal(24, Righe(P.frmRiepilogo.DGVRiepSLU))
         Assert.Equal("C1_S1", P.frmRiepilogo.DGVRiepSLU.Item("Sezione", 0).Value)
         Assert.Equal(3, CInt(P.frmRiepilogo.DGVRiepSLU.Item("ClasseF1", 0).Value))
     End Sub

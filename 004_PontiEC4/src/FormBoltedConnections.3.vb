@@ -67,6 +67,8 @@ Partial Public Class FormBoltedConnections
         ' BindingSourceLista and BindingSourceTopFlange both point at ConnectTopFl but keep
         ' separate current positions.
         Me.BindingSourceLista.DataSource = Me.ConnectTopFl
+        ' Mono clears the list box selection whenever the list is reset: the current item is the binding source's.
+        LstConnections.SelectedIndex = BindingSourceLista.Position
 
         ' A single materials object rather than a list, so the bound controls show and edit that
         ' one item.

@@ -85,6 +85,7 @@ Partial Public Class FormBoltedConnections
         BindingSourceWeb.ResetBindings(False)
         BindingSourceBottomFlange.ResetBindings(False)
         BindingSourceLista.ResetBindings(False)
+        LstConnections.SelectedIndex = BindingSourceLista.Position
         CConnectMaterialsBindingSource.ResetBindings(False)
 
         '-----------------------------------------------
@@ -214,6 +215,7 @@ Partial Public Class FormBoltedConnections
         End If
 
         BindingSourceLista.ResetBindings(False)
+        LstConnections.SelectedIndex = BindingSourceLista.Position
         ' Rebinding uses the list's current selection, not the new entry.
         UpdateDataSourceConnections(LstConnections.SelectedIndex)
 
@@ -247,6 +249,7 @@ Partial Public Class FormBoltedConnections
                 .ReportConnectOptions.Remove(.ReportConnectOptions(LstConnections.SelectedIndex))
             End With
             BindingSourceLista.ResetBindings(False)
+            LstConnections.SelectedIndex = BindingSourceLista.Position
             UpdateDataSourceConnections(LstConnections.SelectedIndex)
         End If
 

@@ -81,9 +81,7 @@ Public Class FormOutFessurazione
         ' stress above 6.0 marks the section as cracked.
         Dim fess_a As Double = frmPrinc.Perm.fctm * 2.0
 
-        ' Rows.Clear leaves the grid's trailing new row in place, so Count - 1 added rows plus
-        ' that row give one row per section.
-        For i As Integer = 0 To frmPrinc.SezioneF3b.Count - 2
+        For i As Integer = 0 To frmPrinc.SezioneF3b.Count - 1
             DGVFess.Rows.Add()
         Next
 

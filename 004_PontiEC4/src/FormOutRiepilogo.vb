@@ -92,16 +92,15 @@ Public Class FormOutRiepilogo
 
             DGVRiepSLU.Rows.Clear()
 
-            ' This adds four rows per section but only three for the last one. Example: 5 sections
-            ' give 4*4 + 3 = 19 rows. With no sections, no rows are added and the fill loop does
-            ' nothing.
+            ' This adds four rows per section. With no sections, no rows are added and the fill loop
+            ' does nothing.
             For k = 0 To .SezioneF3b.Count - 1
                 If k < (.SezioneF3b.Count - 1) Then
                     For j = 0 To 3
                         DGVRiepSLU.Rows.Add()
                     Next
                 Else
-                    For j = 0 To 2
+                    For j = 0 To 3
                         DGVRiepSLU.Rows.Add()
                     Next
                 End If
@@ -303,7 +302,7 @@ Public Class FormOutRiepilogo
                         DGVRiepSLStensioni.Rows.Add()
                     Next
                 Else
-                    For j = 0 To 2
+                    For j = 0 To 3
                         DGVRiepSLStensioni.Rows.Add()
                     Next
                 End If
@@ -353,7 +352,7 @@ Public Class FormOutRiepilogo
                         DGVRiepFatica.Rows.Add()
                     Next
                 Else
-                    For j = 0 To 2
+                    For j = 0 To 3
                         DGVRiepFatica.Rows.Add()
                     Next
                 End If
@@ -591,7 +590,7 @@ Public Class FormOutRiepilogo
                         DGVRiepSLEfreq.Rows.Add()
                     Next
                 Else
-                    For j = 0 To 2
+                    For j = 0 To 3
                         DGVRiepSLEfreq.Rows.Add()
                     Next
                 End If

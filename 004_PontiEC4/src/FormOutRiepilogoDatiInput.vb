@@ -123,13 +123,7 @@ Public Class FormOutRiepilogoDatiInput
 
             For s = 0 To MenÚ.frmGeometria.ConcioInput.Item(rmP).NumSezNelConcio - 1
 
-                ' Every section except the last one of the last segment gets a Rows.Add. The last
-                ' section's values go into the row already at index rmN, so the grid must hold one
-                ' row beyond those added, or Item throws.
-                If Not (rmP = MenÚ.frmGeometria.ConcioInput.Count - 1 And
-                        s = MenÚ.frmGeometria.ConcioInput.Item(rmP).NumSezNelConcio - 1) Then
-                    DGVRiepilogoDatiInput.Rows.Add()
-                End If
+                DGVRiepilogoDatiInput.Rows.Add()
 
                 ' rmN counts sections across all segments in order, so SezioneF3b must have one
                 ' entry per section in that same order. For example, segments of 3 and 2 sections

@@ -246,7 +246,7 @@ Partial Public Class FormOutput
                           Or (Not DirectCast(Me.MdiParent, FormPrincipale).SezioneF3b(s).VerComb(t).IsSezScaricaFlex And t > 7 And t < 12) Then
                 Me.DGVPannelli.Visible = True
                 Me.DGVPannelli.Rows.Clear()
-                For i As Integer = 0 To 14
+                For i As Integer = 0 To 15
                     Me.DGVPannelli.Rows.Add()
                 Next
                 Me.DGVPannelli.Item(0, 0).Value = "b"

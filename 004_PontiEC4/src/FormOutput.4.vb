@@ -30,7 +30,7 @@ Partial Public Class FormOutput
                         'Esistono irrigidimenti longitudinali sui sottopannelli
                         'riempio la tabella delle caratteristiche degli irrigidimenti delle ali
                         DGVStiffFlange.Rows.Clear()
-                        For i As Integer = 0 To 17
+                        For i As Integer = 0 To 18
                             DGVStiffFlange.Rows.Add()
                         Next
                         ' Column 0 holds the quantity names. Each row index here must match the
@@ -135,7 +135,7 @@ Partial Public Class FormOutput
                         'Esistono irrigidimenti longitudinali sui sottopannelli
                         'riempio la tabella dei coefficienti di riduzione delle ali
                         DGVPlateColumnFlange.Rows.Clear()
-                        For i As Integer = 0 To 23
+                        For i As Integer = 0 To 24
                             DGVPlateColumnFlange.Rows.Add()
                         Next
                         ' Row labels here must line up with the rows written by
@@ -244,6 +244,7 @@ Partial Public Class FormOutput
                     DGVCoeffBuckFlange.Rows.Add()
                     DGVCoeffBuckFlange.Rows.Add()
                     DGVCoeffBuckFlange.Rows.Add()
+                    DGVCoeffBuckFlange.Rows.Add()
                     ' Row order is fixed: 0 TopFlangeSX, 1 TopFlangeDX, 2 BottomFlangeSX, 3
                     ' BottomFlangeDX. Each row gets its own class and a resource label.
                     FillDGVCoeffBuckFlange(.VerComb(ComboSelected).TopFlangeSX, ComboSelected, .VerComb(ComboSelected).ClasseTfSX, My.Resources.FormOutput_Msg101, 0)
@@ -334,7 +335,7 @@ Partial Public Class FormOutput
                     'popolo la tabella delle caratteristiche
                     'inizializzo la tabella
                     DGVParteCompRibsEscl.Rows.Clear()
-                    For i As Integer = 0 To 4
+                    For i As Integer = 0 To 5
                         DGVParteCompRibsEscl.Rows.Add()
                     Next
                     DGVParteCompRibsEscl(0, 0).Value = "Ac,edge sup"
@@ -394,7 +395,7 @@ Partial Public Class FormOutput
                     'popolo la tabella delle caratteristiche
                     'inizializzo la tabella
                     DGVDepurInstLocale.Rows.Clear()
-                    For i As Integer = 0 To 4
+                    For i As Integer = 0 To 5
                         DGVDepurInstLocale.Rows.Add()
                     Next
                     DGVDepurInstLocale(0, 0).Value = "Ac,edge sup eff"
@@ -452,7 +453,7 @@ Partial Public Class FormOutput
                     'popolo la tabella delle caratteristiche
                     'inizializzo la tabella
                     DGVGlobaleRibs.Rows.Clear()
-                    For i As Integer = 0 To 8
+                    For i As Integer = 0 To 9
                         DGVGlobaleRibs.Rows.Add()
                     Next
                     DGVGlobaleRibs(0, 0).Value = "Asl"
@@ -522,7 +523,7 @@ Partial Public Class FormOutput
                     'popolo la tabella delle caratteristiche
                     'inizializzo la tabella
                     DGVCoeffInstGlobale.Rows.Clear()
-                    For i As Integer = 0 To 2
+                    For i As Integer = 0 To 3
                         DGVCoeffInstGlobale.Rows.Add()
                     Next
                     ' This table holds two label and value pairs side by side. Columns 0 and 1 are

@@ -27,7 +27,7 @@ Partial Public Class FormOutput
                 TblLayoutPanRhocCsi.Visible = True
                 DGVDepLocGlob.Visible = True
                 DGVDepLocGlob.Rows.Clear()
-                For ir = 0 To 3
+                For ir = 0 To 4
                     DGVDepLocGlob.Rows.Add()
                 Next
                 DGVDepLocGlob.Item(0, 0).Value = "Edge sup"
@@ -65,6 +65,7 @@ Partial Public Class FormOutput
             VerificaSez.IsSezScaricaFlex = False And VerificaSez.IsShearLag And idSelCmb >= 12 Then
                 DGVDepCompless.Visible = True
                 DGVDepCompless.Rows.Clear()
+                DGVDepCompless.Rows.Add()
                 DGVDepCompless.Rows.Add()
                 DGVDepCompless.Rows.Add()
                 DGVDepCompless.Item(0, 0).Value = My.Resources.FormOutput_Msg99
@@ -124,7 +125,7 @@ Partial Public Class FormOutput
                 DGV_LTBStiff.Columns(7).Visible = False
 
                 'Nome della Stiff
-                For ir = 0 To 13
+                For ir = 0 To 14
                     DGV_LTBStiff.Rows.Add()
                 Next
                 ' Column 0 holds the row labels. The row order must match the row indices used in
@@ -451,7 +452,7 @@ Partial Public Class FormOutput
 
         Me.DGVCarattGeometriche.Rows.Clear()
         'Metto righe in totale
-        For ir As Integer = 0 To 15
+        For ir As Integer = 0 To 16
             Me.DGVCarattGeometriche.Rows.Add()
         Next
 

@@ -8,7 +8,7 @@ Partial Public Class FormOutput
         Dim Sezione As CSezioneFase
 
         DGVCarattGeometriche.Rows.Clear()
-        For i As Integer = 0 To 15
+        For i As Integer = 0 To 16
             DGVCarattGeometriche.Rows.Add()
         Next
         GrbCarattGeom.Text = My.Resources.FormOutput_Msg53

@@ -113,7 +113,7 @@ Partial Public Class FormOutput
 
                 DGVWebBreathingLocal.Rows.Clear()
 
-                For i As Integer = 0 To 11
+                For i As Integer = 0 To 12
                     DGVWebBreathingLocal.Rows.Add()
                 Next
 
