@@ -40,11 +40,11 @@ Public Class CliTests
 
             ' C2_S2 at X 15 with hmet 1100
             Assert.Contains("C2_S2;" & FormatNumber(15, 3) & ";" & FormatNumber(1100, 0) & ";", Righe(r, "Geometric data Input")(4))
-            ' four rows a section, three for the last; class 3 of phase 1
-            Assert.Equal(23, Righe(r, "Fundamental ULS combination").Length)
+            ' four rows a section; class 3 of phase 1
+            Assert.Equal(24, Righe(r, "Fundamental ULS combination").Length)
             Assert.StartsWith("C1_S1;0;ULS Mmax;3;", Righe(r, "Fundamental ULS combination")(0))
-            Assert.Equal(23, Righe(r, "Characteristic SLS  combination").Length)
-            Assert.Equal(23, Righe(r, "Fatigue combination").Length)
+            Assert.Equal(24, Righe(r, "Characteristic SLS  combination").Length)
+            Assert.Equal(24, Righe(r, "Fatigue combination").Length)
             ' z0 = hmet + tcls/2 - zG of the composite section
             Dim Ab As Double = 10 * Math.PI * 100, Ac As Double = 2000 * 200 / 6.0
             Dim zG As Double = (25600 * 500 + Ac * 1100 + Ab * 1160 + Ab * 1040) / (25600 + Ac + 2 * Ab)

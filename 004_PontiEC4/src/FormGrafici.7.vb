@@ -36,7 +36,7 @@ Partial Public Class FormGrafici
                 Grafico.EsportaImg(bmp)
                 ' The numeric prefix keeps the 112 files unique and in drawing order: 0 to 15 for
                 ' the totals, then 16 to 111 for the phases.
-                Dim bmpname As String = path & "\" & CStr(count) & "_" & MsgEnvelope(envelope) & "_" & MsgSollRif(combSoll) & "_" & MsgSollPlot(isollpl) & ".bmp"
+                Dim bmpname As String = path & "/" & CStr(count) & "_" & MsgEnvelope(envelope) & "_" & MsgSollRif(combSoll) & "_" & MsgSollPlot(isollpl) & ".bmp"
                 bmp.Save(bmpname, System.Drawing.Imaging.ImageFormat.Bmp)
                 Grafico.Redraw()
                 count += 1
@@ -55,7 +55,7 @@ Partial Public Class FormGrafici
                     Sollecitazioni(envelope, phase, combSoll, isollpl)
                     Dim bmp As New Bitmap(694, 383)
                     Grafico.EsportaImg(bmp)
-                    Dim bmpname As String = path & "\" & CStr(count) & "_" & MsgEnvelope(envelope) & "_" & MsgFase(phase) & "_" & MsgSollRif(combSoll) & "_" & MsgSollPlot(isollpl) & ".bmp"
+                    Dim bmpname As String = path & "/" & CStr(count) & "_" & MsgEnvelope(envelope) & "_" & MsgFase(phase) & "_" & MsgSollRif(combSoll) & "_" & MsgSollPlot(isollpl) & ".bmp"
                     bmp.Save(bmpname, System.Drawing.Imaging.ImageFormat.Bmp)
                     Grafico.Redraw()
                     count += 1

@@ -332,70 +332,70 @@ Partial Public Class FormGrafici
         Me.Grafico.EsportaImg(microImg)
         ' The three-digit prefix keeps the files listed in export order, and names are fixed, so a
         ' second export into the same folder reuses the same names.
-        filepath = path & "\001_ULSratio_eta_abs.bmp"
+        filepath = path & "/001_ULSratio_eta_abs.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLUcuFlex_El()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\002_ULSratio_eta_el.bmp"
+        filepath = path & "/002_ULSratio_eta_el.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLUcuFlex_Pl()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\003_ULSratio_eta_pl.bmp"
+        filepath = path & "/003_ULSratio_eta_pl.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLUcuShear()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\004_ULSratio_eta3.bmp"
+        filepath = path & "/004_ULSratio_eta3.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLUSigmaIntradosso()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\005_ULS_Stress_bottom.bmp"
+        filepath = path & "/005_ULS_Stress_bottom.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLUSigmaEstradosso()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\006_ULS_Stress_top.bmp"
+        filepath = path & "/006_ULS_Stress_top.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLEcuTensioni()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\007_SLSratio.bmp"
+        filepath = path & "/007_SLSratio.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLESigmaIntradosso()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\008_SLS_Stress_bottom.bmp"
+        filepath = path & "/008_SLS_Stress_bottom.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLESigmaEstradosso()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\009_SLS_Stress_top.bmp"
+        filepath = path & "/009_SLS_Stress_top.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLEcuWebBreathing()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\010_SLSfreq_web_breathing.bmp"
+        filepath = path & "/010_SLSfreq_web_breathing.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
@@ -403,77 +403,77 @@ Partial Public Class FormGrafici
         ' The last argument 1 matches the "_design" in the file names of all the FLS charts below.
         SLF_DelaSig(0, My.Resources.FormGrafici_Msg40, My.Resources.FormGrafici_Msg44, 1)
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\011_FLS_Ds0_design.bmp"
+        filepath = path & "/011_FLS_Ds0_design.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLF_DelaSig(4, My.Resources.FormGrafici_Msg41, My.Resources.FormGrafici_Msg47, 1)
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\012_FLS_Ds4_design.bmp"
+        filepath = path & "/012_FLS_Ds4_design.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLF_DelaSig(1, My.Resources.FormGrafici_Msg42, My.Resources.FormGrafici_Msg45, 1)
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\013_FLS_Ds1_design.bmp"
+        filepath = path & "/013_FLS_Ds1_design.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLF_DelaSig(3, My.Resources.FormGrafici_Msg43, My.Resources.FormGrafici_Msg46, 1)
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\014_FLS_Ds3_design.bmp"
+        filepath = path & "/014_FLS_Ds3_design.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLF_DelaTau2(My.Resources.FormGrafici_Msg48, 1)
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\015_FLS_Dt123_design.bmp"
+        filepath = path & "/015_FLS_Dt123_design.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLF_DSig_hz(My.Resources.FormGrafici_Msg87, My.Resources.FormGrafici_Msg91, My.Resources.FormGrafici_Msg92, "UserZ1Z2", 1)
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\016_FLS_Dtz1z2_design.bmp"
+        filepath = path & "/016_FLS_Dtz1z2_design.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLF_DSig_hz(My.Resources.FormGrafici_Msg88, My.Resources.FormGrafici_Msg93, My.Resources.FormGrafici_Msg94, "LStiff", 1)
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\017_FLS_Dth1h2_design.bmp"
+        filepath = path & "/017_FLS_Dth1h2_design.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLUcuStuds()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\018_SLU_Studs_cu.bmp"
+        filepath = path & "/018_SLU_Studs_cu.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLU_FlussiSlab_Flangia()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\019_SLU_Flux_Slab-Flange.bmp"
+        filepath = path & "/019_SLU_Flux_Slab-Flange.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLEcuStuds()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\020_SLE_Studs_cu.bmp"
+        filepath = path & "/020_SLE_Studs_cu.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
         ImpostazioniDefaultGrafico()
         SLF_Pioli()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\021_FLS_Studs.bmp"
+        filepath = path & "/021_FLS_Studs.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
@@ -481,7 +481,7 @@ Partial Public Class FormGrafici
 
         SLU_FlussiWebFlange()
         Me.Grafico.EsportaImg(microImg)
-        filepath = path & "\022_SLU_Flux_Flanges-Web.bmp"
+        filepath = path & "/022_SLU_Flux_Flanges-Web.bmp"
         microImg.Save(filepath, Imaging.ImageFormat.Bmp)
         Me.Grafico.Redraw()
 
