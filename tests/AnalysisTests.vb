@@ -33,8 +33,8 @@ Public Class AnalysisTests
         P = fx.P
     End Sub
 
-    Friend Shared Function Progetto(Optional ByVal bsup As Double = 400, Optional ByVal twr As Double = 10) As FormPrincipale
-        Dim f As New FormPrincipale
+    Friend Shared Function Progetto(Optional ByVal bsup As Double = 400, Optional ByVal twr As Double = 10, Optional ByVal f As FormPrincipale = Nothing) As FormPrincipale
+        If f Is Nothing Then f = New FormPrincipale
         f.Show()
         f.BuildShowForms()
         f.frmMateriali.CmdDeafault.PerformClick()
