@@ -141,7 +141,7 @@ Public Class FileInputTests
             Assert.Equal({"c.csv", "e.csv", "d.csv", file1}, f.MRUFileList.ToArray())
             Assert.True(f.MRUsedFile3ToolStripMenuItem.Enabled)
 
-            f.ApreFileRecente(f.MRUsedFile3ToolStripMenuItem.Text)
+            f.ApreProgetto(f.MRUsedFile3ToolStripMenuItem.Text)
             Assert.Equal("C1", f.frmGeometria.ConcioInput(0).Nome)
             Assert.Equal(file1, f.MRUsedFile0ToolStripMenuItem.Text)
             Assert.False(f.MRUsedFile0ToolStripMenuItem.Enabled)

@@ -456,7 +456,7 @@ Partial Public Class FormPrincipale
     Private Sub MRUsedFileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MRUsedFile0ToolStripMenuItem.Click, MRUsedFile1ToolStripMenuItem.Click, MRUsedFile2ToolStripMenuItem.Click, MRUsedFile3ToolStripMenuItem.Click
         If Protezione.HASP_CHECK Then
             If Protezione.PcAbilitato Then
-                ApreFileRecente(CType(sender, ToolStripMenuItem).Text)
+                ApreProgetto(CType(sender, ToolStripMenuItem).Text)
 
                 If Now <= Protezione.ExpireDate And DateDiff(DateInterval.Day, Now, Protezione.ExpireDate) < 7 Then
                     MsgBox(-DateDiff(DateInterval.Day, Now, Protezione.ExpireDate) & " " & My.Resources.FormPrincipale_Msg7, MsgBoxStyle.Information, Application.ProductName)
@@ -472,11 +472,15 @@ Partial Public Class FormPrincipale
         End If
     End Sub
 
-    Friend Sub ApreFileRecente(ByVal lNomeProg As String)
+    ''' <summary>
+    ''' Opens a project file, as Open does after its dialog and as the recent-file items do.
+    ''' </summary>
+    Friend Sub ApreProgetto(ByVal lNomeProg As String)
         IsClosing = False
         NomeProgetto = lNomeProg
-        NomeProgettoNoExtension = IO.Path.GetDirectoryName(lNomeProg) & "\" & _
-                                  IO.Path.GetFileNameWithoutExtension(lNomeProg)
+        ' For example, C:\p\a.csv becomes C:\p\a.
+        NomeProgettoNoExtension = io.Path.GetDirectoryName(lNomeProg) & "\" & _
+                                  io.Path.GetFileNameWithoutExtension(lNomeProg)
 
         Me.Text = "Ponti EC4   (" + NomeProgetto + ")"
         BuildShowForms()

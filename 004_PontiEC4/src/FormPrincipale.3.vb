@@ -94,18 +94,7 @@ Partial Public Class FormPrincipale
                 If OpenFileDialog.ShowDialog(Me) = DialogResult.OK Then
                     Dim lNomeProg As String
                     lNomeProg = OpenFileDialog.FileName
-                    NomeProgetto = lNomeProg
-                    ' For example, C:\p\a.csv becomes C:\p\a.
-                    NomeProgettoNoExtension = io.Path.GetDirectoryName(lNomeProg) & "\" & _
-                                              io.Path.GetFileNameWithoutExtension(lNomeProg)
-
-                    Me.Text = "Ponti EC4   (" + NomeProgetto + ")"
-                    BuildShowForms()
-
-                    LeggeFileInput(lNomeProg)
-
-                    UpdateMRUFileList(lNomeProg)
-                    EnabledMRUFileList(False)
+                    ApreProgetto(lNomeProg)
                 End If
 
                 '6-10-15
