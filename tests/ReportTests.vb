@@ -86,7 +86,16 @@ Public Class ReportTests
                 Liste(i).Add(c)
                 Service.UpdateConnections(f.SezioneF3b, Liste(i))
             Next
-            f.frmReport.ReportConnectOptions.Add(New CReportConnectOptions(f.ConnectTopFl(0).Nome) With {.IsVmax = True})
+            f.frmReport.ReportConnectOptions.Add(New CReportConnectOptions(f.ConnectTopFl(0).Nome))
+            ' Vmax ticked on the connections grid of the report window
+            f.frmReport.Activate()
+            Application.DoEvents()
+            With f.frmReport.DGVConnections
+                .CurrentCell = .Item("ColVmax", 0)
+                .CurrentCell.Value = True
+                .CommitEdit(DataGridViewDataErrorContexts.Commit)
+            End With
+            Assert.True(f.frmReport.ReportConnectOptions(0).IsVmax)
             ' The connection report takes its pictures from the main window (My.Forms)
             PontiEC4.My.MyProject.Forms.FormPrincipale.RefAppPath = f.RefAppPath
 
@@ -97,6 +106,12 @@ Public Class ReportTests
             Assert.Equal(1, Messaggi)
             Assert.Contains(f.ConnectTopFl(0).Nome, Testo)
             Assert.Contains("C1_S3", Testo)
+            ' Heading and plate rows of the layout table, each unit once
+            Assert.Contains("Bolt layout", Testo)
+            Assert.Contains("Bolts per row", Testo)
+            Assert.Contains("Packing plate thickness (mm)", Testo)
+            Assert.DoesNotContain("(mm) (mm)", Testo)
+            Assert.DoesNotContain("(mm^2)  (mm", Testo)
             ' Plates (cover plate thickness of the bottom flange, net area) and bearing of the web for Vmax
             Assert.Contains(CStr(Math.Round(f.ConnectBotFl(0).tc, 1)), Testo)
             Assert.Contains(CStr(Math.Round(f.ConnectWeb(0).AnetSXMin, 0)), Testo)

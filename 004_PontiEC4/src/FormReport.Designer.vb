@@ -33,6 +33,14 @@ Partial Class FormReport
         Me.DGVOpzioni = New System.Windows.Forms.DataGridView()
         Me.ColNomeSezione = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.COpzioniReportBindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.LblConnections = New System.Windows.Forms.Label()
+        Me.DGVConnections = New System.Windows.Forms.DataGridView()
+        Me.ColNomeConnessione = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ColMmax = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.ColMmin = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.ColVmax = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.ColVmin = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.CReportConnectOptionsBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.GrbFonts = New System.Windows.Forms.GroupBox()
         Me.LblFontName = New System.Windows.Forms.Label()
         Me.LblFontSize = New System.Windows.Forms.Label()
@@ -64,6 +72,8 @@ Partial Class FormReport
         Me.SaveFileDialog = New System.Windows.Forms.SaveFileDialog()
         CType(Me.DGVOpzioni, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.COpzioniReportBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.DGVConnections, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.CReportConnectOptionsBindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GrbFonts.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -153,6 +163,69 @@ Partial Class FormReport
         'COpzioniReportBindingSource
         '
         Me.COpzioniReportBindingSource.DataSource = GetType(COpzioniReport)
+        '
+        'LblConnections
+        '
+        Me.LblConnections.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.LblConnections.AutoSize = True
+        Me.LblConnections.Location = New System.Drawing.Point(620, 310)
+        Me.LblConnections.Name = "LblConnections"
+        Me.LblConnections.Text = "Bolted connections"
+        '
+        'DGVConnections
+        '
+        Me.DGVConnections.AllowUserToAddRows = False
+        Me.DGVConnections.AllowUserToDeleteRows = False
+        Me.DGVConnections.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DGVConnections.AutoGenerateColumns = False
+        Me.DGVConnections.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DGVConnections.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColNomeConnessione, Me.ColMmax, Me.ColMmin, Me.ColVmax, Me.ColVmin})
+        Me.DGVConnections.DataSource = Me.CReportConnectOptionsBindingSource
+        Me.DGVConnections.Location = New System.Drawing.Point(620, 328)
+        Me.DGVConnections.Name = "DGVConnections"
+        Me.DGVConnections.RowHeadersVisible = False
+        Me.DGVConnections.Size = New System.Drawing.Size(268, 152)
+        Me.DGVConnections.TabIndex = 7
+        '
+        'ColNomeConnessione
+        '
+        Me.ColNomeConnessione.DataPropertyName = "ConnectionName"
+        Me.ColNomeConnessione.HeaderText = "Connection"
+        Me.ColNomeConnessione.Name = "ColNomeConnessione"
+        Me.ColNomeConnessione.ReadOnly = True
+        Me.ColNomeConnessione.Width = 95
+        '
+        'ColMmax
+        '
+        Me.ColMmax.DataPropertyName = "IsMmax"
+        Me.ColMmax.HeaderText = "Mmax"
+        Me.ColMmax.Name = "ColMmax"
+        Me.ColMmax.Width = 37
+        '
+        'ColMmin
+        '
+        Me.ColMmin.DataPropertyName = "IsMmin"
+        Me.ColMmin.HeaderText = "Mmin"
+        Me.ColMmin.Name = "ColMmin"
+        Me.ColMmin.Width = 37
+        '
+        'ColVmax
+        '
+        Me.ColVmax.DataPropertyName = "IsVmax"
+        Me.ColVmax.HeaderText = "Vmax"
+        Me.ColVmax.Name = "ColVmax"
+        Me.ColVmax.Width = 37
+        '
+        'ColVmin
+        '
+        Me.ColVmin.DataPropertyName = "IsVmin"
+        Me.ColVmin.HeaderText = "Vmin"
+        Me.ColVmin.Name = "ColVmin"
+        Me.ColVmin.Width = 37
+        '
+        'CReportConnectOptionsBindingSource
+        '
+        Me.CReportConnectOptionsBindingSource.DataSource = GetType(CReportConnectOptions)
         '
         'GrbFonts
         '
@@ -408,6 +481,8 @@ Partial Class FormReport
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(900, 527)
         Me.Controls.Add(Me.CmdReport)
+        Me.Controls.Add(Me.DGVConnections)
+        Me.Controls.Add(Me.LblConnections)
         Me.Controls.Add(Me.GrbFonts)
         Me.Controls.Add(Me.DGVOpzioni)
         Me.Controls.Add(Me.ChkConcrete)
@@ -421,6 +496,8 @@ Partial Class FormReport
         Me.Text = "Report"
         CType(Me.DGVOpzioni, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.COpzioniReportBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.DGVConnections, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.CReportConnectOptionsBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GrbFonts.ResumeLayout(False)
         Me.GrbFonts.PerformLayout()
         Me.ResumeLayout(False)
@@ -438,6 +515,14 @@ Partial Class FormReport
     Friend WithEvents DGVOpzioni As System.Windows.Forms.DataGridView
     Friend WithEvents ColNomeSezione As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents COpzioniReportBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents LblConnections As System.Windows.Forms.Label
+    Friend WithEvents DGVConnections As System.Windows.Forms.DataGridView
+    Friend WithEvents ColNomeConnessione As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ColMmax As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ColMmin As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ColVmax As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents ColVmin As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents CReportConnectOptionsBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents GrbFonts As System.Windows.Forms.GroupBox
     Friend WithEvents CmdReport As System.Windows.Forms.Button
     Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog

@@ -32,6 +32,8 @@ Public Class FormReport
         CmdSelectAll.Text = My.Resources.FormReport_Msg9
         CmdDeselectAll.Text = My.Resources.FormReport_Msg10
         ColNomeSezione.HeaderText = My.Resources.FormReport_Msg11
+        LblConnections.Text = My.Resources.FormReport_Msg26
+        ColNomeConnessione.HeaderText = My.Resources.FormBoltedConnectionsOut_Msg12
         ChkConcrete.Text = My.Resources.FormReport_Msg23
         GrbFonts.Text = My.Resources.FormReport_Msg24
         SaveFileDialog.Title = My.Resources.FormReport_Msg6
@@ -56,6 +58,7 @@ Public Class FormReport
             DGVOpzioni.Columns.Add(Col)
         Next
         COpzioniReportBindingSource.DataSource = OpzioniReport
+        CReportConnectOptionsBindingSource.DataSource = ReportConnectOptions
 
         'impostazioni del report salvate
         With My.Settings
@@ -235,8 +238,9 @@ Public Class FormReport
     End Sub
 
     Private Sub FormReport_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
-        ' Sections are added, renamed and removed straight in OpzioniReport.
+        ' Sections and connections are added, renamed and removed straight in OpzioniReport and ReportConnectOptions.
         COpzioniReportBindingSource.ResetBindings(False)
+        CReportConnectOptionsBindingSource.ResetBindings(False)
     End Sub
 
     Private Sub LstStructure_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles LstStructure.SelectedIndexChanged
@@ -245,8 +249,9 @@ Public Class FormReport
         Next
     End Sub
 
-    Private Sub DGVOpzioni_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DGVOpzioni.CurrentCellDirtyStateChanged
-        If DGVOpzioni.IsCurrentCellDirty Then DGVOpzioni.CommitEdit(DataGridViewDataErrorContexts.Commit)
+    Private Sub DGVOpzioni_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DGVOpzioni.CurrentCellDirtyStateChanged, DGVConnections.CurrentCellDirtyStateChanged
+        Dim DGV As DataGridView = CType(sender, DataGridView)
+        If DGV.IsCurrentCellDirty Then DGV.CommitEdit(DataGridViewDataErrorContexts.Commit)
     End Sub
 
     Private Sub CmdSelectAll_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CmdSelectAll.Click
