@@ -177,8 +177,10 @@ Public Class ExportTests
         Dim f = Progetto()
         Dim NomeFile = NuovoFile(".xls")
         Try
-            Dim frm As New FormCreaFileTipoInpSoll With {.MdiParent = f}
-            frm.Show()
+            ' right after the geometry is entered no analysis has filled the section lists yet
+            f.SezioneF1.Clear()
+            f.FileTipoImportSollTSMnuItem.PerformClick()
+            Dim frm = f.MdiChildren.OfType(Of FormCreaFileTipoInpSoll)().Single()
             frm.LblNomeFile.Text = NomeFile
             Preme(frm, "CmdOK_Click")
 
@@ -188,6 +190,7 @@ Public Class ExportTests
             Dim n As Integer = 0
             For Each Foglio As Excel.Worksheet In wb.Sheets
                 If Foglio.Name = "Info_model" Then Continue For
+                Assert.Equal({"C1_S1", "C1_S2", "C1_S3", "C2_S1", "C2_S2", "C2_S3"}, Enumerable.Range(3, 6).Select(Function(r) CStr(Foglio.Cells(r, 1).Value)))
                 For r As Integer = 3 To 2 + 144
                     n += 1
                     For c As Integer = 8 To 12

@@ -76,4 +76,40 @@ Public Class GeometryTests
         End Try
     End Sub
 
+    ' Two segments typed box by box (girder, slab, bars, studs) and saved with the advanced flange
+    ' options off, a phase-1 moment typed in the load-effects grid, then the analysis: the steel
+    ' alone, 400x20 + 960x10 + 400x20, has J = 4579413333.33 mm4, so the bottom fibre takes M*(-500)/J.
+    <Fact>
+    Public Sub SegmentsTypedOnTheScreenAndLoadsTypedInTheGridAreAnalysed()
+        Dim f = Progetto()
+        Try
+            f.frmMateriali.CmdDeafault.PerformClick()
+            Dim g = f.frmGeometria
+            Dim Caselle = {g.TxtNome, g.TxtElencoAscisse, g.TxtElencoSezioni, g.Txthmet, g.Txtbsup, g.Txttsup, g.Txtbinf, g.Txttinf, g.Txttw, g.Txtbcls, g.TxtbclsSx,
+                           g.Txttcls, g.Txta, g.Txtpbsup, g.Txtpbinf, g.TxtFisup, g.TxtFiinf, g.Txtcsup, g.Txtcinf, g.TxtNpioliMetro, g.TxtDpioli, g.Txthpioli}
+            For Each Concio In {"C1|0 5 10", "C2|10 15 20"}
+                g.CmdClearForm.PerformClick()
+                Dim Valori = (Concio & "|S1 S2 S3|1000|400|20|400|20|10|2000|1000|200|3000|200|200|20|20|40|40|10|19|150").Split("|"c)
+                For k = 0 To Caselle.Length - 1
+                    Caselle(k).Text = Valori(k)
+                    Caselle(k).DataBindings(0).WriteValue()   ' as leaving the box does
+                Next
+                g.CmdAdd.PerformClick()
+            Next
+            Dim s = f.frmSollec
+            s.Activate()
+            s.DGVFase1.CurrentCell = s.DGVFase1.Item("MDataGridViewTextBoxColumn", 0)
+            s.DGVFase1.BeginEdit(True)
+            s.DGVFase1.EditingControl.Text = "300000"
+            s.DGVFase1.EndEdit()
+            f.GetDatiDiInput()
+            f.EseguiAnalisi()
+
+            Assert.Equal(200, g.ConcioInput(1).BottomFlangeDX.b)
+            Assert.Equal(300000 * 1000 / (-4579413333.33 / 500), f.SezioneF1(0).Comb(0)(0), 3)
+        Finally
+            Chiude(f)
+        End Try
+    End Sub
+
 End Class

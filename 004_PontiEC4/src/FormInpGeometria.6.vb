@@ -61,6 +61,9 @@ Partial Public Class FormInpGeometria
     ''' section; the form then shows it for editing and a new ConcioTemp waits for the next one.
     ''' </summary>
     Private Sub AggiungeConcio()
+        ' A flange without advanced options gets the plain half flanges that unticking its box gives.
+        ChkIsApplyAdvOptTopFlange_CheckedChanged(ChkIsApplyAdvOptTopFlange, EventArgs.Empty)
+        ChkIsApplyAdvOptBottomFlange_CheckedChanged(ChkIsApplyAdvOptBottomFlange, EventArgs.Empty)
         Dim k As Integer = PrimaSezione(ConcioInput.Count)
         ConcioInput.Add(ConcioTemp)
         Dim Nodo As TreeNode = TrvSezioni.Nodes.Add(ConcioTemp.Nome)

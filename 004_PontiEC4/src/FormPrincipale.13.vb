@@ -35,6 +35,8 @@ Partial Public Class FormPrincipale
     End Sub
 
     Private Sub FileTipoImportSollTSMnuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileTipoImportSollTSMnuItem.Click
+        ' The template lists the sections of SezioneF1, which GetDatiDiInput fills from the input screens.
+        GetDatiDiInput()
         Dim frmFileTipo As New FormCreaFileTipoInpSoll
         frmFileTipo.MdiParent = Me
         frmFileTipo.Show()
