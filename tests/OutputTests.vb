@@ -50,6 +50,55 @@ Public Class OutputTests
     End Sub
 
     <Fact>
+    Public Sub ShrinkageTemperatureAndStudsFollowTheChosenSection()
+        Dim o = P.frmOutput
+        P.RefAppPath = AppDomain.CurrentDomain.BaseDirectory   ' the stud check draws its pictures from Bmp
+        o.Activate()
+        o.TabVerifiche.SelectedTab = o.TabTensioni
+        o.LstSezioni.SelectedIndex = 4 : o.ListComb.SelectedIndex = 5
+        ' Shrinkage -0.0003 on the slab 2000x200 with E/nE = 210000/15
+        Assert.Equal(Funzioni.EngFmt(-0.0003 * 2000 * 200 * 14000, 2), o.LblNrit.Text)
+        ' Studs at the deck ends: C1_S1 at X 0 lies within bcls of the start, C2_S1 at X 10 does not
+        o.TabVerifiche.SelectedTab = o.TabPioli
+        o.LstSezioni.SelectedIndex = 0
+        Assert.Equal(Math.Round(P.SezioneF2b(0).NpioliRitVarTerm, 1) & PontiEC4.My.Resources.FormOutput_Msg102, o.LblTotPioliRitTermica.Text)
+        Assert.Equal(PontiEC4.My.Resources.RtfShear_17, o.LblPioliDeckEndsIsOk.Text)
+        o.LstSezioni.SelectedIndex = 3
+        Assert.Equal("", o.LblPioliDeckEndsIsOk.Text)
+
+        ' Studs in the plastic zone (ULS Mmin only): class 1 with a bottom flange 400x40 and a web 40
+        ' thick, a plastic zone of 8 m, and ULS moments 30 times as large so that the steel yields
+        Dim f = AnalysisTests.Progetto(300, 40)
+        Try
+            f.RefAppPath = P.RefAppPath
+            For Each c In f.frmGeometria.ConcioInput
+                c.tinf = 40 : c.LSelSpl = 8
+            Next
+            For Each fld As Reflection.FieldInfo In GetType(FormInpSollecitazioni).GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+                If fld.Name.StartsWith("SLUf_") AndAlso fld.FieldType Is GetType(List(Of CSollecitazioni)) Then
+                    For Each so As CSollecitazioni In CType(fld.GetValue(f.frmSollec), List(Of CSollecitazioni))
+                        so.M *= 30
+                    Next
+                End If
+            Next
+            f.GetDatiDiInput()
+            f.EseguiAnalisi()
+            f.NecessarioRicalcolo = False
+            With f.frmOutput
+                .Activate()
+                .TabVerifiche.SelectedTab = .TabPioli
+                .LstSezioni.SelectedIndex = 4 : .ListComb.SelectedIndex = 1
+                Assert.Equal(Math.Round(f.SezioneF3b(4).VerComb(1).NpioliZonaPlastica / 8, 1) & " > 10", .LblNpioliMetroZonapl.Text)
+                .ListComb.SelectedIndex = 0
+                Assert.Equal("", .LblNpioliMetroZonapl.Text)
+            End With
+        Finally
+            f.IsClosing = True
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InputSummaryAndThermalTableOpenFromTheUtilitiesMenu()
         P.RiepDatiGeomTSMnuItem.PerformClick()
         Assert.Equal("C2_S2", P.frmRiepilogoCarGeom.DGVRiepilogoDatiInput.Item("Nome", 4).Value)

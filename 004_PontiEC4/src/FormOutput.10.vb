@@ -5,14 +5,14 @@ Partial Public Class FormOutput
     Private Sub LstSezioni_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LstSezioni.SelectedIndexChanged, ListComb.SelectedIndexChanged, TabVerifiche.SelectedIndexChanged
         If LstSezioni.SelectedIndex > -1 Then LastIdSezSelected = LstSezioni.SelectedIndex
         Select Case TabVerifiche.SelectedTab.Name
-            Case TabTensioni.Name : AggiornaTensioni() : AggiornaRiepilogoSoll() : AggiornaDeltaM()
+            Case TabTensioni.Name : AggiornaTensioni() : AggiornaRiepilogoSoll() : AggiornaDeltaM() : AggiornaEffettiPrimari()
             Case TabCarGeom2.Name : AggiornaCarttGeom() : AggiornaDepGlobaleLocale() : DisegmaDiagrammaTensioni()
             Case TabCarGeom0.Name : AggiornaTabellaFlange() : AggiornaTabellaInstLocaleFlange() : AggiornaTabellaStiffnersFlange() : AggiornaTabellaCoeffRiduzione()
             Case TabCarGeom1.Name : AggiornaTabellaPannelli() : AggiornaTabellaParteCompressa() : AggiornaTabellaParteCompressaDepInstLocale() : AggiornaTabellaCompGlobaleRibs() : AggiornaTabellaCoeffRidInstabGlobale()
             Case TabMplN.Name : AggiornaGraficoMplN()
             Case TabTaglio.Name : AggiornaShearBucklingTest() : AggiornaShearBucklingResistance() : AggiornaTaglioPlastico() : AggiornaInterazioneVM()
             Case TabPage1.Name : AggiornaTorsBucklSitffeners() : AggiornaIvertStiffMin() : AggiornaStreghtVertStiff()
-            Case TabPioli.Name : AggiornaVerificaPioli()
+            Case TabPioli.Name : AggiornaVerificaPioli() : AggiornaPioliZonaPlastica() : AggiornaPioliDeckEnds()
             Case TabWebB.Name : AggiornaTabellaWebBreathing()
         End Select
     End Sub

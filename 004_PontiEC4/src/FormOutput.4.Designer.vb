@@ -2311,7 +2311,7 @@ Partial Class FormOutput
         Me.Label76.Text = "Shear flow from shrinkage"
         Me.LblFlussoRitiro.Location = New System.Drawing.Point(207, 20)
         Me.LblFlussoRitiro.Name = "LblFlussoRitiro"
-        Me.LblFlussoRitiro.Size = New System.Drawing.Size(18, 18)
+        Me.LblFlussoRitiro.Size = New System.Drawing.Size(98, 18)
         Me.LblFlussoRitiro.Text = "--"
         Me.Label77.Location = New System.Drawing.Point(8, 44)
         Me.Label77.Name = "Label77"
@@ -2319,7 +2319,7 @@ Partial Class FormOutput
         Me.Label77.Text = "Shear flow from temperature"
         Me.LblFlussoVarTermica.Location = New System.Drawing.Point(207, 44)
         Me.LblFlussoVarTermica.Name = "LblFlussoVarTermica"
-        Me.LblFlussoVarTermica.Size = New System.Drawing.Size(18, 18)
+        Me.LblFlussoVarTermica.Size = New System.Drawing.Size(98, 18)
         Me.LblFlussoVarTermica.Text = "--"
         Me.Label78.Location = New System.Drawing.Point(8, 68)
         Me.Label78.Name = "Label78"
@@ -2327,7 +2327,7 @@ Partial Class FormOutput
         Me.Label78.Text = "Design shear flow"
         Me.LblFlussoTotProgetto.Location = New System.Drawing.Point(207, 68)
         Me.LblFlussoTotProgetto.Name = "LblFlussoTotProgetto"
-        Me.LblFlussoTotProgetto.Size = New System.Drawing.Size(18, 18)
+        Me.LblFlussoTotProgetto.Size = New System.Drawing.Size(98, 18)
         Me.LblFlussoTotProgetto.Text = "--"
         Me.Label79.Location = New System.Drawing.Point(8, 92)
         Me.Label79.Name = "Label79"
@@ -2335,7 +2335,7 @@ Partial Class FormOutput
         Me.Label79.Text = "Studs needed"
         Me.LblTotPioliRitTermica.Location = New System.Drawing.Point(207, 92)
         Me.LblTotPioliRitTermica.Name = "LblTotPioliRitTermica"
-        Me.LblTotPioliRitTermica.Size = New System.Drawing.Size(18, 18)
+        Me.LblTotPioliRitTermica.Size = New System.Drawing.Size(98, 18)
         Me.LblTotPioliRitTermica.Text = "--"
         Me.GroupBox12.Controls.Add(Me.PictureBox12)
         Me.GroupBox12.Controls.Add(Me.LblInfoPioliRitVarTerm)
@@ -2377,7 +2377,7 @@ Partial Class FormOutput
         Me.GroupBox10.Controls.Add(Me.LblMplRd)
         Me.GroupBox10.Location = New System.Drawing.Point(548, 252)
         Me.GroupBox10.Name = "GroupBox10"
-        Me.GroupBox10.Size = New System.Drawing.Size(184, 308)
+        Me.GroupBox10.Size = New System.Drawing.Size(311, 308)
         Me.GroupBox10.Text = "Studs in the plastic zone"
         Me.PictureBox11.Location = New System.Drawing.Point(8, 20)
         Me.PictureBox11.Name = "PictureBox11"
@@ -2389,7 +2389,7 @@ Partial Class FormOutput
         Me.Label56.Text = "Studs per metre"
         Me.LblNpioliMetroZonapl.Location = New System.Drawing.Point(134, 66)
         Me.LblNpioliMetroZonapl.Name = "LblNpioliMetroZonapl"
-        Me.LblNpioliMetroZonapl.Size = New System.Drawing.Size(18, 18)
+        Me.LblNpioliMetroZonapl.Size = New System.Drawing.Size(170, 18)
         Me.LblNpioliMetroZonapl.Text = "--"
         Me.Label57.Location = New System.Drawing.Point(8, 90)
         Me.Label57.Name = "Label57"
@@ -2397,7 +2397,7 @@ Partial Class FormOutput
         Me.Label57.Text = "NB"
         Me.LlbNB.Location = New System.Drawing.Point(134, 90)
         Me.LlbNB.Name = "LlbNB"
-        Me.LlbNB.Size = New System.Drawing.Size(18, 18)
+        Me.LlbNB.Size = New System.Drawing.Size(170, 18)
         Me.LlbNB.Text = "--"
         Me.Label66.Location = New System.Drawing.Point(8, 114)
         Me.Label66.Name = "Label66"
@@ -2405,7 +2405,7 @@ Partial Class FormOutput
         Me.Label66.Text = "Nel,B"
         Me.LblNelB.Location = New System.Drawing.Point(134, 114)
         Me.LblNelB.Name = "LblNelB"
-        Me.LblNelB.Size = New System.Drawing.Size(18, 18)
+        Me.LblNelB.Size = New System.Drawing.Size(170, 18)
         Me.LblNelB.Text = "--"
         Me.Label67.Location = New System.Drawing.Point(8, 138)
         Me.Label67.Name = "Label67"
@@ -2413,7 +2413,7 @@ Partial Class FormOutput
         Me.Label67.Text = "Npl,B"
         Me.LblNplB.Location = New System.Drawing.Point(134, 138)
         Me.LblNplB.Name = "LblNplB"
-        Me.LblNplB.Size = New System.Drawing.Size(18, 18)
+        Me.LblNplB.Size = New System.Drawing.Size(170, 18)
         Me.LblNplB.Text = "--"
         Me.Label70.Location = New System.Drawing.Point(8, 162)
         Me.Label70.Name = "Label70"
@@ -2421,7 +2421,7 @@ Partial Class FormOutput
         Me.Label70.Text = "k"
         Me.Lblkpioli.Location = New System.Drawing.Point(134, 162)
         Me.Lblkpioli.Name = "Lblkpioli"
-        Me.Lblkpioli.Size = New System.Drawing.Size(18, 18)
+        Me.Lblkpioli.Size = New System.Drawing.Size(170, 18)
         Me.Lblkpioli.Text = "--"
         Me.Label71.Location = New System.Drawing.Point(8, 186)
         Me.Label71.Name = "Label71"
@@ -2429,7 +2429,7 @@ Partial Class FormOutput
         Me.Label71.Text = "Mc,Ed"
         Me.LblMcEd.Location = New System.Drawing.Point(134, 186)
         Me.LblMcEd.Name = "LblMcEd"
-        Me.LblMcEd.Size = New System.Drawing.Size(18, 18)
+        Me.LblMcEd.Size = New System.Drawing.Size(170, 18)
         Me.LblMcEd.Text = "--"
         Me.Label72.Location = New System.Drawing.Point(8, 210)
         Me.Label72.Name = "Label72"
@@ -2437,7 +2437,7 @@ Partial Class FormOutput
         Me.Label72.Text = "Ma,Ed"
         Me.LblMaEd.Location = New System.Drawing.Point(134, 210)
         Me.LblMaEd.Name = "LblMaEd"
-        Me.LblMaEd.Size = New System.Drawing.Size(18, 18)
+        Me.LblMaEd.Size = New System.Drawing.Size(170, 18)
         Me.LblMaEd.Text = "--"
         Me.Label73.Location = New System.Drawing.Point(8, 234)
         Me.Label73.Name = "Label73"
@@ -2445,7 +2445,7 @@ Partial Class FormOutput
         Me.Label73.Text = "MEd"
         Me.LblMEdpioli.Location = New System.Drawing.Point(134, 234)
         Me.LblMEdpioli.Name = "LblMEdpioli"
-        Me.LblMEdpioli.Size = New System.Drawing.Size(18, 18)
+        Me.LblMEdpioli.Size = New System.Drawing.Size(170, 18)
         Me.LblMEdpioli.Text = "--"
         Me.Label74.Location = New System.Drawing.Point(8, 258)
         Me.Label74.Name = "Label74"
@@ -2453,7 +2453,7 @@ Partial Class FormOutput
         Me.Label74.Text = "Mel,Rd"
         Me.LblMelRd.Location = New System.Drawing.Point(134, 258)
         Me.LblMelRd.Name = "LblMelRd"
-        Me.LblMelRd.Size = New System.Drawing.Size(18, 18)
+        Me.LblMelRd.Size = New System.Drawing.Size(170, 18)
         Me.LblMelRd.Text = "--"
         Me.Label75.Location = New System.Drawing.Point(8, 282)
         Me.Label75.Name = "Label75"
@@ -2461,7 +2461,7 @@ Partial Class FormOutput
         Me.Label75.Text = "Mpl,Rd"
         Me.LblMplRd.Location = New System.Drawing.Point(134, 282)
         Me.LblMplRd.Name = "LblMplRd"
-        Me.LblMplRd.Size = New System.Drawing.Size(18, 18)
+        Me.LblMplRd.Size = New System.Drawing.Size(170, 18)
         Me.LblMplRd.Text = "--"
         Me.TabSLF1.Controls.Add(Me.GrbArmFatica)
         Me.TabSLF1.Controls.Add(Me.GrbPioliFatica)
