@@ -97,4 +97,22 @@ Public Class OutputTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub FatiguePagesShowTheStudBarAndSteelDetailChecks()
+        Dim o = P.frmOutput
+        o.Activate()
+        o.LstSezioni.SelectedIndex = 1
+        o.TabVerifiche.SelectedTab = o.TabSLF1
+        o.ListComb.SelectedIndex = 12
+        Dim V = P.SezioneF3b(1).VerComb(12)
+        Assert.True(V.DTauE_pioli > 0)
+        Assert.Equal(CStr(Math.Round(V.DTauE_pioli, 2)), o.LblDTauE.Text)
+        ' Fatigue of the steel, Mmin: detail 1 (top flange) gammaFf * Delta sigma E of its row
+        o.TabVerifiche.SelectedTab = o.TabSLF2
+        o.ListComb.SelectedIndex = 13
+        V = P.SezioneF3b(1).VerComb(13)
+        Assert.True(V.DSigmaE_Psup > 0)
+        Assert.Equal(Math.Round(P.Acciaio.gammaFf * V.DSigmaE_Psup, 2), CDbl(o.DGVCarpenteriaSLF.Item(1, 0).Value))
+    End Sub
+
 End Class

@@ -14,6 +14,8 @@ Partial Public Class FormOutput
             Case TabPage1.Name : AggiornaTorsBucklSitffeners() : AggiornaIvertStiffMin() : AggiornaStreghtVertStiff()
             Case TabPioli.Name : AggiornaVerificaPioli()
             Case TabWebB.Name : AggiornaTabellaWebBreathing()
+            Case TabSLF1.Name : AggiornaFaticaPioli() : AggiornaFaticaArmature()
+            Case TabSLF2.Name : AggiornaFaticaCarpenteria()
         End Select
     End Sub
 

@@ -2531,7 +2531,7 @@ Partial Class FormOutput
         Me.Label103.Text = "γF,fat"
         Me.LblGammaFfArm.Location = New System.Drawing.Point(164, 68)
         Me.LblGammaFfArm.Name = "LblGammaFfArm"
-        Me.LblGammaFfArm.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaFfArm.Size = New System.Drawing.Size(130, 18)
         Me.LblGammaFfArm.Text = "--"
         Me.Label113.Location = New System.Drawing.Point(299, 68)
         Me.Label113.Name = "Label113"
@@ -2543,7 +2543,7 @@ Partial Class FormOutput
         Me.Label104.Text = "γS,fat"
         Me.LblGammaMfArm.Location = New System.Drawing.Point(164, 92)
         Me.LblGammaMfArm.Name = "LblGammaMfArm"
-        Me.LblGammaMfArm.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaMfArm.Size = New System.Drawing.Size(130, 18)
         Me.LblGammaMfArm.Text = "--"
         Me.Label114.Location = New System.Drawing.Point(299, 92)
         Me.Label114.Name = "Label114"
@@ -2555,7 +2555,7 @@ Partial Class FormOutput
         Me.Label105.Text = "ΔσE (bars)"
         Me.LblDSigE_Arm.Location = New System.Drawing.Point(164, 116)
         Me.LblDSigE_Arm.Name = "LblDSigE_Arm"
-        Me.LblDSigE_Arm.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSigE_Arm.Size = New System.Drawing.Size(130, 18)
         Me.LblDSigE_Arm.Text = "--"
         Me.Label115.Location = New System.Drawing.Point(299, 116)
         Me.Label115.Name = "Label115"
@@ -2567,7 +2567,7 @@ Partial Class FormOutput
         Me.Label106.Text = "ΔσRsk"
         Me.LblDSigRsk.Location = New System.Drawing.Point(164, 140)
         Me.LblDSigRsk.Name = "LblDSigRsk"
-        Me.LblDSigRsk.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSigRsk.Size = New System.Drawing.Size(130, 18)
         Me.LblDSigRsk.Text = "--"
         Me.Label116.Location = New System.Drawing.Point(299, 140)
         Me.Label116.Name = "Label116"
@@ -2579,7 +2579,7 @@ Partial Class FormOutput
         Me.Label107.Text = "σs,max"
         Me.LblSigfmax.Location = New System.Drawing.Point(164, 164)
         Me.LblSigfmax.Name = "LblSigfmax"
-        Me.LblSigfmax.Size = New System.Drawing.Size(18, 18)
+        Me.LblSigfmax.Size = New System.Drawing.Size(130, 18)
         Me.LblSigfmax.Text = "--"
         Me.Label117.Location = New System.Drawing.Point(299, 164)
         Me.Label117.Name = "Label117"
@@ -2591,7 +2591,7 @@ Partial Class FormOutput
         Me.Label108.Text = "σs,min"
         Me.LblSigfmin.Location = New System.Drawing.Point(164, 188)
         Me.LblSigfmin.Name = "LblSigfmin"
-        Me.LblSigfmin.Size = New System.Drawing.Size(18, 18)
+        Me.LblSigfmin.Size = New System.Drawing.Size(130, 18)
         Me.LblSigfmin.Text = "--"
         Me.Label118.Location = New System.Drawing.Point(299, 188)
         Me.Label118.Name = "Label118"
@@ -2603,7 +2603,7 @@ Partial Class FormOutput
         Me.Label109.Text = "Slab (max)"
         Me.LblStatoSolettaMax.Location = New System.Drawing.Point(164, 212)
         Me.LblStatoSolettaMax.Name = "LblStatoSolettaMax"
-        Me.LblStatoSolettaMax.Size = New System.Drawing.Size(18, 18)
+        Me.LblStatoSolettaMax.Size = New System.Drawing.Size(130, 18)
         Me.LblStatoSolettaMax.Text = "--"
         Me.Label119.Location = New System.Drawing.Point(299, 212)
         Me.Label119.Name = "Label119"
@@ -2615,7 +2615,7 @@ Partial Class FormOutput
         Me.Label110.Text = "Slab (min)"
         Me.LblStatoSolettaMin.Location = New System.Drawing.Point(164, 236)
         Me.LblStatoSolettaMin.Name = "LblStatoSolettaMin"
-        Me.LblStatoSolettaMin.Size = New System.Drawing.Size(18, 18)
+        Me.LblStatoSolettaMin.Size = New System.Drawing.Size(130, 18)
         Me.LblStatoSolettaMin.Text = "--"
         Me.Label120.Location = New System.Drawing.Point(299, 236)
         Me.Label120.Name = "Label120"
@@ -2627,7 +2627,7 @@ Partial Class FormOutput
         Me.Label111.Text = "λs"
         Me.LblLambdaS.Location = New System.Drawing.Point(164, 260)
         Me.LblLambdaS.Name = "LblLambdaS"
-        Me.LblLambdaS.Size = New System.Drawing.Size(18, 18)
+        Me.LblLambdaS.Size = New System.Drawing.Size(130, 18)
         Me.LblLambdaS.Text = "--"
         Me.Label121.Location = New System.Drawing.Point(299, 260)
         Me.Label121.Name = "Label121"
@@ -2639,7 +2639,7 @@ Partial Class FormOutput
         Me.Label112.Text = "Check"
         Me.LblChkFaticaArmatura.Location = New System.Drawing.Point(164, 284)
         Me.LblChkFaticaArmatura.Name = "LblChkFaticaArmatura"
-        Me.LblChkFaticaArmatura.Size = New System.Drawing.Size(18, 18)
+        Me.LblChkFaticaArmatura.Size = New System.Drawing.Size(130, 18)
         Me.LblChkFaticaArmatura.Text = "--"
         Me.Label122.Location = New System.Drawing.Point(299, 284)
         Me.Label122.Name = "Label122"
@@ -2647,14 +2647,14 @@ Partial Class FormOutput
         Me.Label122.Text = ""
         Me.TableLayoutPanel1.ColumnCount = 2
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 126.0!))
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 24.0!))
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 80.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.PictureBox17, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.LblDSE_DSR, 1, 0)
         Me.TableLayoutPanel1.RowCount = 1
         Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 46.0!))
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(8, 308)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
-        Me.TableLayoutPanel1.Size = New System.Drawing.Size(150, 46)
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(206, 46)
         Me.PictureBox17.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PictureBox17.Name = "PictureBox17"
         Me.PictureBox17.Size = New System.Drawing.Size(120, 40)
@@ -2662,7 +2662,7 @@ Partial Class FormOutput
         Me.LblDSE_DSR.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LblDSE_DSR.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.LblDSE_DSR.Name = "LblDSE_DSR"
-        Me.LblDSE_DSR.Size = New System.Drawing.Size(18, 40)
+        Me.LblDSE_DSR.Size = New System.Drawing.Size(74, 40)
         Me.LblDSE_DSR.Text = "--"
         Me.GrbPioliFatica.Controls.Add(Me.Label65)
         Me.GrbPioliFatica.Controls.Add(Me.Label68)
@@ -2725,7 +2725,7 @@ Partial Class FormOutput
         Me.Label40.Text = "ΔτC"
         Me.LblDTauC.Location = New System.Drawing.Point(266, 90)
         Me.LblDTauC.Name = "LblDTauC"
-        Me.LblDTauC.Size = New System.Drawing.Size(18, 18)
+        Me.LblDTauC.Size = New System.Drawing.Size(100, 18)
         Me.LblDTauC.Text = "--"
         Me.Label49.Location = New System.Drawing.Point(8, 114)
         Me.Label49.Name = "Label49"
@@ -2733,7 +2733,7 @@ Partial Class FormOutput
         Me.Label49.Text = "ΔσC"
         Me.LblDSigmaC.Location = New System.Drawing.Point(266, 114)
         Me.LblDSigmaC.Name = "LblDSigmaC"
-        Me.LblDSigmaC.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSigmaC.Size = New System.Drawing.Size(100, 18)
         Me.LblDSigmaC.Text = "--"
         Me.Label50.Location = New System.Drawing.Point(8, 138)
         Me.Label50.Name = "Label50"
@@ -2741,7 +2741,7 @@ Partial Class FormOutput
         Me.Label50.Text = "γMf,s"
         Me.LblGammaMfs.Location = New System.Drawing.Point(266, 138)
         Me.LblGammaMfs.Name = "LblGammaMfs"
-        Me.LblGammaMfs.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaMfs.Size = New System.Drawing.Size(100, 18)
         Me.LblGammaMfs.Text = "--"
         Me.Label51.Location = New System.Drawing.Point(8, 162)
         Me.Label51.Name = "Label51"
@@ -2749,7 +2749,7 @@ Partial Class FormOutput
         Me.Label51.Text = "γMf"
         Me.LblGammaMf.Location = New System.Drawing.Point(266, 162)
         Me.LblGammaMf.Name = "LblGammaMf"
-        Me.LblGammaMf.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaMf.Size = New System.Drawing.Size(100, 18)
         Me.LblGammaMf.Text = "--"
         Me.Label52.Location = New System.Drawing.Point(8, 186)
         Me.Label52.Name = "Label52"
@@ -2757,7 +2757,7 @@ Partial Class FormOutput
         Me.Label52.Text = "γFf"
         Me.LblGammaFf_pioli.Location = New System.Drawing.Point(266, 186)
         Me.LblGammaFf_pioli.Name = "LblGammaFf_pioli"
-        Me.LblGammaFf_pioli.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaFf_pioli.Size = New System.Drawing.Size(100, 18)
         Me.LblGammaFf_pioli.Text = "--"
         Me.Label53.Location = New System.Drawing.Point(8, 210)
         Me.Label53.Name = "Label53"
@@ -2765,7 +2765,7 @@ Partial Class FormOutput
         Me.Label53.Text = "λv"
         Me.LblLambdaV.Location = New System.Drawing.Point(266, 210)
         Me.LblLambdaV.Name = "LblLambdaV"
-        Me.LblLambdaV.Size = New System.Drawing.Size(18, 18)
+        Me.LblLambdaV.Size = New System.Drawing.Size(100, 18)
         Me.LblLambdaV.Text = "--"
         Me.Label54.Location = New System.Drawing.Point(8, 234)
         Me.Label54.Name = "Label54"
@@ -2773,7 +2773,7 @@ Partial Class FormOutput
         Me.Label54.Text = "λ"
         Me.LblLambda.Location = New System.Drawing.Point(266, 234)
         Me.LblLambda.Name = "LblLambda"
-        Me.LblLambda.Size = New System.Drawing.Size(18, 18)
+        Me.LblLambda.Size = New System.Drawing.Size(100, 18)
         Me.LblLambda.Text = "--"
         Me.Label55.Location = New System.Drawing.Point(8, 258)
         Me.Label55.Name = "Label55"
@@ -2781,7 +2781,7 @@ Partial Class FormOutput
         Me.Label55.Text = "Δτp"
         Me.LblDTauP.Location = New System.Drawing.Point(266, 258)
         Me.LblDTauP.Name = "LblDTauP"
-        Me.LblDTauP.Size = New System.Drawing.Size(18, 18)
+        Me.LblDTauP.Size = New System.Drawing.Size(100, 18)
         Me.LblDTauP.Text = "--"
         Me.Label58.Location = New System.Drawing.Point(8, 282)
         Me.Label58.Name = "Label58"
@@ -2789,7 +2789,7 @@ Partial Class FormOutput
         Me.Label58.Text = "Δσp"
         Me.LblDSigP.Location = New System.Drawing.Point(266, 282)
         Me.LblDSigP.Name = "LblDSigP"
-        Me.LblDSigP.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSigP.Size = New System.Drawing.Size(100, 18)
         Me.LblDSigP.Text = "--"
         Me.Label59.Location = New System.Drawing.Point(8, 306)
         Me.Label59.Name = "Label59"
@@ -2797,7 +2797,7 @@ Partial Class FormOutput
         Me.Label59.Text = "ΔτE,2"
         Me.LblDTauE.Location = New System.Drawing.Point(266, 306)
         Me.LblDTauE.Name = "LblDTauE"
-        Me.LblDTauE.Size = New System.Drawing.Size(18, 18)
+        Me.LblDTauE.Size = New System.Drawing.Size(100, 18)
         Me.LblDTauE.Text = "--"
         Me.Label60.Location = New System.Drawing.Point(8, 330)
         Me.Label60.Name = "Label60"
@@ -2805,7 +2805,7 @@ Partial Class FormOutput
         Me.Label60.Text = "ΔσE,2"
         Me.LblDSigE.Location = New System.Drawing.Point(266, 330)
         Me.LblDSigE.Name = "LblDSigE"
-        Me.LblDSigE.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSigE.Size = New System.Drawing.Size(100, 18)
         Me.LblDSigE.Text = "--"
         Me.Label61.Location = New System.Drawing.Point(8, 354)
         Me.Label61.Name = "Label61"
@@ -2813,7 +2813,7 @@ Partial Class FormOutput
         Me.Label61.Text = "γFf ΔτE,2 / (ΔτC/γMf,s)"
         Me.LblDTE_DTc.Location = New System.Drawing.Point(266, 354)
         Me.LblDTE_DTc.Name = "LblDTE_DTc"
-        Me.LblDTE_DTc.Size = New System.Drawing.Size(18, 18)
+        Me.LblDTE_DTc.Size = New System.Drawing.Size(100, 18)
         Me.LblDTE_DTc.Text = "--"
         Me.Label62.Location = New System.Drawing.Point(8, 378)
         Me.Label62.Name = "Label62"
@@ -2821,7 +2821,7 @@ Partial Class FormOutput
         Me.Label62.Text = "γFf ΔσE,2 / (ΔσC/γMf)"
         Me.LblDSE_DSc.Location = New System.Drawing.Point(266, 378)
         Me.LblDSE_DSc.Name = "LblDSE_DSc"
-        Me.LblDSE_DSc.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSE_DSc.Size = New System.Drawing.Size(100, 18)
         Me.LblDSE_DSc.Text = "--"
         Me.Label63.Location = New System.Drawing.Point(8, 402)
         Me.Label63.Name = "Label63"
@@ -2829,7 +2829,7 @@ Partial Class FormOutput
         Me.Label63.Text = "Interaction"
         Me.LblDSEDTE_DScDTc.Location = New System.Drawing.Point(266, 402)
         Me.LblDSEDTE_DScDTc.Name = "LblDSEDTE_DScDTc"
-        Me.LblDSEDTE_DScDTc.Size = New System.Drawing.Size(18, 18)
+        Me.LblDSEDTE_DScDTc.Size = New System.Drawing.Size(100, 18)
         Me.LblDSEDTE_DScDTc.Text = "--"
         Me.Label64.Location = New System.Drawing.Point(8, 426)
         Me.Label64.Name = "Label64"
@@ -2837,7 +2837,7 @@ Partial Class FormOutput
         Me.Label64.Text = "Check"
         Me.LblChekPioliFatica.Location = New System.Drawing.Point(266, 426)
         Me.LblChekPioliFatica.Name = "LblChekPioliFatica"
-        Me.LblChekPioliFatica.Size = New System.Drawing.Size(18, 18)
+        Me.LblChekPioliFatica.Size = New System.Drawing.Size(100, 18)
         Me.LblChekPioliFatica.Text = "--"
         Me.TblLayoutPioliFatica1.ColumnCount = 2
         Me.TblLayoutPioliFatica1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 126.0!))
@@ -2925,9 +2925,9 @@ Partial Class FormOutput
         Me.Label35.Name = "Label35"
         Me.Label35.Size = New System.Drawing.Size(29, 18)
         Me.Label35.Text = "γFf"
-        Me.LblGammaFCarpenteria1.Location = New System.Drawing.Point(454, 20)
+        Me.LblGammaFCarpenteria1.Location = New System.Drawing.Point(398, 20)
         Me.LblGammaFCarpenteria1.Name = "LblGammaFCarpenteria1"
-        Me.LblGammaFCarpenteria1.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaFCarpenteria1.Size = New System.Drawing.Size(74, 18)
         Me.LblGammaFCarpenteria1.Text = "--"
         Me.Label42.Location = New System.Drawing.Point(478, 20)
         Me.Label42.Name = "Label42"
@@ -2937,9 +2937,9 @@ Partial Class FormOutput
         Me.Label36.Name = "Label36"
         Me.Label36.Size = New System.Drawing.Size(82, 18)
         Me.Label36.Text = "λ (bending)"
-        Me.LblLambdaCarpMom1.Location = New System.Drawing.Point(454, 44)
+        Me.LblLambdaCarpMom1.Location = New System.Drawing.Point(398, 44)
         Me.LblLambdaCarpMom1.Name = "LblLambdaCarpMom1"
-        Me.LblLambdaCarpMom1.Size = New System.Drawing.Size(18, 18)
+        Me.LblLambdaCarpMom1.Size = New System.Drawing.Size(74, 18)
         Me.LblLambdaCarpMom1.Text = "--"
         Me.Label43.Location = New System.Drawing.Point(478, 44)
         Me.Label43.Name = "Label43"
@@ -2949,9 +2949,9 @@ Partial Class FormOutput
         Me.Label37.Name = "Label37"
         Me.Label37.Size = New System.Drawing.Size(66, 18)
         Me.Label37.Text = "λ (shear)"
-        Me.LblLambdaCarpShear1.Location = New System.Drawing.Point(454, 68)
+        Me.LblLambdaCarpShear1.Location = New System.Drawing.Point(398, 68)
         Me.LblLambdaCarpShear1.Name = "LblLambdaCarpShear1"
-        Me.LblLambdaCarpShear1.Size = New System.Drawing.Size(18, 18)
+        Me.LblLambdaCarpShear1.Size = New System.Drawing.Size(74, 18)
         Me.LblLambdaCarpShear1.Text = "--"
         Me.Label123.Location = New System.Drawing.Point(478, 68)
         Me.Label123.Name = "Label123"
@@ -2961,9 +2961,9 @@ Partial Class FormOutput
         Me.Label38.Name = "Label38"
         Me.Label38.Size = New System.Drawing.Size(121, 18)
         Me.Label38.Text = "ks ΔσC top flange"
-        Me.LblksDsigRskPsup1.Location = New System.Drawing.Point(454, 92)
+        Me.LblksDsigRskPsup1.Location = New System.Drawing.Point(398, 92)
         Me.LblksDsigRskPsup1.Name = "LblksDsigRskPsup1"
-        Me.LblksDsigRskPsup1.Size = New System.Drawing.Size(18, 18)
+        Me.LblksDsigRskPsup1.Size = New System.Drawing.Size(74, 18)
         Me.LblksDsigRskPsup1.Text = "--"
         Me.Label128.Location = New System.Drawing.Point(478, 92)
         Me.Label128.Name = "Label128"
@@ -2973,9 +2973,9 @@ Partial Class FormOutput
         Me.Label41.Name = "Label41"
         Me.Label41.Size = New System.Drawing.Size(146, 18)
         Me.Label41.Text = "ks ΔσC bottom flange"
-        Me.LblksDsigRskPinf1.Location = New System.Drawing.Point(454, 116)
+        Me.LblksDsigRskPinf1.Location = New System.Drawing.Point(398, 116)
         Me.LblksDsigRskPinf1.Name = "LblksDsigRskPinf1"
-        Me.LblksDsigRskPinf1.Size = New System.Drawing.Size(18, 18)
+        Me.LblksDsigRskPinf1.Size = New System.Drawing.Size(74, 18)
         Me.LblksDsigRskPinf1.Text = "--"
         Me.Label131.Location = New System.Drawing.Point(478, 116)
         Me.Label131.Name = "Label131"
@@ -3007,7 +3007,7 @@ Partial Class FormOutput
         Me.Label84.Text = "γF"
         Me.LblGammaFCarpenteria.Location = New System.Drawing.Point(705, 54)
         Me.LblGammaFCarpenteria.Name = "LblGammaFCarpenteria"
-        Me.LblGammaFCarpenteria.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaFCarpenteria.Size = New System.Drawing.Size(90, 18)
         Me.LblGammaFCarpenteria.Text = "--"
         Me.Label91.Location = New System.Drawing.Point(798, 54)
         Me.Label91.Name = "Label91"
@@ -3019,7 +3019,7 @@ Partial Class FormOutput
         Me.Label85.Text = "γMf"
         Me.LblGammaMCarpenteria.Location = New System.Drawing.Point(705, 78)
         Me.LblGammaMCarpenteria.Name = "LblGammaMCarpenteria"
-        Me.LblGammaMCarpenteria.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaMCarpenteria.Size = New System.Drawing.Size(90, 18)
         Me.LblGammaMCarpenteria.Text = "--"
         Me.Label92.Location = New System.Drawing.Point(798, 78)
         Me.Label92.Name = "Label92"
@@ -3031,7 +3031,7 @@ Partial Class FormOutput
         Me.Label86.Text = "λ (bending)"
         Me.LblLambdaCarpMom.Location = New System.Drawing.Point(705, 102)
         Me.LblLambdaCarpMom.Name = "LblLambdaCarpMom"
-        Me.LblLambdaCarpMom.Size = New System.Drawing.Size(18, 18)
+        Me.LblLambdaCarpMom.Size = New System.Drawing.Size(90, 18)
         Me.LblLambdaCarpMom.Text = "--"
         Me.Label93.Location = New System.Drawing.Point(798, 102)
         Me.Label93.Name = "Label93"
@@ -3043,7 +3043,7 @@ Partial Class FormOutput
         Me.Label87.Text = "λ (shear)"
         Me.LblLambdaCarpShear.Location = New System.Drawing.Point(705, 126)
         Me.LblLambdaCarpShear.Name = "LblLambdaCarpShear"
-        Me.LblLambdaCarpShear.Size = New System.Drawing.Size(18, 18)
+        Me.LblLambdaCarpShear.Size = New System.Drawing.Size(90, 18)
         Me.LblLambdaCarpShear.Text = "--"
         Me.Label94.Location = New System.Drawing.Point(798, 126)
         Me.Label94.Name = "Label94"
@@ -3055,7 +3055,7 @@ Partial Class FormOutput
         Me.Label88.Text = "ks ΔσC top flange"
         Me.LblksDsigRskPsup.Location = New System.Drawing.Point(705, 150)
         Me.LblksDsigRskPsup.Name = "LblksDsigRskPsup"
-        Me.LblksDsigRskPsup.Size = New System.Drawing.Size(18, 18)
+        Me.LblksDsigRskPsup.Size = New System.Drawing.Size(90, 18)
         Me.LblksDsigRskPsup.Text = "--"
         Me.Label95.Location = New System.Drawing.Point(798, 150)
         Me.Label95.Name = "Label95"
@@ -3067,7 +3067,7 @@ Partial Class FormOutput
         Me.Label89.Text = "ks ΔσC bottom flange"
         Me.LblksDsigRskPinf.Location = New System.Drawing.Point(705, 174)
         Me.LblksDsigRskPinf.Name = "LblksDsigRskPinf"
-        Me.LblksDsigRskPinf.Size = New System.Drawing.Size(18, 18)
+        Me.LblksDsigRskPinf.Size = New System.Drawing.Size(90, 18)
         Me.LblksDsigRskPinf.Text = "--"
         Me.Label96.Location = New System.Drawing.Point(798, 174)
         Me.Label96.Name = "Label96"
@@ -3079,7 +3079,7 @@ Partial Class FormOutput
         Me.Label90.Text = "γFf"
         Me.LblGammaFf_carp.Location = New System.Drawing.Point(705, 198)
         Me.LblGammaFf_carp.Name = "LblGammaFf_carp"
-        Me.LblGammaFf_carp.Size = New System.Drawing.Size(18, 18)
+        Me.LblGammaFf_carp.Size = New System.Drawing.Size(90, 18)
         Me.LblGammaFf_carp.Text = "--"
         Me.Label97.Location = New System.Drawing.Point(798, 198)
         Me.Label97.Name = "Label97"
@@ -3585,7 +3585,7 @@ Partial Class FormOutput
         Me.DataGridViewTextBoxColumn29.Width = 97
         Me.Detail.HeaderText = "Detail"
         Me.Detail.Name = "Detail"
-        Me.Detail.Width = 60
+        Me.Detail.Width = 172
         Me.gF_DSigE.HeaderText = "γFf ΔσE"
         Me.gF_DSigE.Name = "gF_DSigE"
         Me.gF_DSigE.Width = 70
@@ -3597,7 +3597,7 @@ Partial Class FormOutput
         Me.Eta.Width = 60
         Me.DataGridViewTextBoxColumn34.HeaderText = "Detail"
         Me.DataGridViewTextBoxColumn34.Name = "DataGridViewTextBoxColumn34"
-        Me.DataGridViewTextBoxColumn34.Width = 60
+        Me.DataGridViewTextBoxColumn34.Width = 157
         Me.DataGridViewTextBoxColumn35.HeaderText = "ΔσC"
         Me.DataGridViewTextBoxColumn35.Name = "DataGridViewTextBoxColumn35"
         Me.DataGridViewTextBoxColumn35.Width = 60

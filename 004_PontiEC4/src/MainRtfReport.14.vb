@@ -162,32 +162,12 @@ Partial Module MainRtfReport
         Dim StrNotOK As String = My.Resources.ResourceManager.GetString("RtfShear_17", resCult)
         Dim Dettagli As New List(Of String())
 
-        With SezF3b
-            Dim VC As CVerifiche = .VerComb(idComb)
-            ' Name, stress range, reference strength, gammaMf, ratio; order and names of Service.CalcolaCarpenteriaFatica.
-            Dim Tutti()() As Object = { _
-                New Object() {"1 - Upper flange, flange plate", VC.DSigmaE_Psup, .DsigmaRs_Psup, .GammaMf_eff_Psup, VC.CfSicFat_Psup}, _
-                New Object() {"2 - Lower flange, flange plate", VC.DSigmaE_Pinf, .DsigmaRs_Pinf, .GammaMf_eff_Pinf, VC.CfSicFat_Pinf}, _
-                New Object() {"3 - Web (" & DeltaTau() & ")", VC.DTauE_Web, .DTauRs_Web, .GammaMf_eff_Web, VC.CfSicFat_Web}, _
-                New Object() {"4 - Upper end of longitudinal stiffener", VC.DSigmaE_PPsup, .DsigmaRs_PPsup, .GammaMf_eff_PPsup, VC.CfSicFat_PPsup}, _
-                New Object() {"5 - Lower end of longitudinal stiffener", VC.DSigmaE_PPinf, .DsigmaRs_PPinf, .GammaMf_eff_PPinf, VC.CfSicFat_PPinf}, _
-                New Object() {"6 - Web at upper end of longitudinal stiffener", VC.DSigmaE_WPsup, .DsigmaRs_WPsup, .GammaMf_eff_WPsup, VC.CfSicFat_WPsup}, _
-                New Object() {"7.1 - Web of Z-section at toe", VC.DSigmaE_Wz1, .DsigmaRs_Wz1, .GammaMf_eff_Wz1, VC.CfSicFat_Wz1}, _
-                New Object() {"7.2 - Web of Z-section at roots", VC.DSigmaE_Wz2, .DsigmaRs_Wz2, .GammaMf_eff_Wz2, VC.CfSicFat_Wz2}, _
-                New Object() {"8 - Web at lower end of longitudinal stiffener", VC.DSigmaE_WPinf, .DsigmaRs_WPinf, .GammaMf_eff_WPinf, VC.CfSicFat_WPinf}, _
-                New Object() {"9.1 - Welded end of transverse stiffener", VC.DSigmaE_VStiffW, .DsigmaRs_VStiffW, .GammaMf_eff_VStiffW, VC.CfSicFat_VStiffW}, _
-                New Object() {"9.2.a - Web at upper end of transverse stiffener", VC.DSigmaE_VStiffPsup, .DsigmaRs_VStiffPsup, .GammaMf_eff_VStiffPsup, VC.CfSicFat_VStiffPsup}, _
-                New Object() {"9.2.b - Web at lower end of transverse stiffener", VC.DSigmaE_VStiffPinf, .DsigmaRs_VStiffPinf, .GammaMf_eff_VStiffPinf, VC.CfSicFat_VStiffPinf}, _
-                New Object() {"10.a - Transverse to longitudinal stiffener, lower end", VC.DSigmaE_LStiff1W, .DsigmaRs_LStiffW, .GammaMf_eff_LStiffW, VC.CfSicFat_LStiff1W}, _
-                New Object() {"10.b - Transverse to longitudinal stiffener, upper end", VC.DSigmaE_LStiff2W, .DsigmaRs_LStiffW, .GammaMf_eff_LStiffW, VC.CfSicFat_LStiff2W}}
-
-            For Each Det As Object() In Tutti
-                If Det(2) > 0.0# Then
-                    Dettagli.Add(New String() {Det(0), Math.Round(Det(1), 2), Math.Round(Det(2), 2), Math.Round(Det(3), 2), _
-                                               Math.Round(Det(4), 3), IIf(Det(4) <= 1.0#, StrOK, StrNotOK)})
-                End If
-            Next
-        End With
+        For Each Det As Object() In FatigueSteelDetails(SezF3b, idComb, DeltaTau())
+            If Det(2) > 0.0# Then
+                Dettagli.Add(New String() {Det(0), Math.Round(Det(1), 2), Math.Round(Det(2), 2), Math.Round(Det(3), 2), _
+                                           Math.Round(Det(4), 3), IIf(Det(4) <= 1.0#, StrOK, StrNotOK)})
+            End If
+        Next
 
         Dim Intest As String = My.Resources.ResourceManager.GetString("RtfFatigue_12", resCult) & GetStrComb(idComb, resCult)
         RTFUtils.writeLine(RTF, Intest, True, False, False, False, "", True, True)
@@ -233,5 +213,31 @@ Partial Module MainRtfReport
         RTFUtils.newLine(RTF)
 
     End Sub
+
+    ''' <summary>
+    ''' The structural steel details of fatigue combination idComb (12-15): name, stress range,
+    ''' reference strength, gammaMf, ratio; order and names of Service.CalcolaCarpenteriaFatica.
+    ''' StrTau names the shear stress range of the web detail.
+    ''' </summary>
+    Function FatigueSteelDetails(ByVal SezF3b As CSezioneFase, ByVal idComb As Integer, ByVal StrTau As String) As Object()()
+        With SezF3b
+            Dim VC As CVerifiche = .VerComb(idComb)
+            Return New Object()() { _
+                New Object() {"1 - Upper flange, flange plate", VC.DSigmaE_Psup, .DsigmaRs_Psup, .GammaMf_eff_Psup, VC.CfSicFat_Psup}, _
+                New Object() {"2 - Lower flange, flange plate", VC.DSigmaE_Pinf, .DsigmaRs_Pinf, .GammaMf_eff_Pinf, VC.CfSicFat_Pinf}, _
+                New Object() {"3 - Web (" & StrTau & ")", VC.DTauE_Web, .DTauRs_Web, .GammaMf_eff_Web, VC.CfSicFat_Web}, _
+                New Object() {"4 - Upper end of longitudinal stiffener", VC.DSigmaE_PPsup, .DsigmaRs_PPsup, .GammaMf_eff_PPsup, VC.CfSicFat_PPsup}, _
+                New Object() {"5 - Lower end of longitudinal stiffener", VC.DSigmaE_PPinf, .DsigmaRs_PPinf, .GammaMf_eff_PPinf, VC.CfSicFat_PPinf}, _
+                New Object() {"6 - Web at upper end of longitudinal stiffener", VC.DSigmaE_WPsup, .DsigmaRs_WPsup, .GammaMf_eff_WPsup, VC.CfSicFat_WPsup}, _
+                New Object() {"7.1 - Web of Z-section at toe", VC.DSigmaE_Wz1, .DsigmaRs_Wz1, .GammaMf_eff_Wz1, VC.CfSicFat_Wz1}, _
+                New Object() {"7.2 - Web of Z-section at roots", VC.DSigmaE_Wz2, .DsigmaRs_Wz2, .GammaMf_eff_Wz2, VC.CfSicFat_Wz2}, _
+                New Object() {"8 - Web at lower end of longitudinal stiffener", VC.DSigmaE_WPinf, .DsigmaRs_WPinf, .GammaMf_eff_WPinf, VC.CfSicFat_WPinf}, _
+                New Object() {"9.1 - Welded end of transverse stiffener", VC.DSigmaE_VStiffW, .DsigmaRs_VStiffW, .GammaMf_eff_VStiffW, VC.CfSicFat_VStiffW}, _
+                New Object() {"9.2.a - Web at upper end of transverse stiffener", VC.DSigmaE_VStiffPsup, .DsigmaRs_VStiffPsup, .GammaMf_eff_VStiffPsup, VC.CfSicFat_VStiffPsup}, _
+                New Object() {"9.2.b - Web at lower end of transverse stiffener", VC.DSigmaE_VStiffPinf, .DsigmaRs_VStiffPinf, .GammaMf_eff_VStiffPinf, VC.CfSicFat_VStiffPinf}, _
+                New Object() {"10.a - Transverse to longitudinal stiffener, lower end", VC.DSigmaE_LStiff1W, .DsigmaRs_LStiffW, .GammaMf_eff_LStiffW, VC.CfSicFat_LStiff1W}, _
+                New Object() {"10.b - Transverse to longitudinal stiffener, upper end", VC.DSigmaE_LStiff2W, .DsigmaRs_LStiffW, .GammaMf_eff_LStiffW, VC.CfSicFat_LStiff2W}}
+        End With
+    End Function
 
 End Module
