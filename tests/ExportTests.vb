@@ -6,15 +6,15 @@ Imports Excel = Microsoft.Office.Interop.Excel
 
 ' The exports to the FEA modeller and SAP2000, the shrinkage/thermal loads, and the load-effects workbook
 ' (template job and import), begun behind the licence check through each window's own button, on the
-' two segments of AnalysisTests.Progetto: C1 with slab widths 2000, 2200, 2100, C2 with hmet 1200.
+' two segments of AnalysisTests.Progetto: C1 with slab widths 2000, 2200, 2100, C2 with hmet 1200 (or those given).
 Public Class ExportTests
 
-    Private Shared Function Progetto() As FormPrincipale
+    Private Shared Function Progetto(Optional ByVal hmetC2 As String = "1200") As FormPrincipale
         Dim f = AnalysisTests.Progetto()
         f.RefAppPath = Path.GetDirectoryName(New Uri(GetType(FormPrincipale).Assembly.CodeBase).LocalPath)
         f.frmMateriali.AccPioliInput.fu = 450
         f.frmGeometria.ConcioInput(0).StringaElencobcls = "2000 2200 2100"
-        f.frmGeometria.ConcioInput(1).StringaElencohmet = "1200"
+        f.frmGeometria.ConcioInput(1).StringaElencohmet = hmetC2
         f.GetDatiDiInput()
         Return f
     End Function
@@ -70,9 +70,12 @@ Public Class ExportTests
             Dim frm = Esportazione(f, "LORVILOR", NomeFile)
             frm.ChkFase1.Checked = True
             frm.ChkFase3.Checked = True
+            frm.ChkIsExportMaterial.Checked = True
             Preme(frm, "CmdOK_Click")
 
             Dim Righe = File.ReadAllLines(NomeFile)
+            ' long-term concrete as the analysis takes it, Es / nEtt0 (ratio 15 given directly)
+            Assert.Contains("set attr = database.createIsotropicMaterial(""Concrete_long_term_Phase2b"", " & Funzioni.ValW(f.Acciaio.E / 15 * 1000000) & ", 0.2, 2500)", Righe)
             Assert.Equal(12, Righe.Count(Function(r) r.Contains("createGeometricLine")))
             For Each s In f.SezioneF3b
                 For Each Fase In {PontiEC4.My.Resources.FormEsportaSezioniLorvilor_Msg5, PontiEC4.My.Resources.FormEsportaSezioniLorvilor_Msg9}
@@ -124,10 +127,12 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub ThermalExportWritesOneLoadPerSegmentWithItsTemperatures()
-        Dim f = Progetto()
+    Public Sub ThermalExportWritesOneLoadPerSegmentOrPerSectionWhereTheDepthVaries()
+        Dim f = Progetto("1400 1500 1500")
         Dim NomeFile = NuovoFile(".vbs")
         Try
+            ' the loads of sections exported one by one are those of the analysis
+            f.EseguiAnalisi()
             Dim frm As New FormEsportaRitiroLorvilor(f.Lingua) With {.MdiParent = f}
             frm.Show()
             frm.OptTermica.Checked = True
@@ -135,11 +140,9 @@ Public Class ExportTests
             Preme(frm, "CmdOK_Click")
 
             Dim Carichi = File.ReadAllLines(NomeFile).Where(Function(r) r.Contains("createLoadingTemperature")).ToList()
-            Assert.Equal(2, Carichi.Count)
-            For i As Integer = 0 To 1
-                Assert.Contains("(""" & PontiEC4.My.Resources.TempVariationLabel & "_C" & (i + 1) & """)", Carichi(i))
-            Next
-            ' C2 (slab 2000 wide): the uniform temperature is DeltaT times the slab's share of the transformed area
+            ' C2 goes from 1400 to 1500 deep: a load for each of its sections
+            Assert.Equal({"_C1", "_C2_S1", "_C2_S2", "_C2_S3"}.Select(Function(n) PontiEC4.My.Resources.TempVariationLabel & n), Carichi.Select(Function(r) r.Split(""""c)(1)))
+            ' C2_S1 (slab 2000 wide): the uniform temperature is DeltaT times the slab's share of the transformed area
             Dim s = f.SezioneF3a(3)
             Dim Valori = Carichi(1).Substring(Carichi(1).IndexOf("""element"",") + 10).Split(","c)
             Assert.Equal(f.Perm.DeltaT * s.bcls * s.tcls / s.nE / s.Area, Double.Parse(Valori(0)), 9)
@@ -151,8 +154,8 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub Sap2000ExportWritesOneRowPerSegmentAndPhase()
-        Dim f = Progetto()
+    Public Sub Sap2000ExportWritesOneRowPerSegmentAndPhaseOrPerSectionWhereTheDepthVaries()
+        Dim f = Progetto("1400 1500 1500")
         Dim NomeFile = NuovoFile(".xls")
         Try
             Dim frm = Esportazione(f, "SAP2000", NomeFile)
@@ -161,9 +164,12 @@ Public Class ExportTests
             Preme(frm, "CmdOK_Click")
 
             Dim Foglio = New Excel.Application().Workbooks.Open(NomeFile).Sheets(1)
-            Assert.Equal({"C1__F1", "C1__F2a", "C2__F1", "C2__F2a"}, Enumerable.Range(4, 4).Select(Function(r) CStr(Foglio.Cells(r, 1).Value)))
-            Assert.Null(Foglio.Cells(8, 1).Value)
+            ' C2 goes from 1400 to 1500 deep: a row for each of its sections
+            Assert.Equal({"C1__F1", "C1__F2a", "C2_S1__F1", "C2_S1__F2a", "C2_S2__F1", "C2_S2__F2a", "C2_S3__F1", "C2_S3__F2a"}, Enumerable.Range(4, 8).Select(Function(r) CStr(Foglio.Cells(r, 1).Value)))
+            Assert.Null(Foglio.Cells(12, 1).Value)
+            Assert.Equal({1400.0, 1500.0}, {f.SezioneF1(3).hmet, f.SezioneF1(4).hmet})
             Assert.Equal(f.SezioneF1(3).Area, Foglio.Cells(6, 15).Value)
+            Assert.Equal(f.SezioneF1(4).Area, Foglio.Cells(8, 15).Value)
             ' C1 takes its widest slab, 2200, that of its second section
             Assert.Equal(f.SezioneF2a(1).Area, Foglio.Cells(5, 15).Value)
         Finally

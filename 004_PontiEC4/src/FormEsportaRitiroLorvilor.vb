@@ -86,10 +86,10 @@ Public Class FormEsportaRitiroLorvilor
         Dim indice As Integer = 0
         For i = 0 To f1.frmGeometria.ConcioInput.Count - 1
             Dim elbx, elby As Object
-            elbx = Split(f1.frmGeometria.ConcioInput.Item(i).StringaElencohmet, ",")
-            elby = Split(f1.frmGeometria.ConcioInput.Item(i).StringaElencobcls, ",")
+            elbx = Split(f1.frmGeometria.ConcioInput.Item(i).StringaElencohmet, " ")
+            elby = Split(f1.frmGeometria.ConcioInput.Item(i).StringaElencobcls, " ")
             Dim xconst As Boolean
-            ' Split on a value with no comma gives a single element (UBound 0), so xconst is False
+            ' Split on a value with no space gives a single element (UBound 0), so xconst is False
             ' only when both the height list and the base list hold one value.
             If UBound(elbx) = 0 And UBound(elby) = 0 Then
                 xconst = False
@@ -139,7 +139,7 @@ Public Class FormEsportaRitiroLorvilor
                             recFile.writeline("call attr.applyUnits(""N,m,kg,s,C"",False)")
                         End If
                     Else 'Se varia il solo spessore
-                        ' Only the thickness varies here, so one load is written per section and
+                        ' The steel depth varies here, so one load is written per section and
                         ' named after the section rather than the segment.
                         Dim epsT As Double = f1.SezioneF2b(indice).EpsUnifRit / f1.frmMateriali.ClsPermInput.AlfaTerm
                         Dim grad As Double = f1.SezioneF2b(indice).EpsGradRit / f1.frmMateriali.ClsPermInput.AlfaTerm * 1000

@@ -205,8 +205,8 @@ Partial Public Class FormEsportaSezioniLorvilor
             For I As Integer = 0 To frmPrinc.frmGeometria.ConcioInput.Count - 1
 
                 ' controllo che sia geometria & materiali non siano solo associati a sezioni metalliche
-                Dim Hmetal() As String = Split(frmPrinc.frmGeometria.ConcioInput(I).StringaElencohmet, ",")
-                Dim bCls As Object = Split(frmPrinc.frmGeometria.ConcioInput(I).StringaElencobcls, ",")
+                Dim Hmetal() As String = Split(frmPrinc.frmGeometria.ConcioInput(I).StringaElencohmet, SepStr)
+                Dim bCls As Object = Split(frmPrinc.frmGeometria.ConcioInput(I).StringaElencobcls, SepStr)
                 ' Any one of the three slab-width options counts as constant width.
                 Dim IsWslabConst As Boolean = OptIsWslabConstMax.Checked Or OptIsWslabConstMin.Checked Or OptIsWslabConstAverage.Checked
                 Dim OnlySteel As Boolean

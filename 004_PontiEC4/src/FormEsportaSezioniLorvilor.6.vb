@@ -83,9 +83,9 @@ Partial Public Class FormEsportaSezioniLorvilor
 
             If ChkIsExportMaterial.Checked And Tipo <> "BridgeWizard" Then
                 Call LorvilorCreateMaterial(objFso, "Steel", ParentiForm.Acciaio.E * 1000000, ParentiForm.Acciaio.v, 7850)
-                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2a", ParentiForm.Perm.Ecmtt0 * 1000000, ParentiForm.Perm.vcls, 2500)
-                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2b", ParentiForm.Rit.Ecmtt0 * 1000000, ParentiForm.Rit.vcls, 2500)
-                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2c", ParentiForm.DefImp.Ecmtt0 * 1000000, ParentiForm.DefImp.vcls, 2500)
+                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2a", ParentiForm.Acciaio.E / ParentiForm.Perm.nEtt0 * 1000000, ParentiForm.Perm.vcls, 2500)
+                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2b", ParentiForm.Acciaio.E / ParentiForm.Rit.nEtt0 * 1000000, ParentiForm.Rit.vcls, 2500)
+                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2c", ParentiForm.Acciaio.E / ParentiForm.DefImp.nEtt0 * 1000000, ParentiForm.DefImp.vcls, 2500)
                 Call LorvilorCreateMaterial(objFso, "Concrete_short_term_Phase3", ParentiForm.Perm.Ecm * 1000000, ParentiForm.Perm.vcls, 2500)
             End If
             If Tipo = "Girder" Then
