@@ -89,10 +89,10 @@ Partial Public Class FormEsportaSezioniLorvilor
                 ' Moduli are scaled by 10^6 before writing, so 210000 becomes 2.1E+11. The same
                 ' factor applies to every material.
                 Call LorvilorCreateMaterial(objFso, "Steel", ParentiForm.Acciaio.E * 1000000, ParentiForm.Acciaio.v, 7850)
-                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2a", ParentiForm.Perm.Ecmtt0 * 1000000, ParentiForm.Perm.vcls, 2500) 'posto 2500 come densità poichè non è una sezione bensì proprietà del materiale che si ripete molteplici volte all'interno del modello
-                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2b", ParentiForm.Rit.Ecmtt0 * 1000000, ParentiForm.Rit.vcls, 2500) 'posto 2500 come densità poichè non è una sezione bensì proprietà del materiale che si ripete molteplici volte all'interno del modello
-                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2c", ParentiForm.DefImp.Ecmtt0 * 1000000, ParentiForm.DefImp.vcls, 2500) 'posto 2500 come densità poichè non è una sezione bensì proprietà del materiale che si ripete molteplici volte all'interno del modello
-                ' Phase 3 is short-term, so it takes Ecm rather than the long-term Ecmtt0 used by
+                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2a", ParentiForm.Acciaio.E / ParentiForm.Perm.nEtt0 * 1000000, ParentiForm.Perm.vcls, 2500) 'posto 2500 come densità poichè non è una sezione bensì proprietà del materiale che si ripete molteplici volte all'interno del modello
+                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2b", ParentiForm.Acciaio.E / ParentiForm.Rit.nEtt0 * 1000000, ParentiForm.Rit.vcls, 2500) 'posto 2500 come densità poichè non è una sezione bensì proprietà del materiale che si ripete molteplici volte all'interno del modello
+                Call LorvilorCreateMaterial(objFso, "Concrete_long_term_Phase2c", ParentiForm.Acciaio.E / ParentiForm.DefImp.nEtt0 * 1000000, ParentiForm.DefImp.vcls, 2500) 'posto 2500 come densità poichè non è una sezione bensì proprietà del materiale che si ripete molteplici volte all'interno del modello
+                ' Phase 3 is short-term, so it takes Ecm rather than the long-term Es/nEtt0 used by
                 ' the phase 2 materials.
                 Call LorvilorCreateMaterial(objFso, "Concrete_short_term_Phase3", ParentiForm.Perm.Ecm * 1000000, ParentiForm.Perm.vcls, 2500) 'posto 2500 come densità poichè non è una sezione bensì proprietà del materiale che si ripete molteplici volte all'interno del modello
             End If
