@@ -39,6 +39,45 @@ Public Class OutputTests
     End Sub
 
     <Fact>
+    Public Sub ClassificationPageShowsTheClassAndPlasticChecksOfTheChoice()
+        Dim o = P.frmOutput
+        o.Activate()
+        o.TabVerifiche.SelectedTab = o.TabVerPlastica
+        o.ListComb.SelectedIndex = 0
+        ' C2_S2 is class 4 in ULS Mmax: elastic resistance, no plastic check
+        o.LstSezioni.SelectedIndex = 4
+        Assert.Equal("4", o.LblClasse.Text)
+        Assert.Equal(PontiEC4.My.Resources.RtfSLUClassFlexStr_29.Trim() & PontiEC4.My.Resources.RtfSectionStress_30, o.LblChkVerPlastica.Text)
+        o.LstSezioni.SelectedIndex = 0
+        With P.SezioneF3b(0).VerComb(0)
+            Assert.Equal(CStr(.Classe), o.LblClasse.Text)
+            Assert.Equal(CStr(Math.Round(.MEdtot / (.Mpl / 1000), 3)), o.LblrM1.Text)
+        End With
+        o.ListComb.SelectedIndex = 4
+        Assert.Equal(PontiEC4.My.Resources.FormOutput_Msg120, o.LblSiNoVerPlastica.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EffectiveStressesFallBackToGrossWhereTheAnalysisHasNone()
+        With P.frmOutput
+            .Activate()
+            .TabVerifiche.SelectedTab = .TabTensioni
+            .LstSezioni.SelectedIndex = 4 : .ListComb.SelectedIndex = 0
+            .OptTensioniEfficaci.Checked = True
+            Assert.True(.OptTensioniEfficaci.Enabled)
+            ' SLS characteristic Mmax without shear lag: no effective stresses, the gross ones and the option locked
+            .ListComb.SelectedIndex = 4
+            Assert.False(.OptTensioniEfficaci.Enabled)
+            Assert.True(.OptTensioniLorde.Checked)
+            Assert.Equal(Math.Round(P.SezioneF1(4).Comb(4)(0), 1), CDbl(.DGVTensioni.Item("SigmaF1", 8).Value))
+            Assert.NotEqual(0.0, CDbl(.DGVTensioni.Item("SigmaF1", 8).Value))
+            ' the choice comes back where effective stresses apply
+            .ListComb.SelectedIndex = 0
+            Assert.True(.OptTensioniEfficaci.Checked)
+        End With
+    End Sub
+
+    <Fact>
     Public Sub SummaryAndCrackTablesHoldTheLastSectionToo()
         Assert.Equal("C2_S3", P.frmRiepilogo.DGVRiepSLU.Item("Sezione", 23).Value)
         Assert.Equal("C2_S3", P.frmRiepilogo.DGVRiepFatica.Item("Sezione1", 23).Value)

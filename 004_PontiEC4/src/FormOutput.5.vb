@@ -422,10 +422,7 @@ Partial Public Class FormOutput
             Dim VerificaSez As CVerifiche = CType(Me.MdiParent, FormPrincipale).SezioneF3b(idSelSez).VerComb(idSelCmb)
 
             'F3bCraked
-            If VerificaSez.IsSezScaricaFlex = False And idSelCmb < 4 And (VerificaSez.Classe > 3 Or VerificaSez.IsShearLag) Or
-                VerificaSez.IsSezScaricaFlex = False And idSelCmb >= 4 And idSelCmb < 8 And VerificaSez.IsShearLag Or
-                VerificaSez.IsSezScaricaFlex = False And idSelCmb >= 8 And idSelCmb < 12 Or
-                VerificaSez.IsSezScaricaFlex = False And idSelCmb >= 12 And VerificaSez.IsShearLag Then
+            If IsEfficaceInComb(VerificaSez, idSelCmb) Then
 
                 MostraCarattGeomEfficaci(idSelSez, idSelCmb)
                 OptIsLorde.Enabled = True
@@ -442,6 +439,17 @@ Partial Public Class FormOutput
             VerificaSez = Nothing
         End If
     End Sub
+
+    ''' <summary>
+    ''' True where the analysis gives effective properties and stresses for the combination: the
+    ''' section and stresses pages show gross values elsewhere, with the choice locked.
+    ''' </summary>
+    Private Function IsEfficaceInComb(ByVal VerificaSez As CVerifiche, ByVal idSelCmb As Integer) As Boolean
+        Return VerificaSez.IsSezScaricaFlex = False And idSelCmb < 4 And (VerificaSez.Classe > 3 Or VerificaSez.IsShearLag) Or
+            VerificaSez.IsSezScaricaFlex = False And idSelCmb >= 4 And idSelCmb < 8 And VerificaSez.IsShearLag Or
+            VerificaSez.IsSezScaricaFlex = False And idSelCmb >= 8 And idSelCmb < 12 Or
+            VerificaSez.IsSezScaricaFlex = False And idSelCmb >= 12 And VerificaSez.IsShearLag
+    End Function
 
     ''' <summary>
     ''' Rows are properties. Column 0 holds the labels and columns 1..6 the phases F1, F2a, F2b,
