@@ -20,6 +20,7 @@ Public Class OutputTests
         Dim o = P.frmOutput
         o.Activate()
         Assert.Equal(6, o.LstSezioni.Items.Count)
+        Assert.NotEqual(PontiEC4.My.Resources.MsgInfoAnalysis, P.ToolStripStatusLabel.Text)   ' no analysis runs now
         o.TabVerifiche.SelectedTab = o.TabTensioni
         o.OptTensioniLorde.Checked = True
         o.LstSezioni.SelectedIndex = 0

@@ -58,11 +58,6 @@ Partial Public Class FormOutput
                     Next
                 Next
 
-                .ToolStripStatusLabel.Text = My.Resources.MsgInfoAnalysis
-                ' Repaints the status bar now, so the message is visible during the long analysis
-                ' below.
-                .StatusStrip.Refresh()
-
                 'Verifica se g.geometriche e materiali sono stati definiti
                 Dim AllSegmentsOnlySteel As Boolean = IsAllSegmentsOnlySteel(.frmGeometria.ConcioInput)
 
@@ -97,6 +92,11 @@ Partial Public Class FormOutput
 
                     'La diagnostica verifica se è necessario procedere con la ridefinizione dei dati di input e ricalcolare il ponte
                     If .NecessarioRicalcolo Then
+
+                        .ToolStripStatusLabel.Text = My.Resources.MsgInfoAnalysis
+                        ' Repaints the status bar now, so the message is visible during the long analysis
+                        ' below.
+                        .StatusStrip.Refresh()
 
                         'Aggiorna Dati di input
                         .GetDatiDiInput()
