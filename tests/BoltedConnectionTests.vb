@@ -15,8 +15,8 @@ Public Class BoltedConnectionTests
         P = fx.P
     End Sub
 
-    ' A splice between C1_S3 and C2_S1 (x = 10) with the default bolts (M20 10.9, gammaM2 1.25):
-    ' flanges 3 rows of 4 bolts under a 20 mm cover plate, web 2 rows of 8 under a 10 mm plate.
+    ' A splice between C1_S3 and C2_S1 (x = 10) with the default bolts (M20 10.9, gammaM2 1.25), typed
+    ' on the input screen: flanges 3 rows of 4 bolts under a 20 mm cover plate, web 2 rows of 8 under a 10 mm plate.
     Private Function Giunto() As Integer
         P.NecessarioRicalcolo = False   ' analysed by the fixture
         P.RefAppPath = AppDomain.CurrentDomain.BaseDirectory
@@ -28,23 +28,28 @@ Public Class BoltedConnectionTests
         frm.LstCSections.SetSelected(3, True)
         frm.CmdAddConnections.PerformClick()
         Dim i As Integer = P.ConnectTopFl.Count - 1
-        For Each c In {P.ConnectTopFl(i), P.ConnectBotFl(i)}
-            c.StrArrayNbxFila = "4" : c.Nfile = 3 : c.d = 20 : c.d0 = 22 : c.e1I = 40 : c.p1 = 70
-            c.e2I = 50 : c.e2II = 50 : c.p2 = 100 : c.tc = 20
+        frm.LstConnections.SelectedIndex = i
+        Dim Flangia = {"4", "3", "20", "22", "40", "70", "50", "50", "100", "20"}
+        Dim Valori = {Flangia, New String() {"8", "2", "20", "22", "40", "40", "70", "60", "110", "10", "10"}, Flangia}
+        Dim Caselle = {New TextBox() {frm.TxtNbxFilaSup, frm.TxtNFileSup, frm.TxtdSup, frm.Txtd0Sup, frm.Txte1Sup, frm.Txtp1Sup, frm.Txte2ISup, frm.Txte2IISup, frm.Txtp2Sup, frm.TxttcSup},
+                       New TextBox() {frm.TxtNbxFilaWeb, frm.TxtNFileWeb, frm.TxtdWeb, frm.Txtd0Web, frm.Txte1IWeb, frm.Txte1IIWeb, frm.Txtp1Web, frm.Txte2Web, frm.Txtp2Web, frm.TxtwWeb, frm.TxttcWeb},
+                       New TextBox() {frm.TxtNbxFilaInf, frm.TxtNFileInf, frm.TxtdInf, frm.Txtd0Inf, frm.Txte1Inf, frm.Txtp1Inf, frm.Txte2IInf, frm.Txte2IIInf, frm.Txtp2Inf, frm.TxttcInf}}
+        For t As Integer = 0 To 2
+            frm.TabComponent.SelectedIndex = t   ' top flange, web, bottom flange pages
+            For k As Integer = 0 To Caselle(t).Length - 1
+                Caselle(t)(k).Text = Valori(t)(k)
+                Caselle(t)(k).DataBindings(0).WriteValue()   ' as leaving the box does
+            Next
         Next
-        With P.ConnectWeb(i)
-            .StrArrayNbxFila = "8" : .Nfile = 2 : .d = 20 : .d0 = 22 : .e1I = 40 : .e1II = 40 : .p1 = 70
-            .e2I = 60 : .p2 = 110 : .w = 10 : .tc = 10
-        End With
         Return i
     End Function
 
-    ' Runs a window's private method and closes each message it shows meanwhile.
+    ' Runs a window's private method and closes each message it shows meanwhile; a file dialog is answered with Save.
     Private Shared Sub Esegue(ByVal frm As Form, ByVal Metodo As String, ByVal ParamArray Args() As Object)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                   m.Close()
+                                   If m.GetType().DeclaringType Is GetType(CommonDialog) Then m.AcceptButton.PerformClick() Else m.Close()
                                Next
                            End Sub
         t.Start()
@@ -106,6 +111,45 @@ Public Class BoltedConnectionTests
         Assert.Equal(EngFmt(100530.96, 3), g("ValTopFlL", r).Value)
         Assert.Equal(Math.Round(tf.cuFvSX(2), 3), g("ValTopFlL", r + 1).Value)
         Assert.NotEqual(Math.Round(tf.cuFvSX(0), 3), g("ValTopFlL", r + 1).Value)
+    End Sub
+
+    <Fact>
+    Public Sub ConnectionReportHoldsTheConnectionTickedOnTheReportWindow()
+        Dim i As Integer = Giunto()
+        Dim NomeFile = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".rtf")
+        Try
+            ' Vmax ticked on the connections grid of the report window (a click on the box, then leaving the cell)
+            P.frmReport.Activate()
+            Application.DoEvents()
+            Dim g = P.frmReport.DGVConnections
+            g.CurrentCell = g.Item("ColVmax", i)
+            GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {New DataGridViewCellEventArgs(g.CurrentCell.ColumnIndex, i)})
+            g.EndEdit()
+            ' The connection report takes its pictures from the main window (My.Forms)
+            PontiEC4.My.MyProject.Forms.FormPrincipale.RefAppPath = P.RefAppPath
+            P.BoltOutputToolStripMenuItem.PerformClick()
+            P.frmBoltConnectionsOut.SaveFileDialog.FileName = NomeFile
+            Esegue(P.frmBoltConnectionsOut, "ReportToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+            Dim Testo = File.ReadAllText(NomeFile)
+
+            ' Only the ticked splice, under its number
+            Assert.Contains(CStr(i + 1) & " Connection C1_S3 - C2_S1", Testo)
+            Assert.Equal(1, Testo.Split({" Connection C1_S3"}, StringSplitOptions.None).Length - 1)
+            ' Heading and plate rows of the layout table, each unit once
+            Assert.Contains("Bolt layout", Testo)
+            Assert.Contains("Bolts per row", Testo)
+            Assert.Contains("Packing plate thickness (mm)", Testo)
+            Assert.DoesNotContain("(mm) (mm)", Testo)
+            Assert.DoesNotContain("(mm^2)  (mm", Testo)
+            ' Plates (cover plate thickness of web and bottom flange, cells joined by "|"; net area) and bearing of the web for Vmax
+            Dim Celle = Text.RegularExpressions.Regex.Replace(Testo, "\}\\cell\s*\\lin0\\rin0\{\\pard \\pard\\intbl\\f\d+ \\fs\d+ ", "|")
+            Assert.Contains("Cover plate thickness tc (mm)|10||Cover plate thickness tc (mm)|20|", Celle)
+            Assert.Contains(CStr(Math.Round(P.ConnectWeb(i).AnetSXMin, 0)), Testo)
+            Assert.Contains(Funzioni.EngFmt(P.ConnectWeb(i).FbRdPiattoLong, 3), Testo)
+            Assert.Contains(CStr(Math.Round(P.ConnectWeb(i).cuFbPiattoSXLong(2), 3)), Testo)
+        Finally
+            File.Delete(NomeFile)
+        End Try
     End Sub
 
     <Fact>

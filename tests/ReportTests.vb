@@ -68,62 +68,6 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub ConnectionReportHoldsTheConnectionWithItsPlatesAndBearingChecks()
-        Dim f = Analizzato()
-        Dim NomeFile = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".rtf")
-        Try
-            With f.Materials
-                .Classe = "10.9" : .ks = 1 : .mu = 0.3 : .GammaM2 = 1.25 : .IdCategory = 0
-                .SteelTablePlates.SteelGrade = "S355" : .SteelTablePlates.tmin_fy.Add(0) : .SteelTablePlates.tmax_fy.Add(40) : .SteelTablePlates.fy.Add(355)
-                .SteelTablePlates.tmin_fu.Add(0) : .SteelTablePlates.tmax_fu.Add(40) : .SteelTablePlates.fu.Add(510)
-            End With
-            Dim Parti = {CConnection.ComponentType.TopFlange, CConnection.ComponentType.Web, CConnection.ComponentType.BottomFlange}
-            Dim Liste = {f.ConnectTopFl, f.ConnectWeb, f.ConnectBotFl}
-            For i = 0 To 2
-                Dim c As New CConnection(f.Materials, "C1_S3", "C2_S1", Parti(i), CConnection.DistributionType.RectangularAligned)
-                c.StrArrayNbxFila = "3" : c.Nfile = 2 : c.d = 22 : c.d0 = 24 : c.e1I = 50 : c.e1II = 60 : c.p1 = 80
-                c.e2I = 45 : c.e2II = 55 : c.p2 = 90 : c.w = 120 : c.timbSX = 2 : c.timbDX = 3 : c.tc = 20 + i
-                Liste(i).Add(c)
-                Service.UpdateConnections(f.SezioneF3b, Liste(i))
-            Next
-            f.frmReport.ReportConnectOptions.Add(New CReportConnectOptions(f.ConnectTopFl(0).Nome))
-            ' Vmax ticked on the connections grid of the report window
-            f.frmReport.Activate()
-            Application.DoEvents()
-            With f.frmReport.DGVConnections
-                .CurrentCell = .Item("ColVmax", 0)
-                .CurrentCell.Value = True
-                .CommitEdit(DataGridViewDataErrorContexts.Commit)
-            End With
-            Assert.True(f.frmReport.ReportConnectOptions(0).IsVmax)
-            ' The connection report takes its pictures from the main window (My.Forms)
-            PontiEC4.My.MyProject.Forms.FormPrincipale.RefAppPath = f.RefAppPath
-
-            Dim Messaggi = ChiudeMessaggi(Sub() ConnectionsRtfReport.CreateReportConnection(NomeFile, f.ConnectTopFl, f.ConnectBotFl, f.ConnectWeb, f.Materials,
-                                                                                            f.frmReport.ReportConnectOptions, 2, f.frmReport.GetReportSettings()))
-            Dim Testo = File.ReadAllText(NomeFile)
-
-            Assert.Equal(1, Messaggi)
-            Assert.Contains(f.ConnectTopFl(0).Nome, Testo)
-            Assert.Contains("C1_S3", Testo)
-            ' Heading and plate rows of the layout table, each unit once
-            Assert.Contains("Bolt layout", Testo)
-            Assert.Contains("Bolts per row", Testo)
-            Assert.Contains("Packing plate thickness (mm)", Testo)
-            Assert.DoesNotContain("(mm) (mm)", Testo)
-            Assert.DoesNotContain("(mm^2)  (mm", Testo)
-            ' Plates (cover plate thickness of the bottom flange, net area) and bearing of the web for Vmax
-            Assert.Contains(CStr(Math.Round(f.ConnectBotFl(0).tc, 1)), Testo)
-            Assert.Contains(CStr(Math.Round(f.ConnectWeb(0).AnetSXMin, 0)), Testo)
-            Assert.Contains(Funzioni.EngFmt(f.ConnectWeb(0).FbRdPiattoLong, 3), Testo)
-            Assert.Contains(CStr(Math.Round(f.ConnectWeb(0).cuFbPiattoSXLong(2), 3)), Testo)
-        Finally
-            Chiude(f)
-            File.Delete(NomeFile)
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub CloningCopiesOneSectionsLoadEffectsToAnother()
         Dim f = AnalysisTests.Progetto()
         Try
