@@ -88,11 +88,18 @@ Public Class Grafico
 
     Private Sub CalcolaLimitiAuto()
         'calcolo preliminare dei limiti
-        If Datasets.Count > 0 AndAlso Datasets.Item(0).punti.Count > 0 Then
-            maxx = Datasets.Item(0).punti(0).X
-            minx = Datasets.Item(0).punti(0).X
-            maxy = Datasets.Item(0).punti(0).Y
-            miny = Datasets.Item(0).punti(0).Y
+        Dim primo As Dataset = Nothing
+        For Each ds In Datasets
+            If ds.punti.Count > 0 Then
+                primo = ds
+                Exit For
+            End If
+        Next
+        If primo IsNot Nothing Then
+            maxx = primo.punti(0).X
+            minx = primo.punti(0).X
+            maxy = primo.punti(0).Y
+            miny = primo.punti(0).Y
 
             For Each ds In Datasets
                 For Each pun As Point In ds.punti
@@ -128,12 +135,13 @@ Public Class Grafico
     Private Sub disegna(ByVal gf As Graphics)
         'pulizia grafico
         gf.Clear(Color.White)
+        Using penGriglia As New Pen(Color.LightGray, 1), penAssi As New Pen(Color.Black, SpessoreAssi), fontAssi As New Font("arial", FontAssiLegenda), fontTit As New Font("arial", FontTitolo, FontStyle.Bold)
 
         'griglia
         With gf
             For c = 0 To 50
-                .DrawLine(New Pen(Color.LightGray, 1), xPan(c * (Width - marginx - Legenda) / 50), yPan(0), xPan(c * (Width - marginx - Legenda) / 50), yPan(Height - 2 * marginY))
-                .DrawLine(New Pen(Color.LightGray, 1), xPan(0), yPan(c * (Height - 2 * marginY) / 50), xPan(Width - marginx - Legenda), yPan(c * (Height - 2 * marginY) / 50))
+                .DrawLine(penGriglia, xPan(c * (Width - marginx - Legenda) / 50), yPan(0), xPan(c * (Width - marginx - Legenda) / 50), yPan(Height - 2 * marginY))
+                .DrawLine(penGriglia, xPan(0), yPan(c * (Height - 2 * marginY) / 50), xPan(Width - marginx - Legenda), yPan(c * (Height - 2 * marginY) / 50))
             Next
         End With
 
@@ -143,58 +151,59 @@ Public Class Grafico
             Dim sLab As String
             For c = 0 To 10
                 'Assex
-                .DrawLine(New Pen(Color.Black, SpessoreAssi), xPan(c * (Width - marginx - Legenda) / 10), yPan(0), xPan(c * (Width - marginx - Legenda) / 10), yPan(Height - 2 * marginY))
+                .DrawLine(penAssi, xPan(c * (Width - marginx - Legenda) / 10), yPan(0), xPan(c * (Width - marginx - Legenda) / 10), yPan(Height - 2 * marginY))
                 If IsEngFmtLabelx Then
                     ' Inverse of the point mapping, so tick 10 shows maxx and tick 0 shows minx.
                     sLab = EngFmt((c * (Width - marginx - Legenda) / 10 + OX) * (1 / scalaX), NumDecimaliLabelx)
                 Else
                     sLab = Math.Round((c * (Width - marginx - Legenda) / 10 + OX) * (1 / scalaX), NumDecimaliLabelx)
                 End If
-                sSize = .MeasureString(sLab, New Font("arial", FontAssiLegenda))
-                .DrawString(sLab, New Font("arial", FontAssiLegenda), Brushes.Black, xPan(c * (Width - marginx - Legenda) / 10) - sSize.Width / 2, yPan(-5))
+                sSize = .MeasureString(sLab, fontAssi)
+                .DrawString(sLab, fontAssi, Brushes.Black, xPan(c * (Width - marginx - Legenda) / 10) - sSize.Width / 2, yPan(-5))
                 'Asse y
-                .DrawLine(New Pen(Color.Black, SpessoreAssi), xPan(0), yPan(c * (Height - 2 * marginY) / 10), xPan(Width - marginx - Legenda), yPan(c * (Height - 2 * marginY) / 10))
+                .DrawLine(penAssi, xPan(0), yPan(c * (Height - 2 * marginY) / 10), xPan(Width - marginx - Legenda), yPan(c * (Height - 2 * marginY) / 10))
                 If IsEngFmtLabely Then
                     sLab = EngFmt((c * (Height - 2 * marginY) / 10 + OY) * (1 / scalaY), NumDecimaliLabely)
                 Else
                     sLab = Math.Round((c * (Height - 2 * marginY) / 10 + OY) * (1 / scalaY), NumDecimaliLabely)
                 End If
-                sSize = .MeasureString(sLab, New Font("arial", FontAssiLegenda))
+                sSize = .MeasureString(sLab, fontAssi)
                 ' Adding half the text height to the tick places the label top half a line above
                 ' it, centring the label on the tick.
-                .DrawString(sLab, New Font("arial", FontAssiLegenda), Brushes.Black, xPan(-5) - sSize.Width, yPan(c * (Height - 2 * marginY) / 10 + sSize.Height / 2))
+                .DrawString(sLab, fontAssi, Brushes.Black, xPan(-5) - sSize.Width, yPan(c * (Height - 2 * marginY) / 10 + sSize.Height / 2))
             Next
 
         End With
 
 
         'Titolo
-        Dim mySize = gf.MeasureString(Titolo, New Font("arial", FontTitolo, FontStyle.Bold))
-        gf.DrawString(Titolo, New Font("arial", FontTitolo, FontStyle.Bold), Brushes.Black, xPan((Width - marginx - Legenda) / 2 - mySize.Width / 2), yPan(Height - 2 * marginY + 10 + mySize.Height))
+        Dim mySize = gf.MeasureString(Titolo, fontTit)
+        gf.DrawString(Titolo, fontTit, Brushes.Black, xPan((Width - marginx - Legenda) / 2 - mySize.Width / 2), yPan(Height - 2 * marginY + 10 + mySize.Height))
 
         'Titolo asse x
-        mySize = gf.MeasureString(TitAsseX, New Font("arial", FontAssiLegenda))
-        gf.DrawString(TitAsseX, New Font("arial", FontAssiLegenda), Brushes.Black, xPan((Width - marginx - Legenda) / 2 - mySize.Width / 2), yPan(-10 - mySize.Height))
+        mySize = gf.MeasureString(TitAsseX, fontAssi)
+        gf.DrawString(TitAsseX, fontAssi, Brushes.Black, xPan((Width - marginx - Legenda) / 2 - mySize.Width / 2), yPan(-10 - mySize.Height))
 
         'Titolo asse y
-        mySize = gf.MeasureString(TitAsseY, New Font("arial", FontAssiLegenda))
+        mySize = gf.MeasureString(TitAsseY, fontAssi)
         Dim format As New System.Drawing.StringFormat()
         format.FormatFlags = StringFormatFlags.DirectionVertical
         ' The 180 degree turn makes the vertical text read bottom to top; the point is negated
         ' because the turn is about the origin, and turning back restores the transform for the
         ' legend.
         gf.RotateTransform(180)
-        gf.DrawString(TitAsseY, New Font("arial", FontAssiLegenda), New SolidBrush(Color.Black), -(30 * Width / 600), -((Height - marginY) / 2 + mySize.Width / 2), format)
+        gf.DrawString(TitAsseY, fontAssi, Brushes.Black, -(30 * Width / 600), -((Height - marginY) / 2 + mySize.Width / 2), format)
         gf.RotateTransform(-180)
 
         'legenda
         Dim Yleg = marginY + 10
         For Each ds In Datasets
-            Dim sz = gf.MeasureString(ds.nome, New Font("arial", FontAssiLegenda))
-            gf.DrawString(ds.nome, New Font("arial", FontAssiLegenda), Brushes.Black, Width - Legenda + CInt(30 * Width / 600) + 4, Yleg)
+            Dim sz = gf.MeasureString(ds.nome, fontAssi)
+            gf.DrawString(ds.nome, fontAssi, Brushes.Black, Width - Legenda + CInt(30 * Width / 600) + 4, Yleg)
             Dim penna As New Pen(ds.penna.Color)
             penna.Width = ds.penna.Width * Width / 600
             gf.DrawLine(penna, Width - Legenda + 4, Yleg + sz.Height / 2, Width - Legenda + CInt(30 * Width / 600), Yleg + sz.Height / 2)
+            penna.Dispose()
             Yleg += sz.Height + 10
         Next
         'disegno punti (o segmenti ) plot
@@ -219,7 +228,7 @@ Public Class Grafico
                     pt(j).Y = yPan(ds.punti(i).Y * scalaY - OY)
                     If ds.IsGrafDiscreto Then
                         ptr(j).X = xPan(ds.punti(i).X * scalaX - OX) - lrett / 2
-                        ptr(j).Y = yPan(ds.punti(i).Y * scalaY - OY) + lrett / 2
+                        ptr(j).Y = yPan(ds.punti(i).Y * scalaY - OY) - lrett / 2
                         ptr(j).Height = lrett
                         ptr(j).Width = lrett
                     End If
@@ -241,14 +250,18 @@ Public Class Grafico
                     gf.DrawLines(pennaGraf, pt)
                 End If
             End If
+            pennaGraf.Dispose()
         Next
+        End Using
 
 
     End Sub
 
     Public Sub Redraw()
         If Datasets.Count > 0 Then
-            AnalizzaDimensioni(Me.Pannello.CreateGraphics)
+            Using gMis As Graphics = Me.Pannello.CreateGraphics
+                AnalizzaDimensioni(gMis)
+            End Using
             CalcolaLimitiAuto()
             ' Minima are forced to zero after the automatic limits and before scaling, so the
             ' scale uses the forced values.
@@ -257,7 +270,9 @@ Public Class Grafico
                 minx = 0
             End If
             CalcolaScalaAuto()
-            disegna(Me.Pannello.CreateGraphics)
+            Using gPan As Graphics = Me.Pannello.CreateGraphics
+                disegna(gPan)
+            End Using
         End If
     End Sub
 
@@ -275,15 +290,16 @@ Public Class Grafico
     ''' </summary>
     Public Sub EsportaImg(ByRef bmp As Bitmap)
         If Datasets.Count > 0 Then
-            Dim gf As Graphics = Graphics.FromImage(bmp)
-            AnalizzaDimensioni(gf)
-            CalcolaLimitiAuto()
-            If pq Then
-                miny = 0
-                minx = 0
-            End If
-            CalcolaScalaAuto()
-            disegna(gf)
+            Using gf As Graphics = Graphics.FromImage(bmp)
+                AnalizzaDimensioni(gf)
+                CalcolaLimitiAuto()
+                If pq Then
+                    miny = 0
+                    minx = 0
+                End If
+                CalcolaScalaAuto()
+                disegna(gf)
+            End Using
         End If
     End Sub
 
@@ -292,10 +308,14 @@ Public Class Grafico
         'inizio selezione zoom (rubber band)
         If Control.MouseButtons = Windows.Forms.MouseButtons.Left And Me.Width > 0 And Me.Height > 0 Then
             'congelo grafico in un immagine
+            If graficoCongelato IsNot Nothing Then graficoCongelato.Dispose()
             graficoCongelato = New Bitmap(Me.Width, Me.Height)
-            Dim gf As Graphics = Graphics.FromImage(graficoCongelato)
-            If Datasets.Count > 0 Then disegna(gf)
-            Me.Pannello.CreateGraphics.DrawImage(graficoCongelato, 0, 0)
+            Using gf As Graphics = Graphics.FromImage(graficoCongelato)
+                If Datasets.Count > 0 Then disegna(gf)
+            End Using
+            Using gPan As Graphics = Me.Pannello.CreateGraphics
+                gPan.DrawImage(graficoCongelato, 0, 0)
+            End Using
             'memorizzazione coordinate
             xiz = e.X
             yiz = e.Y
@@ -309,7 +329,7 @@ Public Class Grafico
         'ripristinare immagine
         'disegnare rettangolo
         If isZooming And Control.MouseButtons = Windows.Forms.MouseButtons.Left Then
-            Dim gf As Graphics = Me.Pannello.CreateGraphics
+            Using gf As Graphics = Me.Pannello.CreateGraphics
             gf.DrawImage(graficoCongelato, 0, 0)
             xfz = e.X
             yfz = e.Y
@@ -330,7 +350,10 @@ Public Class Grafico
             End If
             ' Corners are ordered so width and height are never negative whichever way the drag
             ' goes.
-            gf.FillRectangle(New SolidBrush(Color.FromArgb(128, 255, 0, 0)), x1, y1, x2 - x1, y2 - y1)
+            Using pennello As New SolidBrush(Color.FromArgb(128, 255, 0, 0))
+                gf.FillRectangle(pennello, x1, y1, x2 - x1, y2 - y1)
+            End Using
+            End Using
 
         End If
 
