@@ -816,6 +816,7 @@ Public Class RTFUtils
 
         ' Create writeable file object)
         commonCreateFile = New System.IO.StreamWriter(filename, False)
+        Try
         With commonCreateFile
 
             ' Create top of header line - define it as a RTF version 1 ANSI format file
@@ -967,6 +968,10 @@ Public Class RTFUtils
             Next i
 
         End With
+        Catch
+            commonCreateFile.Dispose()
+            Throw
+        End Try
 
         Return commonCreateFile
     End Function
@@ -1405,7 +1410,7 @@ Public Class RTFUtils
         extractFormattingFromString = ""
 
         ' Decode in the order b, bold, i, italic, u, underline, s, strikeout, left, centre, right, just, fg_, bg_, font-name, font-size
-        If InStr(1, UCase(Trim(fontFormatting)), "B", CompareMethod.Text) = 1 Then
+        If InStr(1, UCase(Trim(fontFormatting)), "B", CompareMethod.Text) = 1 And InStr(1, UCase(Trim(fontFormatting)), "BG_", CompareMethod.Text) <> 1 Then
             extractFormattingFromString = extractFormattingFromString & "\b "
         ElseIf InStr(1, UCase(Trim(fontFormatting)), "NOR", CompareMethod.Text) = 1 Then
             extractFormattingFromString = extractFormattingFromString & "\b0 "
