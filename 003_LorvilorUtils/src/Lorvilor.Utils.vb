@@ -117,15 +117,20 @@ Partial Public Class Utilities
     Public Sub PauseSeconds(ByVal seconds As Double)
 
         Dim StartTime As Double
+        Dim LastTime As Double
+        Dim CurrentTime As Double
         ' Set the start time.
         StartTime = Timer
         ' If the wait crosses midnight, Timer wraps to 0, so the start is rebased onto the next
         ' day. A start of 86390 with 20 seconds gives a target of 10.
         If StartTime + seconds >= 86400 Then
+            CurrentTime = StartTime
             StartTime = StartTime - 86400
             ' Wait for the appropriate time
-            Do While Timer <= 86399 ' Execute until midnight.
-            Loop
+            Do ' Execute until midnight.
+                LastTime = CurrentTime
+                CurrentTime = Timer
+            Loop While CurrentTime >= LastTime
         End If
         ' Check to see if the time has elapsed. If not, do nothing.
         Do While Timer < StartTime + seconds
