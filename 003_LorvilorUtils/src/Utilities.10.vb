@@ -205,13 +205,12 @@ Partial Public Class Utilities
             Next i
         End If
         'END Setup Materials
-        If largestMaterial > 1 And materialIsExist = True Then
+        If largestMaterial > 0 And materialIsExist = True Then
             TxtMsg(m_modeller.localFormat(18526))
             For i = 0 To UBound(attr)
                 matProps = attr(i).getName
                 dummyset.remove("All")
                 dummyset.add("Material", matProps)
-                dummyset.add("Surface", "All")
                 If dummyset.count("Surface") = 0 Then
                     db.deleteAttribute(attr(i))
                 End If
