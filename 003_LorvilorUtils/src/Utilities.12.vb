@@ -55,7 +55,7 @@ Partial Public Class Utilities
                     ElseIf y0 = y1 Then  'Horizontal lines
                         If y0 <> ymax And y0 <> ymin And ((y0 - ymin) * 10000) Mod (div2 * 10000) = 0 Then
                             tmp = True
-                            TxtMsg(m_modeller.localFormat(18536, y0, xmin, div2))
+                            TxtMsg(m_modeller.localFormat(18536, y0, ymin, div2))
                         End If
                     End If
                 End If
