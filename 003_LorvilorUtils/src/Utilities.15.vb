@@ -83,10 +83,11 @@ Partial Public Class Utilities
                 End If
             Next ele
 
-            ' When no element matches, only a message is shown: isError stays False and u, v, w
+            ' When no element matches, a message is shown and isError is set; u, v, w
             ' keep their incoming values.
             If found = False Then
                 TxtMsg(m_modeller.localFormat(18538))
+                isError = True
             End If
         Else
             TxtMsg(m_modeller.localFormat(18539))
