@@ -475,7 +475,7 @@ Partial Public Class Utilities
         '    Enforce formatting of X.YZ for minimum exponent representation by
         '    INSEAD usage of X.YZEXPON rather than XY.ZEXPON-1 or XYZ.EEXPON-2
 
-        If major >= 13 And minor >= 4 And buildid <> 51 Then
+        If (major > 13 Or (major = 13 And minor >= 4)) And buildid <> 51 Then
             ' When the version fields pass this test, the modeller formats the value and the local
             ' code below is not used.
             EngFmt = m_modeller.convertToString(RealNumber, False)
@@ -486,12 +486,12 @@ Partial Public Class Utilities
             If RealNumber = 0 Then
                 EngFmt = "0.0"
             Else
-                ' Assigning the Double log to a Long rounds it to the nearest integer. So 5000
-                ' (log 3.70) gives 4, and 700 (log 2.85) gives 3, which leaves a mantissa of 0.7
-                ' rather than 700.
-                expon = Math.Log(Math.Abs(RealNumber)) / Math.Log(10)
+                ' Math.Floor takes the whole part of the log before it is assigned to the Long. So
+                ' 5000 (log 3.70) gives 3, and 700 (log 2.85) gives 2, which leaves a mantissa of
+                ' 700.
+                expon = Math.Floor(Math.Log10(Math.Abs(RealNumber)))
 
-                ' Mod keeps the sign of expon, so negative exponents move toward zero. 0.005 gives
+                ' Mod keeps the sign of expon, so negative exponents move toward zero. 0.05 gives
                 ' expon -2, leadDigit -2, expon 0 and no E suffix. Positive ones move down: 5000
                 ' gives expon 3 and mantissa 5.
                 leadDigit = expon Mod 3
