@@ -6,7 +6,7 @@ Imports System.Math
 Partial Public Class Utilities
 
     ' =====================================================================
-    Function ContinuousPath(ByVal NoSelectedLines, ByVal SelectedLines, ByVal SelectedLineDirs, ByVal SelectedLineLengths, ByVal TotalPathLen) As Object
+    Function ContinuousPath(ByRef NoSelectedLines, ByRef SelectedLines, ByRef SelectedLineDirs, ByRef SelectedLineLengths, ByRef TotalPathLen) As Object
         'takes the list of Selected lines and sorts them into a continuous path
 
         ' NOTE: SelectedLineDirs passed as False for forwards (Start->End) and True for reversed (End->Start)
