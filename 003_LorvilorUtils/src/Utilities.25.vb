@@ -14,7 +14,7 @@ Partial Public Class Utilities
                                distinc, istartlc, iendlc, isteplc, iloadvecfile, totalloadvectors, _
                                numranges, numinrangeseg, num_dimensions, Current_Dir, optForwards, cboFirstEigenFile_ListIndex, cboFirstEigenFile_ListCount, _
                                Num_Eigenvalues, Eigenvalue_FileIDs, LoadVector_FileIDs, _
-                               LoadVector_FileLimits, LoadVector_StartID, ierr)
+                               LoadVector_FileLimits, LoadVector_StartID, ByRef ierr)
 
         Dim debug As Boolean
         Dim line As String = ""
@@ -155,6 +155,7 @@ Partial Public Class Utilities
             TxtMsg(m_modeller.localFormat(18556))
             TxtMsg(errmsg)
             ' The group does not exist yet, so a blank group name is passed.
+            view.setActiveLoadset(db.getLoadset(loadsetid, resultsid, eigenID, harmonicid))
             CleanUpIMDPlusMForce(" ", Current_Dir, IMDPlusName & ".prn", numranges, totaleigenvalues, IMDPlusPrint) ''default IMDPlus Group
             Call m_modeller.setIntegerSystemVariable("RSGFIG", DigitsAfterDecimalPoint) '' restore original value of RSGFIG
             Exit Sub
@@ -247,6 +248,7 @@ Partial Public Class Utilities
                                 If ierr <> 0 Then
                                     TxtMsg(m_modeller.localFormat(18558))
                                     TxtMsg(errmsg)
+                                    view.setActiveLoadset(db.getLoadset(loadsetid, resultsid, eigenID, harmonicid))
                                     CleanUpIMDPlusMForce(IMDPlusGroup, Current_Dir, IMDPlusName & ".prn", numranges, totaleigenvalues, IMDPlusPrint) ''cleanup IMDPlus Group
                                     Call m_modeller.setIntegerSystemVariable("RSGFIG", DigitsAfterDecimalPoint) '' restore original value of RSGFIG
                                     Exit Sub
@@ -268,6 +270,7 @@ Partial Public Class Utilities
                                 If ierr <> 0 Then
                                     TxtMsg(m_modeller.localFormat(18560))
                                     TxtMsg(errmsg)
+                                    view.setActiveLoadset(db.getLoadset(loadsetid, resultsid, eigenID, harmonicid))
                                     CleanUpIMDPlusMForce(IMDPlusGroup, Current_Dir, IMDPlusName & ".prn", numranges, totaleigenvalues, IMDPlusPrint) ''cleanup IMDPlus Group
                                     Call m_modeller.setIntegerSystemVariable("RSGFIG", DigitsAfterDecimalPoint) '' restore original value of RSGFIG
                                     Exit Sub
@@ -286,10 +289,12 @@ Partial Public Class Utilities
                                 If ierr <> 0 Then
                                     TxtMsg(m_modeller.localFormat(18561))
                                     TxtMsg(errmsg)
+                                    view.setActiveLoadset(db.getLoadset(loadsetid, resultsid, eigenID, harmonicid))
                                     CleanUpIMDPlusMForce(IMDPlusGroup, Current_Dir, IMDPlusName & ".prn", numranges, totaleigenvalues, IMDPlusPrint) ''cleanup IMDPlus Group
                                     Call m_modeller.setIntegerSystemVariable("RSGFIG", DigitsAfterDecimalPoint) '' restore original value of RSGFIG
                                     Exit Sub
                                 End If
+                                On Error GoTo 0
 
                                 For iinode_row = 0 To NumNodes - 1
                                     ' Node k (1-based line order) owns slots (k-1)*NumNodes to
@@ -442,7 +447,9 @@ Partial Public Class Utilities
             ' spans three lines: 1..1000, 1001..2000 and 2001..2500.
             For iloadvector = 0 To linenum - 1
                 For ieig = 1 To totaleigenvalues
-                    If ieig Mod 1000 = 0 Or ieig = totaleigenvalues Then
+                    If ieig = 1 And totaleigenvalues = 1 Then
+                        MFHFile.writeLine(m_modeller.convertToString(distinc * CDbl(iloadvector), True, "C") & " " & m_modeller.convertToString(DistModalForce(iloadvector, 0), debug, "C"))
+                    ElseIf ieig Mod 1000 = 0 Or ieig = totaleigenvalues Then
                         MFHFile.writeLine(" " & m_modeller.convertToString(DistModalForce(iloadvector, ieig - 1), debug, "C"))
                     ElseIf ieig = 1 Then
                         ' This is the zero-based load vector times distinc. For example, with
@@ -528,6 +535,8 @@ Partial Public Class Utilities
                                 If ierr <> 0 Then
                                     TxtMsg(m_modeller.localFormat(18562))
                                     TxtMsg(errmsg)
+                                    lvfile.Close()
+                                    view.setActiveLoadset(db.getLoadset(loadsetid, resultsid, eigenID, harmonicid))
                                     CleanUpIMDPlusMForce(IMDPlusGroup, Current_Dir, IMDPlusName, numranges, totaleigenvalues, IMDPlusPrint) ''IMDPlus.prn
                                     Call m_modeller.setIntegerSystemVariable("RSGFIG", DigitsAfterDecimalPoint) '' restore original value of RSGFIG
                                     Exit Sub
@@ -546,6 +555,8 @@ Partial Public Class Utilities
                                 If ierr <> 0 Then
                                     TxtMsg(m_modeller.localFormat(18562))
                                     TxtMsg(errmsg)
+                                    lvfile.Close()
+                                    view.setActiveLoadset(db.getLoadset(loadsetid, resultsid, eigenID, harmonicid))
                                     CleanUpIMDPlusMForce(IMDPlusGroup, Current_Dir, IMDPlusName & ".prn", numranges, totaleigenvalues, IMDPlusPrint) ''cleanup IMDPlus Group
                                     Call m_modeller.setIntegerSystemVariable("RSGFIG", DigitsAfterDecimalPoint) '' restore original value of RSGFIG
                                     Exit Sub
@@ -576,10 +587,13 @@ Partial Public Class Utilities
                                 If ierr <> 0 Then
                                     TxtMsg(m_modeller.localFormat(18561))
                                     TxtMsg(errmsg)
+                                    lvfile.Close()
+                                    view.setActiveLoadset(db.getLoadset(loadsetid, resultsid, eigenID, harmonicid))
                                     CleanUpIMDPlusMForce(IMDPlusGroup, Current_Dir, IMDPlusName & ".prn", numranges, totaleigenvalues, IMDPlusPrint) ''cleanup IMDPlus Group
                                     Call m_modeller.setIntegerSystemVariable("RSGFIG", DigitsAfterDecimalPoint) '' restore original value of RSGFIG
                                     Exit Sub
                                 End If
+                                On Error GoTo 0
 
                                 displines = lvfile.readLine
                             End While
@@ -650,14 +664,19 @@ Partial Public Class Utilities
                                                     If ierr <> 0 Then
                                                         TxtMsg(m_modeller.localFormat(18558))
                                                         TxtMsg(errmsg)
+                                                        findex.Close()
+                                                        lvfile.Close()
+                                                        view.setActiveLoadset(db.getLoadset(loadsetid, resultsid, eigenID, harmonicid))
                                                         CleanUpIMDPlusMForce(IMDPlusGroup, Current_Dir, IMDPlusName & ".prn", numranges, totaleigenvalues, IMDPlusPrint) ''cleanup IMDPlus Group
                                                         Call m_modeller.setIntegerSystemVariable("RSGFIG", DigitsAfterDecimalPoint) '' restore original value of RSGFIG
                                                         Exit Sub
                                                     End If
+                                                    On Error GoTo 0
                                                     SortedBCumNodeNumbers(0, iline - 1) = str(0)
                                                     SortedBCumNodeNumbers(1, iline - 1) = lastloc
                                                 End If
                                             End While
+                                            findex.Close()
                                         End If
                                     End If
 
@@ -698,6 +717,9 @@ Partial Public Class Utilities
                                             Else
                                                 TxtMsg(m_modeller.localFormat(18564))
                                                 TxtMsg(errmsg)
+                                                findex.Close()
+                                                lvfile.Close()
+                                                view.setActiveLoadset(db.getLoadset(loadsetid, resultsid, eigenID, harmonicid))
                                                 CleanUpIMDPlusMForce(IMDPlusGroup, Current_Dir, IMDPlusName, numranges, totaleigenvalues, IMDPlusPrint) ''IMDPlus.prn
                                                 Call m_modeller.setIntegerSystemVariable("RSGFIG", DigitsAfterDecimalPoint) '' restore original value of RSGFIG
                                                 ierr = 1
@@ -749,7 +771,9 @@ Partial Public Class Utilities
                 For iloadvector = firstfreq To lastfreq
                     inode_row = inode_row + 1
                     For ieig = 1 To totaleigenvalues
-                        If ieig Mod 1000 = 0 Or ieig = totaleigenvalues Then
+                        If ieig = 1 And totaleigenvalues = 1 Then
+                            MFHFile.writeLine(m_modeller.convertToString(distinc * CDbl(iloadvector - 1), True, "C") & " " & m_modeller.convertToString(DistModalForce(inode_row, 0), debug, "C"))
+                        ElseIf ieig Mod 1000 = 0 Or ieig = totaleigenvalues Then
                             MFHFile.writeLine(" " & m_modeller.convertToString(DistModalForce(inode_row, ieig - 1), debug, "C"))
                         ElseIf ieig = 1 Then
                             ' iloadvector is 1-based here, so the first vector is written at
