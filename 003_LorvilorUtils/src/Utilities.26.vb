@@ -82,6 +82,7 @@ Partial Public Class Utilities
                     If (nLoadNodes - 1) > UBound(LoadNodes, 1) Then
                         On Error Resume Next
                         ReDim Preserve LoadNodes(nLoadNodes - 1)
+                        On Error GoTo 0
                         If (IsArray(LoadNodes)) Then
                             If (UBound(LoadNodes) <> (nLoadNodes - 1)) Then ierr = 1
                         Else
@@ -101,7 +102,7 @@ Partial Public Class Utilities
         ' Sort load nodes into ascending order
         QuickSort(LoadNodes, -2, -2)
         nLoad0 = 0
-        For iter = 0 To nLoadNodes - 1
+        For iter = 0 To UBound(LoadNodes, 1)
             ' After sorting, a repeated id equals the previous kept id and is cleared to 0; nLoad0
             ' starts at 0, so existing zero slots stay zero.
             If LoadNodes(iter) <> nLoad0 Then
