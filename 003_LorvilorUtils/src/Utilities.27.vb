@@ -14,11 +14,11 @@ Partial Public Class Utilities
 
 
     Public Sub setSegment(ByVal npts As Object, _
-                          ByVal number As Object, _
-                          ByVal origin As Object, _
-                          ByVal profile As Object, _
+                          ByRef number As Object, _
+                          ByRef origin As Object, _
+                          ByRef profile As Object, _
                           ByVal Parameters As Object, _
-                          ByVal isError As Object)
+                          ByRef isError As Object)
 
         ' Starts empty so that UBound is -1 and the first ReDim Preserve makes one slot.
         Dim pnts(-1) As Object
@@ -108,12 +108,12 @@ Partial Public Class Utilities
                     m(0) = (xnew(0) - normal(0)) / d1
                     m(1) = (xnew(1) - normal(1)) / d1
                     m(2) = (xnew(2) - normal(2)) / d1
-                    alpha = dotprd(l, m, 2)
+                    alpha = Max(-1.0, Min(1.0, dotprd(l, m, 2)))
 
                     Dim theta As Double
                     ' Angle between incoming and outgoing unit chords: 0 on a straight run, pi/2
-                    ' at a right-angle turn. Rounding that pushes alpha past 1 makes Acos return
-                    ' NaN.
+                    ' at a right-angle turn. Alpha is held within -1 to 1 so that rounding cannot
+                    ' make Acos return NaN.
                     theta = Acos(alpha)
                     profile(i, 0) = normal(0)
                     profile(i, 1) = normal(1)
