@@ -103,8 +103,9 @@ Partial Public Class Utilities
         tendonFail = False
 
         If PlaneStress And (lineCounter = 1) Then
-            LineID(lineCount) = resultArray(0).getID()
-            lineCount = lineCount + 1
+            TxtMsg("Error - no lines selected")
+            setEccentricity = True
+            Exit Function
         Else
             For thisElement = 1 To lineCounter - 1
                 LineID(lineCount) = resultArray(thisElement).getID()
@@ -414,6 +415,9 @@ Partial Public Class Utilities
             If lineType = 1 Then
                 StraightElementAxes(reqLine, bePos, bfPos, bgPos, notOK)
             Else
+                RADIUS = reqLine.getArcRadius()
+                CentreXYZ = reqLine.getArcCentre()
+                OnArc(bex, bey, CentreXYZ, RADIUS, HOFAxesStart, retLambdaPos)
                 ArcElementAxes(reqLine, retLambdaPos, bePos, bfPos, bgPos, bex, bey, notOK)
             End If
 
