@@ -149,9 +149,9 @@ Partial Public Class Utilities
 
                     If UBound(block) >= 6 Then
 
-                        eblock = db.createBeamPointLoading(gdb, "Parametric", "Local", CDbl(block(0)), CDbl(block(1)), CDbl(block(2)), CDbl(block(3)), CDbl(block(4)), CDbl(block(5)), CDbl(block(6)))
+                        eblock = db.createBeamPointLoading(gdb, "Parametric", "Local", CDbl(block(1)), CDbl(block(2)), CDbl(block(3)), CDbl(block(4)), CDbl(block(5)), CDbl(block(6)), CDbl(block(7)))
 
-                        For u = 7 To UBound(block) Step 7
+                        For u = 8 To UBound(block) Step 7
                             eblock.addRow(block(u), block(u + 1), block(u + 2), block(u + 3), block(u + 4), block(u + 5), block(u + 6))
                         Next
 
@@ -207,8 +207,8 @@ Partial Public Class Utilities
             gdb = "Tendon=" & tendonNumber & " Line=" & lastLine & " (" & lineNumber & ")"
 
             If UBound(block) >= 6 Then
-                eblock = db.createBeamPointLoading(gdb, "Parametric", "Local", CDbl(block(0)), CDbl(block(1)), CDbl(block(2)), CDbl(block(3)), CDbl(block(4)), CDbl(block(5)), CDbl(block(6)))
-                For u = 7 To UBound(block) Step 7
+                eblock = db.createBeamPointLoading(gdb, "Parametric", "Local", CDbl(block(1)), CDbl(block(2)), CDbl(block(3)), CDbl(block(4)), CDbl(block(5)), CDbl(block(6)), CDbl(block(7)))
+                For u = 8 To UBound(block) Step 7
                     eblock.addRow(block(u), block(u + 1), block(u + 2), block(u + 3), block(u + 4), block(u + 5), block(u + 6))
                 Next
                 ads = m_modeller.assignment()
