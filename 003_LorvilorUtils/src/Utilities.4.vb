@@ -264,6 +264,7 @@ Partial Public Class Utilities
         If FileExists(fileName) Then
 
             fileRef = getTextFileForReading(fileName)
+            Try
 
             maxParameters = noParameters
 
@@ -305,7 +306,9 @@ Partial Public Class Utilities
 
             Next i
 
-            fileRef.Close()
+            Finally
+                fileRef.Close()
+            End Try
 
         Else
             noParameters = -1
