@@ -130,7 +130,7 @@ Partial Public Class Utilities
         If num > 0.0 Then
             factor = num + 0.5
         Else
-            factor = num - 0.5
+            factor = -Int(0.5 - num)
         End If
 
         roundFEA = Int(factor)
