@@ -103,8 +103,8 @@ Public Class CPannelliAnima
     ''' </summary>
     ReadOnly Property SigmaEd() As Double
         Get
-            If _Sigmasup * _Sigmainf < 0 Then
-                Return IIf(_Sigmasup < 0, Math.Abs(_Sigmasup), Math.Abs(_Sigmainf))
+            If _Sigmasup * _Sigmainf <= 0 Then
+                Return IIf(_Sigmasup < _Sigmainf, Math.Abs(_Sigmasup), Math.Abs(_Sigmainf))
             ElseIf _Sigmasup < 0 And _Sigmainf < 0 Then
                 Return IIf(_Sigmasup < _Sigmainf, Math.Abs(_Sigmasup), Math.Abs(_Sigmainf))
             ElseIf _Sigmasup > 0 And _Sigmainf > 0 Then
