@@ -920,6 +920,7 @@ Public Class CPannelliFlange
                 ' Example: alfae = 0.535, Lambdac = 1 gives Fi = 0.5 * (2 + 0.535 * 0.8) = 1.214
                 ' and chic = 1/(1.214 + sqrt(1.474 - 1)) = 0.526.
                 _chic = 1 / (Fi + Sqrt(Fi ^ 2 - (Lambdac) ^ 2))
+                If _chic > 1 Then _chic = 1
 
             End If
 
@@ -2224,7 +2225,7 @@ Public Class CPannelliFlange
 
                     If _IsVshaped Then
 
-                        _Aceffloc = _Nstiff * (AeffII + Asleff) + (_Nstiff - 1) * AeffI + AeffI / 2 + AeffVII + AeffVI / 2
+                        _Aceffloc = _Nstiff * (AeffII + Asleff) + (_Nstiff - 1) * AeffI + AeffVII + AeffVI / 2
 
                     Else
 
@@ -2287,7 +2288,7 @@ Public Class CPannelliFlange
 
                 Else
 
-                    _Ssleff = Ssl - (_bIV) * (1 - rhoIV) * (_tslIV) - _bIII * (1 - rhoIII) * _tslIII * _bIII / 2
+                    _Ssleff = Ssl - (_bIV) * (1 - rhoIV) * (_tslIV) * (_bIII + _tslIV / 2) - _bIII * (1 - rhoIII) * _tslIII * _bIII / 2
 
                 End If
 
@@ -2522,8 +2523,8 @@ Public Class CPannelliFlange
 #Region "FunzioniSplit"
     ''' <summary>
     ''' Plate reduction factor. It is 1 unless the part is compressed and of class 4, and 0 when
-    ''' lamp is not positive. The branch is chosen by the panel's own _IsInternal, not by the IsInt
-    ''' argument. Thresholds are 0.673 for internal and 0.748 for outstand parts, and the result is
+    ''' lamp is not positive. The branch is chosen by the IsInt argument, not by the panel's own
+    ''' _IsInternal. Thresholds are 0.673 for internal and 0.748 for outstand parts, and the result is
     ''' capped at 1.
     ''' </summary>
     Private Function Calc_rho(ByVal IsCOmpr As Boolean, ByVal clsse As Integer, ByVal IsInt As Boolean, ByVal lamp As Double) As Double
@@ -2534,7 +2535,7 @@ Public Class CPannelliFlange
 
                 'A16.1 (5) deal with full panels
                 '(5) For a full panel continuously supported on four sides, the following expressions apply:
-                If _IsInternal Then
+                If IsInt Then
 
                     'NOTE: questa è la vecchia definizione con CNR alla base, si è pensato di prendere quella trovata in EC4 check codice fonte vedi excel "Confronto normative.xlsx"
 
@@ -2704,6 +2705,11 @@ Public Class CPannelliFlange
         _yGsl1 = Nothing
         _yGsl1eff = Nothing
         _yGsleff = Nothing
+        _Jceff = Nothing
+        _ygAceff = Nothing
+        _Altot = Nothing
+        _ygAltot = Nothing
+        _Jltot = Nothing
 
 
     End Sub
