@@ -1406,12 +1406,12 @@ Public Class CVerifiche
             If sZNPanel = 2 Then
                 If SubPannel1.Sigmainf > SubPannel2.Sigmainf Then
                     If SubPannel1.Sigmainf < 0 Then
-                        zAcEffedgesup = SubPannel2.bc + SubPannel1.bcinf + SubPannel1.FiForo + SubPannel1.bcsupeff / 2 + zCorr
+                        zAcEffedgesup = SubPannel2.bc + SubPannel1.bcinfeff + SubPannel1.FiForo + SubPannel1.bcsupeff / 2 + zCorr
                     Else
                         zAcEffedgesup = SubPannel2.bcinfeff + SubPannel2.FiForo + SubPannel2.bcsupeff / 2 + zCorr
                     End If
                 Else
-                    zAcEffedgesup = SubPannel2.bc + SubPannel1.bcinf + SubPannel1.FiForo + SubPannel1.bcsupeff / 2 + zCorr
+                    zAcEffedgesup = SubPannel2.bc + SubPannel1.bcinfeff + SubPannel1.FiForo + SubPannel1.bcsupeff / 2 + zCorr
                 End If
             End If
             If sZNPanel = 3 Then
