@@ -532,7 +532,7 @@ Partial Module ConnectionsRtfReport
     End Function
 
     Public Function cuNM_eq() As String
-        Return "cu\sub NM\nosupersub  = N\sub Ed\nosupersub /N\sub netRd \nosupersub + M\sub Ed\nosupersub /M\sub netRd"
+        Return "cu\sub NM\nosupersub  = N\sub Ed\nosupersub /N\sub netRd \nosupersub + M\sub Ed\nosupersub /M\sub netRd\nosupersub "
     End Function
 
     Public Function cuNM() As String
@@ -540,7 +540,7 @@ Partial Module ConnectionsRtfReport
     End Function
 
     Public Function cuVnet_eq() As String
-        Return "cu\sub Vnet \nosupersub  = V\sub Ed \nosupersub /V\sub plnetRd"
+        Return "cu\sub Vnet \nosupersub  = V\sub Ed \nosupersub /V\sub plnetRd\nosupersub "
     End Function
 
     Public Function cuVnet() As String
@@ -568,7 +568,7 @@ Partial Module ConnectionsRtfReport
     End Function
 
     Public Function cuNpl_eq() As String
-        Return "cu\sub N\nosupersub  = " & NEd() & "/N\sub pl,Rd"
+        Return "cu\sub N\nosupersub  = " & NEd() & "/N\sub pl,Rd\nosupersub "
     End Function
 
     Public Function cuNnet_eq() As String
