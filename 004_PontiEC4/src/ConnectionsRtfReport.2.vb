@@ -237,6 +237,7 @@ Partial Module ConnectionsRtfReport
 
         Dim str As StreamWriter
         str = RTF_Utils.createFile(ReportName, Now, "A4", "Portrait", "Arial", 8)
+        Try
         RTF_Utils.setFontFormatting(str, "Arial")
 
         RTF_Utils.setMargins(str, 0.6, 0.3, 0.9, 0.6)
@@ -469,10 +470,12 @@ Partial Module ConnectionsRtfReport
             End If
         Next
 
+        Finally
         RTF_Utils.close(str)
         ' Resource lookups go back to the thread's current culture once the file is closed. This
-        ' happens only on the normal path, so the message box below is shown in that culture.
+        ' happens on every path, so the message box below is shown in that culture.
         My.Resources.Culture = System.Globalization.CultureInfo.CurrentCulture
+        End Try
         ' The message box is modal, so the method does not return until the user dismisses it.
         MsgBox(My.Resources.FormOutRiepilogo_msg9 & vbLf & "(" & ReportName & ")", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, Application.ProductName)
     End Sub
