@@ -121,7 +121,7 @@ Partial Module ConnectionsRtfReport
         mergeMat(7, 5) = Math.Round(ConnectBotFl(idCnct).p1LimMin, 0)
         Select Case ConnectWeb(idCnct).Distrtype
             Case CConnection.DistributionType.RectangularAligned
-                mergeMat(7, 2) = p1() & "  min = 2.4" & d0() & "  (mm)" & Chr(34)
+                mergeMat(7, 2) = p1() & "  min = 2.4" & d0() & "  (mm)"
             Case CConnection.DistributionType.RectangularStaggered_1
                 mergeMat(7, 2) = p1() & "  min = 1.2" & d0() & "  (mm)"
 
