@@ -265,7 +265,7 @@ Partial Module ConnectionsRtfReport
         Dim ResisteRisultatiFatica As Boolean
 
         ' If connettori classe 5.6, 8.8 o 10.9
-        If (ConnectTopFl(0).Materials.IdCategory = 0 Or ConnectTopFl(0).Materials.IdCategory = 1) And ConnectTopFl(0).Materials.IsTaglioParteFilet = False And (ConnectTopFl(0).Materials.Classe = "5.6" Or ConnectTopFl(0).Materials.Classe = "8.8" Or ConnectTopFl(0).Materials.Classe = "10.9") Then
+        If (ConnectTopFl(idCon).Materials.IdCategory = 0 Or ConnectTopFl(idCon).Materials.IdCategory = 1) And ConnectTopFl(idCon).Materials.IsTaglioParteFilet = False And (ConnectTopFl(idCon).Materials.Classe = "5.6" Or ConnectTopFl(idCon).Materials.Classe = "8.8" Or ConnectTopFl(idCon).Materials.Classe = "10.9") Then
             ResisteRisultatiFatica = True
         Else
             ResisteRisultatiFatica = False
