@@ -17,7 +17,7 @@ Partial Module ConnectionsRtfReport
         ' dimensiono e inizializzo le matrici
         '------------------------------------------
         Dim NRow As Integer = 13
-        Dim NCol As Integer = 12
+        Dim NCol As Integer = 9
         Dim value(NRow - 1, NCol - 1) As Object
         Dim Allign(NRow - 1, NCol) As Object
         Dim Format(NRow - 1, NCol - 1) As Object
