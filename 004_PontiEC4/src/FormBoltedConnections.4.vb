@@ -447,6 +447,10 @@ Partial Public Class FormBoltedConnections
             Return True
         End If
 
+        ' Until the row count is a valid positive integer, only the per-entry checks above apply.
+        ' The row-count box re-validates this box once it is accepted.
+        Return True
+
     End Function
 
     Function CheckNFileFlanges(TxtNFile As TextBox, CmbDistrType As ComboBox, ByRef MsgError As String) As Boolean
