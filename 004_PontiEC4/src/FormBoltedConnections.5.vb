@@ -440,7 +440,9 @@ Partial Public Class FormBoltedConnections
             End Select
             ' The bitmap file is loaded at run time from the Bmp folder, not from embedded
             ' resources, so that folder must be present next to the application.
+            Dim oldImage As Image = picbox.Image
             picbox.Image = Image.FromFile(fileimg)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
     End Sub
 
@@ -459,7 +461,9 @@ Partial Public Class FormBoltedConnections
                     fileimg &= My.Resources.WebRectangularStaggered_bmp
                     TtpNbxline.SetToolTip(txtbox, My.Resources.FormBoltedConnections_Tip2)
             End Select
+            Dim oldImage As Image = picbox.Image
             picbox.Image = Image.FromFile(fileimg)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
     End Sub
 
