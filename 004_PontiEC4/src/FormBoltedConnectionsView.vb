@@ -105,7 +105,9 @@ Public Class FormBoltedConnectionsView
             DrawLines(MovLines, myGraphic)
             DrawHoles(MovHoles, myGraphic)
 
+            Dim OldImage As Image = PicViewConnection.Image
             PicViewConnection.Image = myBitmap
+            If OldImage IsNot Nothing Then OldImage.Dispose()
             myGraphic.Dispose()
 
             ' The moved coordinates become the new picture-box state, so later zooms and pans
@@ -147,7 +149,7 @@ Public Class FormBoltedConnectionsView
                 DX.Line(Hole.Center.X - 1.05 * Hole.Diameter, Hole.Center.Y, 0,
                         Hole.Center.X + 1.05 * Hole.Diameter, Hole.Center.Y, 0, 0, CDxf.DxfColor.red)
                 DX.Line(Hole.Center.X, Hole.Center.Y - 1.05 * Hole.Diameter, 0,
-                        Hole.Center.X, Hole.Center.Y + 1.051 * Hole.Diameter, 0, 0, CDxf.DxfColor.red)
+                        Hole.Center.X, Hole.Center.Y + 1.05 * Hole.Diameter, 0, 0, CDxf.DxfColor.red)
             Next
             ' The notes are placed at x = 1500, with y stepping down by 50 from 1650 to 1400 and a
             ' text height of 25. The mi value is only added when IdCategory > 0.
