@@ -24,7 +24,7 @@ Public Class FormEsportaRitiroLorvilor
         Dim MessaggioInput As String
         Dim f1 As FormPrincipale = MdiParent
         If ExistsFile(LblNomeFile.Text) Then
-            If MsgBox(My.Resources.FormEsportaSezioniLorvilor_Msg11, MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question, f1.NomeApp) = MsgBoxResult.No Then
+            If MsgBox(My.Resources.FormEsportaSezioniLorvilor_Msg11, MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question, f1.NomeApp) <> MsgBoxResult.Yes Then
                 f1 = Nothing
                 Exit Sub
             End If
@@ -125,7 +125,7 @@ Public Class FormEsportaRitiroLorvilor
                             ' -30. The gradient is scaled by 1000 after the same division.
                             Dim epsT As Double = SezCalcolata.EpsUnifRit / f1.frmMateriali.ClsPermInput.AlfaTerm
                             Dim grad As Double = SezCalcolata.EpsGradRit / f1.frmMateriali.ClsPermInput.AlfaTerm * 1000
-                            recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.ShrinkageLabel & "_" & f1.frmGeometria.ConcioInput.Item(i).Nome & """).setTemperature(""element""," & epsT & ", 0.0, 0.0," & grad & ", 0.0, 0.0, 0.0, 0.0)")
+                            recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.ShrinkageLabel & "_" & f1.frmGeometria.ConcioInput.Item(i).Nome & """).setTemperature(""element""," & ValW(epsT) & ", 0.0, 0.0," & ValW(grad) & ", 0.0, 0.0, 0.0, 0.0)")
                             recFile.writeline("call attr.applyUnits(""N,m,kg,s,C"",False)")
 
                         End If
@@ -135,7 +135,7 @@ Public Class FormEsportaRitiroLorvilor
                         If j = 0 Then
                             Dim epsT As Double = f1.SezioneF2b(indice).EpsUnifRit / f1.frmMateriali.ClsPermInput.AlfaTerm
                             Dim grad As Double = f1.SezioneF2b(indice).EpsGradRit / f1.frmMateriali.ClsPermInput.AlfaTerm * 1000
-                            recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.ShrinkageLabel & "_" & f1.frmGeometria.ConcioInput.Item(i).Nome & """).setTemperature(""element""," & epsT & ", 0.0, 0.0," & grad & ", 0.0, 0.0, 0.0, 0.0)")
+                            recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.ShrinkageLabel & "_" & f1.frmGeometria.ConcioInput.Item(i).Nome & """).setTemperature(""element""," & ValW(epsT) & ", 0.0, 0.0," & ValW(grad) & ", 0.0, 0.0, 0.0, 0.0)")
                             recFile.writeline("call attr.applyUnits(""N,m,kg,s,C"",False)")
                         End If
                     Else 'Se varia il solo spessore
@@ -143,7 +143,7 @@ Public Class FormEsportaRitiroLorvilor
                         ' named after the section rather than the segment.
                         Dim epsT As Double = f1.SezioneF2b(indice).EpsUnifRit / f1.frmMateriali.ClsPermInput.AlfaTerm
                         Dim grad As Double = f1.SezioneF2b(indice).EpsGradRit / f1.frmMateriali.ClsPermInput.AlfaTerm * 1000
-                        recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.ShrinkageLabel & "_" & f1.SezioneF2b(indice).Nome & """).setTemperature(""element""," & epsT & ", 0.0, 0.0," & grad & ", 0.0, 0.0, 0.0, 0.0)")
+                        recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.ShrinkageLabel & "_" & f1.SezioneF2b(indice).Nome & """).setTemperature(""element""," & ValW(epsT) & ", 0.0, 0.0," & ValW(grad) & ", 0.0, 0.0, 0.0, 0.0)")
                         recFile.writeline("call attr.applyUnits(""N,m,kg,s,C"",False)")
 
                     End If
@@ -173,7 +173,7 @@ Public Class FormEsportaRitiroLorvilor
 
                             Dim epsT As Double = SezCalcolata.EpsUnifTerm / f1.frmMateriali.ClsPermInput.AlfaTerm
                             Dim grad As Double = SezCalcolata.EpsGradTerm / f1.frmMateriali.ClsPermInput.AlfaTerm * 1000
-                            recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.TempVariationLabel & "_" & f1.frmGeometria.ConcioInput.Item(i).Nome & """).setTemperature(""element""," & epsT & ", 0.0, 0.0," & grad & ", 0.0, 0.0, 0.0, 0.0)")
+                            recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.TempVariationLabel & "_" & f1.frmGeometria.ConcioInput.Item(i).Nome & """).setTemperature(""element""," & ValW(epsT) & ", 0.0, 0.0," & ValW(grad) & ", 0.0, 0.0, 0.0, 0.0)")
                             recFile.writeline("call attr.applyUnits(""N,m,kg,s,C"",False)")
 
                         End If
@@ -183,13 +183,13 @@ Public Class FormEsportaRitiroLorvilor
                         If j = 0 Then
                             Dim epsT As Double = f1.SezioneF3a(indice).EpsUnifTerm / f1.frmMateriali.ClsPermInput.AlfaTerm
                             Dim grad As Double = f1.SezioneF3a(indice).EpsGradTerm / f1.frmMateriali.ClsPermInput.AlfaTerm * 1000
-                            recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.TempVariationLabel & "_" & f1.frmGeometria.ConcioInput.Item(i).Nome & """).setTemperature(""element""," & epsT & ", 0.0, 0.0," & grad & ", 0.0, 0.0, 0.0, 0.0)")
+                            recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.TempVariationLabel & "_" & f1.frmGeometria.ConcioInput.Item(i).Nome & """).setTemperature(""element""," & ValW(epsT) & ", 0.0, 0.0," & ValW(grad) & ", 0.0, 0.0, 0.0, 0.0)")
                             recFile.writeline("call attr.applyUnits(""N,m,kg,s,C"",False)")
                         End If
                     Else 'Se varia il solo spessore
                         Dim epsT As Double = f1.SezioneF3a(indice).EpsUnifTerm / f1.frmMateriali.ClsPermInput.AlfaTerm
                         Dim grad As Double = f1.SezioneF3a(indice).EpsGradTerm / f1.frmMateriali.ClsPermInput.AlfaTerm * 1000
-                        recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.TempVariationLabel & "_" & f1.SezioneF3a(indice).Nome & """).setTemperature(""element""," & epsT & ", 0.0, 0.0," & grad & ", 0.0, 0.0, 0.0, 0.0)")
+                        recFile.writeline("set attr= database.createLoadingTemperature(""" & My.Resources.TempVariationLabel & "_" & f1.SezioneF3a(indice).Nome & """).setTemperature(""element""," & ValW(epsT) & ", 0.0, 0.0," & ValW(grad) & ", 0.0, 0.0, 0.0, 0.0)")
                         recFile.writeline("call attr.applyUnits(""N,m,kg,s,C"",False)")
 
                     End If
