@@ -72,10 +72,10 @@ Partial Public Class FormEsportaSezioniLorvilor
             If Funzioni.ExistsFile(Me.LblNomeFile.Text) Then
                 Dim Scelta As MsgBoxResult
                 Scelta = MsgBox(My.Resources.FormEsportaSezioniLorvilor_Msg11, _
-                                MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore, _
+                                MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, _
                                 frmPrinc.NomeApp)
-                ' Only a No answer stops the export; any other answer goes on.
-                If Scelta = MsgBoxResult.No Then
+                ' A No or Cancel answer stops the export; a Yes answer goes on.
+                If Scelta = MsgBoxResult.No Or Scelta = MsgBoxResult.Cancel Then
                     Exit Sub
                 End If
             End If
@@ -183,14 +183,16 @@ Partial Public Class FormEsportaSezioniLorvilor
 
     Private Sub EsportaGeomSAP2000(ByVal NomeFile As String)
         Dim TraveLavoro As String = ""
+        Dim m_xlApp As Object = Nothing
+        Dim m_xlWrkBk As Object = Nothing
 
         Try
             Dim frmPrinc As FormPrincipale = Me.MdiParent
             'nuovi dati geom Sap
-            Dim m_xlApp As Object = CreateObject("Excel.Application")
+            m_xlApp = CreateObject("Excel.Application")
             ' The template is read from the Modelli folder under the application path.
             TraveLavoro = frmPrinc.RefAppPath & "\Modelli\FileTipo_EsportaSez_x_SAP.xlt"
-            Dim m_xlWrkBk As Object = m_xlApp.Workbooks.Add(TraveLavoro)
+            m_xlWrkBk = m_xlApp.Workbooks.Add(TraveLavoro)
             Dim m_xlWrkSh As Object = m_xlWrkBk.sheets
             m_xlApp.visible = False
 
@@ -342,6 +344,16 @@ Partial Public Class FormEsportaSezioniLorvilor
         Catch ex As Exception
             ' Any failure while filling the workbook ends up here with the generic message; the
             ' options are then not stored.
+            Try
+                If m_xlWrkBk IsNot Nothing Then m_xlWrkBk.close(False)
+            Catch
+            End Try
+            Try
+                If m_xlApp IsNot Nothing Then m_xlApp.quit()
+            Catch
+            End Try
+            m_xlWrkBk = Nothing
+            m_xlApp = Nothing
             MsgBox(My.Resources.FormEsportaSezioniLorvilor_Msg2, MsgBoxStyle.Information, CType(Me.MdiParent, FormPrincipale).NomeApp)
         End Try
 
