@@ -73,9 +73,9 @@ Partial Public Class FormEsportaSezioniLorvilor
 
     End Sub
     Private Sub EsportaGeomLorvilorTapered(NomeFile As String)
+        Dim fso, objFso
         Try
             Dim ParentiForm As FormPrincipale = MdiParent
-            Dim fso, objFso
             fso = CreateObject("Scripting.FileSystemObject")
             ' True lets an existing file of that name be overwritten.
             objFso = fso.createTextFile(NomeFile, True)
@@ -156,6 +156,10 @@ Partial Public Class FormEsportaSezioniLorvilor
             Me.Close()
             ParentiForm = Nothing
         Catch
+            If objFso IsNot Nothing Then
+                objFso.close()
+                objFso = Nothing
+            End If
             MsgBox(My.Resources.FormEsportaSezioniLorvilor_Msg2, vbInformation + vbOKOnly, CType(MdiParent, FormPrincipale).NomeApp)
         End Try
     End Sub
