@@ -107,9 +107,9 @@ Partial Public Class FormEsportaSezioniLorvilor
                 y0 = SezioneFase.hmet
                 z1 = -SezioneFase.b1 / 2.0#
                 y1 = y0 + SezioneFase.hcop
-                z2 = -z0
+                z2 = -z1
                 y2 = y1
-                z3 = -z1
+                z3 = -z0
                 y3 = y0
                 vbsfile.writeline("call attr.addSectionQuad(" & Funzioni.ValW((y0 - SezioneFase.zG) * Scale) & "," & Funzioni.ValW(z0 * Scale) & "," & Funzioni.ValW((y1 - SezioneFase.zG) * Scale) & "," & Funzioni.ValW(z1 * Scale) & "," & Funzioni.ValW((y2 - SezioneFase.zG) * Scale) & "," & Funzioni.ValW(z2 * Scale) & "," & Funzioni.ValW((y3 - SezioneFase.zG) * Scale) & "," & Funzioni.ValW(z3 * Scale) & ",2,2," & I & ")")
             End If
