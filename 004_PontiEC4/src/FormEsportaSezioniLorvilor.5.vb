@@ -57,7 +57,7 @@ Partial Public Class FormEsportaSezioniLorvilor
             vbsfile.writeline("Call attr.setIncludeHaunchMaterial(" & CStr(IsHC) & ")")
             vbsfile.writeline("Call attr.setIncludeGirderStiffeners(False)")
 
-            ' With OptIsEcc0 checked, no eccentricity call is written at all.
+            ' With OptIsEcc0 checked, no bridge deck eccentricity call is written and ez0 is zero.
             If Not OptIsEcc0.Checked Then
                 If OptIsEccPMS_G.Checked Then
                     'imposta eccentricità come dalala luce
@@ -70,7 +70,7 @@ Partial Public Class FormEsportaSezioniLorvilor
                 End If
             End If
             vbsfile.writeline("Call attr.setFromLibrary(""Utilities"",""""," & """" & NomeConcio & """" & ", 0, 0, 0)")
-            vbsfile.writeline("Call attr.setValue(""ez0""," & ValW(.EccESTR_G * kview) & "*kul, 0)")
+            vbsfile.writeline("Call attr.setValue(""ez0""," & ValW(If(OptIsEcc0.Checked, 0.0, .EccESTR_G) * kview) & "*kul, 0)")
 
             vbsfile.writeline("Call attr.setSectionName(""" & NomeConcio & """,0)")
             vbsfile.writeline("Call attr.setInterpolation(""Constant"", 0.0, 0)")
