@@ -27,8 +27,8 @@ Public Class FormGammaMf
             gammaMfId = 4
         End If
 
-        ' Only this tipo writes back, so any other value closes the form without storing anything.
-        If tipo = "GammaMfCarpenteria" Then
+        ' Only this tipo writes back, and only with an option checked; otherwise the form closes without storing anything.
+        If tipo = "GammaMfCarpenteria" AndAlso gammaMfId <> 0 Then
             FormPrincipale.frmMateriali.AccCarpInput.gammaMf = gammaMf
             FormPrincipale.frmMateriali.AccCarpInput.IdGammaMf = gammaMfId
             ' Refreshes controls bound to the steel data so they show the new values.
