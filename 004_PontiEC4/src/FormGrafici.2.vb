@@ -146,6 +146,9 @@ Partial Public Class FormGrafici
 
         ' The pen list is rebuilt on every plot. Index 0 is red, and it is the only pen the
         ' total-forces plot uses.
+        For Each p As Pen In Color
+            p.Dispose()
+        Next
         Color.Clear()
         Dim DefaultScale As Single = 1.2
 
