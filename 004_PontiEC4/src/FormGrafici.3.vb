@@ -1000,7 +1000,7 @@ Partial Public Class FormGrafici
                     End Select
 
 
-                ' Same layout again, read mainly from the SLF_ arrays.
+                ' Same layout again, read from the SLF_ arrays.
                 Case 3 'SLF
 
                     Select Case idFase
@@ -1044,13 +1044,13 @@ Partial Public Class FormGrafici
                                 Case 3 'Vmin
                                     Select Case idSollPlot
                                         Case 0 'N
-                                            Y(K) = frm.frmSollec.SLSf_InpSollF1_Vmin(K).N
+                                            Y(K) = frm.frmSollec.SLF_InpSollF1_Vmin(K).N
                                         Case 1 'M
-                                            Y(K) = frm.frmSollec.SLSf_InpSollF1_Vmin(K).M
+                                            Y(K) = frm.frmSollec.SLF_InpSollF1_Vmin(K).M
                                         Case 2 'V
-                                            Y(K) = frm.frmSollec.SLSf_InpSollF1_Vmin(K).V
+                                            Y(K) = frm.frmSollec.SLF_InpSollF1_Vmin(K).V
                                         Case 3 'T
-                                            Y(K) = frm.frmSollec.SLSf_InpSollF1_Vmin(K).T
+                                            Y(K) = frm.frmSollec.SLF_InpSollF1_Vmin(K).T
                                     End Select
                             End Select
 
