@@ -409,7 +409,7 @@ Partial Public Class FormGrafici
         Dim tmpArray6(fm.SezioneF3b.Count - 1) As Double
 
         Dim tmpMax As Double
-        Dim i, j As Integer
+        Dim i, j, n As Integer
 
         For i = 0 To fm.SezioneF3b.Count - 1
             'Calcolo solo se sono presenti connettori
@@ -429,12 +429,17 @@ Partial Public Class FormGrafici
                         tmpMax = tmpArray1(i)
                     End If
                 Next
-                tmpArray1(i) = tmpMax
-                LabReference(i) = fm.SezioneF3b(i).X
-                tmpArray6(i) = fm.SezioneF3b(i).X
-                tmpArray3(i) = fm.SezioneF3b(i).Nome
+                tmpArray1(n) = tmpMax
+                LabReference(n) = fm.SezioneF3b(i).X
+                tmpArray6(n) = fm.SezioneF3b(i).X
+                tmpArray3(n) = fm.SezioneF3b(i).Nome
+                n += 1
             End If
         Next
+        ReDim Preserve LabReference(n - 1)
+        ReDim Preserve tmpArray1(n - 1)
+        ReDim Preserve tmpArray3(n - 1)
+        ReDim Preserve tmpArray6(n - 1)
         BubbleSort(LabReference, tmpArray1)
         BubbleSortString(tmpArray6, tmpArray3)
 
@@ -456,7 +461,7 @@ Partial Public Class FormGrafici
         Grafico.AddStringLegend(0, My.Resources.FormGrafici_Msg11, Color(0)) 'Val1
 
         'Riempio i dati sulle sole ordinate
-        For i = 0 To fm.SezioneF3b.Count - 1
+        For i = 0 To n - 1
             Grafico.AddPointToSeries(0, LabReference(i), tmpArray1(i))
             'Aggiungo i punti al datagrid
             DGVXYgrafico.Rows.Add()
