@@ -16,11 +16,13 @@ Partial Public Class FormGrafici
             Dim valx(.SezioneF3b.Count - 1) As Double
             Dim vstr(.SezioneF3b.Count - 1) As String
             Dim valxx(.SezioneF3b.Count - 1) As Double
+            Dim valxp(.SezioneF3b.Count - 1) As Double
+            Dim conPioli(.SezioneF3b.Count - 1) As Double
             Dim val1, xmax As Double
             Dim Pred As Double
             For i As Integer = 0 To .SezioneF3b.Count - 1 ' Ciclo sui conci trasversali
-                ' Sections without studs are skipped here, but they still get a point and a table
-                ' row below. They carry X 0, value 0 and no name, and they take part in the sort.
+                ' Sections without studs are skipped here. They are not marked in conPioli, so they
+                ' get no point and no table row below.
                 If (.SezioneF3b(i).NPioliMetro > 0) Then
                     ' resistenza pioli da normativa mista
                     ' vado allo SLU perche' allo SLE Pred=Pled
@@ -40,12 +42,15 @@ Partial Public Class FormGrafici
                     valx(i) = .SezioneF3b(i).X
                     valxx(i) = .SezioneF3b(i).X
                     vstr(i) = .SezioneF3b(i).Nome
+                    valxp(i) = .SezioneF3b(i).X
+                    conPioli(i) = 1
                 End If
             Next
             ' Each sort gets its own copy of X as key. Both sorts then start from the same order,
             ' so each name stays on the same row as its value.
             BubbleSort(valx, vals)
             BubbleSortString(valxx, vstr)
+            BubbleSort(valxp, conPioli)
             Grafico.Titolo = My.Resources.FormGrafici_Msg37
             Grafico.TitAsseX = My.Resources.FormGrafici_Msg3
             Grafico.TitAsseY = My.Resources.FormGrafici_Msg4
@@ -65,13 +70,14 @@ Partial Public Class FormGrafici
             ' pen here and three in SLF_DelaTau2.
             Grafico.AddStringLegend(0, My.Resources.FormGrafici_Msg11, Color(0)) ' Pioli
             For i As Integer = 0 To .SezioneF3b.Count - 1 ' Ciclo sui conci trasversali
+                If conPioli(i) = 0 Then Continue For
                 Grafico.AddPointToSeries(0, valx(i), vals(i))
-                ' The rows were cleared above, so the row just added has index i and its cells can
-                ' be addressed by i.
-                DGVXYgrafico.Rows.Add()
-                DGVXYgrafico("Ascissa", i).Value = valx(i)
-                DGVXYgrafico("Val1", i).Value = vals(i)
-                DGVXYgrafico("NomeSez", i).Value = vstr(i)
+                ' The rows were cleared above, and the cells are addressed by the index of the row
+                ' just added.
+                Dim r As Integer = DGVXYgrafico.Rows.Add()
+                DGVXYgrafico("Ascissa", r).Value = valx(i)
+                DGVXYgrafico("Val1", r).Value = vals(i)
+                DGVXYgrafico("NomeSez", r).Value = vstr(i)
             Next
         End With
         Grafico.Redraw()
@@ -387,6 +393,8 @@ Partial Public Class FormGrafici
             DGVXYgrafico.Columns("NomeSez").Visible = True
             DGVXYgrafico.Columns("Val1").Visible = True
             DGVXYgrafico.Columns("Val2").Visible = True
+            DGVXYgrafico.Columns("Val3").Visible = False
+            DGVXYgrafico.Columns("Val4").Visible = False
             DGVXYgrafico.Columns("NomeSez").HeaderText = My.Resources.FormGrafici_Msg61
             DGVXYgrafico.Columns("Val1").HeaderText = MsgVal1 & " (N/mm^2)"
             DGVXYgrafico.Columns("Val2").HeaderText = MsgVal2 & " (N/mm^2)"
@@ -418,6 +426,8 @@ Partial Public Class FormGrafici
             Dim valx(.SezioneF3b.Count - 1) As Double
             Dim vstr(.SezioneF3b.Count - 1) As String
             Dim valxx(.SezioneF3b.Count - 1) As Double
+            Dim valxp(.SezioneF3b.Count - 1) As Double
+            Dim conPioli(.SezioneF3b.Count - 1) As Double
             Dim val1, val21, val22, xmax As Double
             For i As Integer = 0 To .SezioneF3b.Count - 1 ' Ciclo sui conci trasversali
                 If (.SezioneF3b(i).NPioliMetro > 0) Then
@@ -446,10 +456,13 @@ Partial Public Class FormGrafici
                     valx(i) = .SezioneF3b(i).X
                     valxx(i) = .SezioneF3b(i).X
                     vstr(i) = .SezioneF3b(i).Nome
+                    valxp(i) = .SezioneF3b(i).X
+                    conPioli(i) = 1
                 End If
             Next
             BubbleSort(valx, vals)
             BubbleSortString(valxx, vstr)
+            BubbleSort(valxp, conPioli)
             Grafico.Titolo = My.Resources.FormGrafici_Msg55
             Grafico.TitAsseX = My.Resources.FormGrafici_Msg3
             Grafico.TitAsseY = My.Resources.FormGrafici_Msg4
@@ -465,11 +478,12 @@ Partial Public Class FormGrafici
             Grafico.CreateSeries()
             Grafico.AddStringLegend(0, My.Resources.FormGrafici_Msg56, Color(0)) ' Pioli
             For i As Integer = 0 To .SezioneF3b.Count - 1 ' Ciclo sui conci trasversali
+                If conPioli(i) = 0 Then Continue For
                 Grafico.AddPointToSeries(0, valx(i), vals(i))
-                DGVXYgrafico.Rows.Add()
-                DGVXYgrafico("Ascissa", i).Value = valx(i)
-                DGVXYgrafico("Val1", i).Value = vals(i)
-                DGVXYgrafico("NomeSez", i).Value = vstr(i)
+                Dim r As Integer = DGVXYgrafico.Rows.Add()
+                DGVXYgrafico("Ascissa", r).Value = valx(i)
+                DGVXYgrafico("Val1", r).Value = vals(i)
+                DGVXYgrafico("NomeSez", r).Value = vstr(i)
             Next
         End With
         Grafico.Redraw()
