@@ -145,7 +145,7 @@ Public Class FormHeightVariation
     Private Sub DeleteRowsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteRowsToolStripMenuItem.Click
 
         For Each row As DataGridViewRow In DGVHvariation.SelectedRows
-            DGVHvariation.Rows.Remove(row)
+            If Not row.IsNewRow Then DGVHvariation.Rows.Remove(row)
         Next row
 
     End Sub
