@@ -207,6 +207,10 @@ Public Class FormInpFaticaSaldature
     Private Sub CmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdOk.Click
 
         Dim ok As Boolean
+        If Not CelleNumeriche() Then
+            MsgBox("Data in wrong format.", vbCritical, NomeApp)
+            Exit Sub
+        End If
         ok = ChekData()
 
         If ok Then
@@ -298,6 +302,16 @@ Public Class FormInpFaticaSaldature
     Sub InitializeComponent(ByRef inpConcio As CSezioneFase)
         Concio = inpConcio
     End Sub
+
+    Private Function CelleNumeriche() As Boolean
+        For j As Integer = 0 To 12
+            For k As Integer = 0 To 5
+                Dim Cella As DataGridViewCell = DGVFatigueDetails.Item(k, j)
+                If Not Cella.ReadOnly AndAlso Not IsNumeric(Cella.Value) Then Return False
+            Next k
+        Next j
+        Return True
+    End Function
 
     Public Sub New(ByVal Language As String, ByVal RfApPth As String)
 
