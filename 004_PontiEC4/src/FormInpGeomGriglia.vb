@@ -13,6 +13,7 @@ Public Class FormInpGeomGriglia
     ''' K.
     ''' </summary>
     Private IdLastSection As Integer
+    Private CountSollAtLoad As Integer
     Private TreeViewSections As TreeView
     ''' <summary>
     ''' Index 0 flags an empty required cell and index 1 a duplicate name; MsgErrore uses the same
@@ -196,7 +197,8 @@ Public Class FormInpGeomGriglia
         Dim BclsSX As String = Concio.StringaElencobclsSX
         Dim Hmet As String = Concio.StringaElencohmet
         CmdExit.Enabled = True
-        Me.ControlBox = True
+        Me.ControlBox = Not IsEditing
+        CountSollAtLoad = My.Forms.FormPrincipale.frmSollec.SLUf_InpSollF3b_Mmax.Count
 
         'CLONAZIONE CLASSI CONTENTI SOLLECITAZIONI
         ClearClassesCSoll()
@@ -460,11 +462,11 @@ Public Class FormInpGeomGriglia
 
 
             ' Each removal at IdLastSection lets the next section of this segment slide into that
-            ' slot, so removing at the same index once per data row clears all of them. The count
-            ' comes from the grid as it is now, which Insert and Delete rows have kept in step
-            ' with the lists. For example, 3 data rows remove the entry at IdLastSection three
+            ' slot, so removing at the same index once per owned entry clears all of them. The
+            ' count is the rows at load plus the entries that Insert and Delete rows have added or
+            ' removed since. For example, 3 owned entries remove the entry at IdLastSection three
             ' times.
-            For KB As Integer = 0 To DGVInputHbXNome.RowCount - 1 - 1
+            For KB As Integer = 0 To DGVStarting.RowCount - 1 - 1 + My.Forms.FormPrincipale.frmSollec.SLUf_InpSollF3b_Mmax.Count - CountSollAtLoad
 
                 My.Forms.FormPrincipale.RemoveClassiInpSoll(IdLastSection)
             Next
@@ -655,7 +657,7 @@ Public Class FormInpGeomGriglia
             If IsEditing Then
                 ' Connections defined by the section are deleted first. When checkedEr comes back
                 ' False, both the force entry and the grid row are kept.
-                Service.DeleteConnectionsDefinedBySezione(Concio.Nome & "_" & DGVInputHbXNome.Item(0, row.Index).Value.ToString, checkedEr)
+                Service.DeleteConnectionsDefinedBySezione(Concio.Nome & "_" & Convert.ToString(DGVInputHbXNome.Item(0, row.Index).Value), checkedEr)
                 ' The index is read before the row is removed, so IdLastSection + row.Index
                 ' matches this row. Later rows and their entries then shift down together.
                 If checkedEr Then My.Forms.FormPrincipale.RemoveClassiInpSoll(IdLastSection + row.Index)
