@@ -18,7 +18,7 @@ Partial Public Class FormInpGeometria
         ' The source is set before the copy. The bound controls show the new values only after
         ' ResetBindings at the end of the handler.
         CSezioneFaseBindingSource.DataSource = ConcioTemp
-        Dim i As Integer
+        Dim i As Integer = -1
         ' i is the ConcioInput index. For a root node it is the node's own index, and for a
         ' section node it is the parent's index. With no selection it is -1 and nothing is loaded.
         If Me.TrvSezioni.Nodes.Count > 0 Then
@@ -262,7 +262,7 @@ Partial Public Class FormInpGeometria
         EliminCMnuStripListaItem.Enabled = True
 
         Dim i = -1
-        If TrvSezioni.Nodes.Count > 0 Then
+        If TrvSezioni.Nodes.Count > 0 AndAlso TrvSezioni.SelectedNode IsNot Nothing Then
 
             ' A root node is a segment. It can be deleted only while at least one other segment
             ' remains, and Add is disabled for it.
