@@ -32,6 +32,21 @@ Partial Public Class FormInpGeometria
                     Next
                     'aggiorna il valore di ogni proprietà del NODO SEZIONE
                     If NomeCopiaPresente = False Then
+                        Dim UbSez As Integer = UBound(Split(ConcioInput(indiceNodoPadre).StringaElencoSezioni, SepStr))
+                        Dim MsgErrListe As String = ""
+                        If Not ListaCongruente(ConcioInput(indiceNodoPadre).StringaElencobcls, UbSez) Then
+                            MsgErrListe = My.Resources.FormInpGeometria_MsgErrore58
+                        ElseIf Not ListaCongruente(ConcioInput(indiceNodoPadre).StringaElencobclsSX, UbSez) Then
+                            MsgErrListe = My.Resources.FormInpGeometria_MsgErrore78
+                        ElseIf Not ListaCongruente(ConcioInput(indiceNodoPadre).StringaElencohmet, UbSez) Then
+                            MsgErrListe = My.Resources.FormInpGeometria_MsgErrore60
+                        ElseIf Not ListaCongruente(ConcioInput(indiceNodoPadre).StringaElencoAscisse, UbSez) Then
+                            MsgErrListe = My.Resources.FormInpGeometria_MsgErrore62
+                        End If
+                        If Len(MsgErrListe) > 0 Then
+                            MsgBox(MsgErrListe + " ( n=" + CStr(UbSez + 1) + " )", MsgBoxStyle.Critical, Me.NomeApp)
+                            Exit Do
+                        End If
                         ' The tree node goes in at the same position the rebuilt lists use for the
                         ' copy.
                         TrvSezioni.Nodes.Item(indiceNodoPadre).Nodes.Insert(indiceNodoFiglio + 1, Valore)
@@ -286,16 +301,16 @@ Partial Public Class FormInpGeometria
             bflangeDX = Cls.TopFlangeDX.b
             MsgerrTF = My.Resources.FormInpGeometria_MsgErrore74
             ' Tolerance 0.1 in the units of the text box. Example: bsup 400 with SX 200 and DX
-            ' 199.95 differs by 0.05 and passes, while DX 199.8 differs by 0.2 and warns. Val
-            ' reads the leading number with a period as decimal sign, and an empty box reads 0.
-            isErrTF = (Math.Abs(Val(Txtbsup.Text) - (bflangeSX + bflangeDX)) > 0.1)
+            ' 199.95 differs by 0.05 and passes, while DX 199.8 differs by 0.2 and warns. The
+            ' text is read in the current culture, and an empty box reads 0.
+            isErrTF = (Math.Abs(ValoreLocale(Txtbsup.Text) - (bflangeSX + bflangeDX)) > 0.1)
             If isErrTF Then MsgerrBase = MsgerrBase + vbLf + MsgerrTF
         End If
         If ChkIsApplyAdvOptBottomFlange.Checked = True Then
             bflangeSX = Cls.BottomFlangeSX.b
             bflangeDX = Cls.BottomFlangeDX.b
             MsgerrBF = My.Resources.FormInpGeometria_MsgErrore75
-            isErrBF = (Math.Abs(Val(Txtbinf.Text) - (bflangeSX + bflangeDX)) > 0.1)
+            isErrBF = (Math.Abs(ValoreLocale(Txtbinf.Text) - (bflangeSX + bflangeDX)) > 0.1)
             If isErrBF Then MsgerrBase = MsgerrBase + vbLf + MsgerrBF
         End If
         ' Shows one box listing the top flange, the bottom flange or both, under the common
@@ -303,6 +318,17 @@ Partial Public Class FormInpGeometria
         If isErrTF Or isErrBF Then MsgBox(MsgerrBase, MsgBoxStyle.Critical, Me.NomeApp)
 
     End Sub
+
+    Private Function ValoreLocale(ByVal Testo As String) As Double
+        Dim Risultato As Double
+        If Double.TryParse(Testo, Risultato) Then Return Risultato
+        Return Val(Testo)
+    End Function
+
+    Private Function ListaCongruente(ByVal Lista As String, ByVal UbSez As Integer) As Boolean
+        Dim Ub As Integer = UBound(Split(Lista, SepStr))
+        Return Ub <= 0 OrElse Ub >= UbSez
+    End Function
 
 
     Private Sub Txtbinf_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtbinf.Validating
