@@ -369,6 +369,7 @@ Partial Public Class FormInpGeometria
         Dim Form As New FormLambda1(CurrentLanguage)
         Call Form.InitializeComponent(SezioneFaseLoc)
         Form.ShowDialog()
+        Form.Dispose()
     End Sub
 
     Private Sub CmdStiffWeb_Click(sender As Object, e As System.EventArgs) Handles CmdStiffWeb.Click
@@ -378,6 +379,7 @@ Partial Public Class FormInpGeometria
         Dim Form As New FormStiffLongWeb(CType(MdiParent, FormPrincipale).RefAppPath, CurrentLanguage)
         Call Form.InitializeComponent(SezioneFaseLoc)
         Form.ShowDialog()
+        Form.Dispose()
     End Sub
 
     Private Sub CmdVerticalStiff_Click(sender As Object, e As System.EventArgs) Handles CmdVerticalStiff.Click
@@ -388,6 +390,7 @@ Partial Public Class FormInpGeometria
         Dim Form As New FormVerticStiff(CType(MdiParent, FormPrincipale).RefAppPath, CurrentLanguage)
         Call Form.InitializeComponent(SezioneFaseLoc)
         Form.ShowDialog()
+        Form.Dispose()
     End Sub
 
     Private Sub CmdTopFlange_Click(sender As Object, e As System.EventArgs) Handles CmdTopFlange.Click
@@ -396,12 +399,14 @@ Partial Public Class FormInpGeometria
             ' handler. The dialog also gets the effective width table.
             Dim FormLoc As Object = New FormStiffLongFlange(.RefAppPath, 0, CType(CSezioneFaseBindingSource.DataSource, CSezioneFase), .SezCarattBeff)
             FormLoc.ShowDialog()
+            FormLoc.Dispose()
         End With
     End Sub
 
     Private Sub CmdBottomFlange_Click(sender As Object, e As System.EventArgs) Handles CmdBottomFlange.Click
         Dim FormLoc As Object = New FormStiffLongFlange((CType(MdiParent, FormPrincipale)).RefAppPath, 1, CType(CSezioneFaseBindingSource.DataSource, CSezioneFase), CType(MdiParent, FormPrincipale).SezCarattBeff)
         FormLoc.ShowDialog()
+        FormLoc.Dispose()
     End Sub
 
     Private Sub CmdInputVerificaSaldature_Click(sender As Object, e As System.EventArgs) Handles CmdInputVerificaSaldature.Click
@@ -559,7 +564,7 @@ Partial Public Class FormInpGeometria
             ' this form is bound to.
             For k = 0 To ConcioInput.Count - 1
                 Dim Xi As String() = Split(ConcioInput(k).StringaElencoAscisse, SepStr)
-                If UBound(Xi) >= 0 Then
+                If Len(ConcioInput(k).StringaElencoAscisse) > 0 Then
                     Dim Newstring As String = ""
                     Dim Newstring1 As String = ""
 
@@ -622,7 +627,7 @@ Partial Public Class FormInpGeometria
 
             For k = 0 To ConcioInput.Count - 1
                 Dim Xi As String() = Split(ConcioInput(k).StringaElencoAscisse, SepStr)
-                If UBound(Xi) >= 0 Then
+                If Len(ConcioInput(k).StringaElencoAscisse) > 0 Then
                     Dim Newstring As String = ""
                     GetSectionsValuesFromVariation(XtH, YH, Xi, Newstring)
                     ConcioInput(k).StringaElencohmet = Newstring
