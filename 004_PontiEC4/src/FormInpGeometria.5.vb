@@ -65,7 +65,9 @@ Partial Public Class FormInpGeometria
             NomeFile = NomeFile & "/Bmp/InputGeometria.bmp"
         End If
         ' Image.FromFile keeps the file open for as long as the image is alive.
+        Dim ImmaginePrecedente As Image = PicSez.Image
         PicSez.Image = Image.FromFile(NomeFile)
+        If ImmaginePrecedente IsNot Nothing Then ImmaginePrecedente.Dispose()
 
     End Sub
 
