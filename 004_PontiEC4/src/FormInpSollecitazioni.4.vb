@@ -237,6 +237,7 @@ Partial Public Class FormInpSollecitazioni
                     e.Handled = True
                 Case Keys.V
                     Paste(CType(sender, DataGridView))
+                    CType(CType(sender, DataGridView).DataSource, BindingSource).ResetBindings(False)
                     e.Handled = True
             End Select
         End If
