@@ -9,6 +9,7 @@ Partial Public Class FormInpSollecitazioni
     ' The Excel application is held as Object, so the calls below are resolved at run time, and a
     ' wrong member name fails only when that line runs.
     Dim objExcel As Object = New Microsoft.Office.Interop.Excel.Application    'crea oggetto Excel
+    Try
 
     Dim objWorkBooks = objExcel.Workbooks
     Dim objWorkBook = objWorkBooks.Open(NomeFile)    'apre workbook
@@ -784,6 +785,9 @@ Partial Public Class FormInpSollecitazioni
 
     CType(MdiParent, FormPrincipale).ToolStripStatusLabel.Text = My.Resources.FormInpSollecitazioni_BarMsg
 
+    Finally
+      If objExcel IsNot Nothing Then objExcel.quit()
+    End Try
   End Sub
 #End Region
 
