@@ -563,6 +563,7 @@ Partial Public Class FormInpSollecitazioni
         CSolleBindiSource_F2c.ResetBindings(False)
         CSolleBindiSource_F3a.ResetBindings(False)
         CSolleBindiSource_F3b.ResetBindings(False)
+        CSolleBindiSource_F3bmin.ResetBindings(False)
     End Sub
 
 
