@@ -12,7 +12,8 @@ Public Class FormLambda2
 
     Private Sub CmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdOk.Click
         If CheckData() Then ' verifica i dati inseriti
-            ' The materials form is refreshed so it shows the values Calcola has already written.
+            Calcola()
+            ' The materials form is refreshed so it shows the values Calcola has written.
             FormPrincipale.frmMateriali.CAccPioliBindingSource.ResetBindings(False)
             FormPrincipale.frmMateriali.CAcciaioCarpenteriaBindingSource.ResetBindings(False)
             Me.Close()
@@ -162,6 +163,7 @@ Public Class FormLambda2
     End Sub
     Private Sub ResetLabel()
         LblLambdaV2.Text = "---"
+        LblLambda2.Text = "---"
         LblQmlv.Text = "Qmlv= ---"
         LblQml.Text = "Qml= ---"
         LblNobs.Text = "Nobs= ---"
