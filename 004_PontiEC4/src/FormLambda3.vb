@@ -55,7 +55,7 @@ Public Class FormLambda3
         If IsNumeric(TxtTLd.Text) Then
             ' Only positive lives pass: zero would give factors of 0, and a negative base to a
             ' fractional power gives NaN.
-            If (CInt(TxtTLd.Text) > 0) Then
+            If (CDbl(TxtTLd.Text) > 0 AndAlso CDbl(TxtTLd.Text) < Integer.MaxValue AndAlso CInt(TxtTLd.Text) > 0) Then
                 LblLambda3.Text = "= " + CStr(Math.Round(lambda3(TxtTLd.Text), 3))
                 LblLambdaV3.Text = "= " + CStr(Math.Round(lambdaV3(TxtTLd.Text), 3))
                 AcciaioPioli.tLd = TxtTLd.Text
