@@ -11,9 +11,8 @@ Public Class FormOptions
     Private Sub CmdExit_Click(ByVal sender As Object, e As System.EventArgs) Handles CmdExit.Click
         If CheckData() Then
             CType(MdiParent, FormPrincipale).NumMaxIt = Math.Abs(CInt(TxtNumMaxIt.Text))
-            ' Val reads '.' as the decimal point and stops at the first other character: "2.5"
-            ' gives 2.5, "2,5" gives 2.
-            CType(MdiParent, FormPrincipale).ErroreIt = Val(TxtErroreIt.Text)
+            ' CDbl reads the decimal separator of the current culture, as IsNumeric does in CheckData.
+            CType(MdiParent, FormPrincipale).ErroreIt = CDbl(TxtErroreIt.Text)
             CType(MdiParent, FormPrincipale).IsAddTensionStiffening = ChkIsAddTensionStiffening.Checked
             Close()
 
@@ -68,7 +67,7 @@ Public Class FormOptions
 
         If IsNumeric(TxtErroreIt.Text) Then
             ' The tolerance must lie between 0 and 100 inclusive.
-            If Val(TxtErroreIt.Text) > 100 Or Val(TxtErroreIt.Text) < 0 Then
+            If CDbl(TxtErroreIt.Text) > 100 Or CDbl(TxtErroreIt.Text) < 0 Then
                 IsOK = False
                 ErrorMessage = ErrorMessage + My.Resources.FormOptions_Msg4 + vbLf
             End If
