@@ -251,6 +251,8 @@ Partial Public Class FormOutput
                     FillDGVCoeffBuckFlange(.VerComb(ComboSelected).TopFlangeDX, ComboSelected, .VerComb(ComboSelected).ClasseTfDX, My.Resources.FormOutput_Msg107, 1)
                     FillDGVCoeffBuckFlange(.VerComb(ComboSelected).BottomFlangeSX, ComboSelected, .VerComb(ComboSelected).ClasseBfSX, My.Resources.FormOutput_Msg100, 2)
                     FillDGVCoeffBuckFlange(.VerComb(ComboSelected).BottomFlangeDX, ComboSelected, .VerComb(ComboSelected).ClasseBfDX, My.Resources.FormOutput_Msg108, 3)
+                Else
+                    DGVCoeffBuckFlange.Visible = False
                 End If
             End With
         End If
