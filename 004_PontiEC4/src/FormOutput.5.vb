@@ -243,6 +243,8 @@ Partial Public Class FormOutput
                 VertStiff = Nothing
             Else
                 LblInfoah.Text = My.Resources.FormOutput_Msg115
+                LblIvstG.Text = ""
+                LblCheckIstmin.Text = ""
             End If
             sezF3b = Nothing
         End If
@@ -304,6 +306,9 @@ Partial Public Class FormOutput
                 IIf(sezF3b.VerComb(idSelCmb).NstEd = 0, "( Ivstmin= " & Funzioni.EngFmt(sezF3b.VerComb(idSelCmb).IvstminStrenght, 3) & " mm^4   u= " & Math.Round(sezF3b.VerticStiff.u, 3) & " )", " ")
             Else
                 Label11.Text = My.Resources.FormOutput_Msg115
+                Label26.Text = ""
+                Label9.Text = ""
+                LblCheckVertStiff.Text = ""
             End If
             sezF3b = Nothing
         End If
