@@ -1,3 +1,5 @@
+Imports System.Globalization
+
 Public Class FormStiffLongFlange
 
     Public NomeApp As String = "PontiEC4"
@@ -44,22 +46,22 @@ Public Class FormStiffLongFlange
                 Me.OptIsLshapedSX.Checked = .IsLshaped
                 Me.OptIsTshapedSX.Checked = .IsTshaped
                 Me.OptIsNoStiffenedSX.Checked = .IsNoStiffened
-                Me.TxtNstiffSX.Text = .Nstiff
-                Me.Txtbsx.Text = .b
+                Me.TxtNstiffSX.Text = Convert.ToString(.Nstiff, CultureInfo.InvariantCulture)
+                Me.Txtbsx.Text = Convert.ToString(.b, CultureInfo.InvariantCulture)
                 Me.OptIsInternalSX.Checked = .IsInternal
                 Me.OptIsOutstandSX.Checked = .IsOutstand
-                Me.TxtbIsx.Text = .bI
-                Me.TxtbIIsx.Text = .bII
-                Me.TxtbIIIsx.Text = .bIII
-                Me.TxtbIVsx.Text = .bIV
-                Me.TxtbVIsx.Text = .bVI
-                Me.TxttslIIIsx.Text = .tslIII
-                Me.TxttslIVsx.Text = .tslIV
+                Me.TxtbIsx.Text = Convert.ToString(.bI, CultureInfo.InvariantCulture)
+                Me.TxtbIIsx.Text = Convert.ToString(.bII, CultureInfo.InvariantCulture)
+                Me.TxtbIIIsx.Text = Convert.ToString(.bIII, CultureInfo.InvariantCulture)
+                Me.TxtbIVsx.Text = Convert.ToString(.bIV, CultureInfo.InvariantCulture)
+                Me.TxtbVIsx.Text = Convert.ToString(.bVI, CultureInfo.InvariantCulture)
+                Me.TxttslIIIsx.Text = Convert.ToString(.tslIII, CultureInfo.InvariantCulture)
+                Me.TxttslIVsx.Text = Convert.ToString(.tslIV, CultureInfo.InvariantCulture)
                 Me.TxtBetaSLESX.Text = .StringaBetaSLE
                 Me.TxtBetaSLUSX.Text = .StringabetaSLU
                 Me.ChkIsIncludeAreaStiffSX.Checked = .IsIncludeAreaStiff
-                Me.TxtKsigmaSX.Text = .KsigmaInput
-                Me.TxtcTetaSX.Text = .usercTeta
+                Me.TxtKsigmaSX.Text = Convert.ToString(.KsigmaInput, CultureInfo.InvariantCulture)
+                Me.TxtcTetaSX.Text = Convert.ToString(.usercTeta, CultureInfo.InvariantCulture)
 
             End With
 
@@ -68,26 +70,26 @@ Public Class FormStiffLongFlange
                 Me.OptIsLshapedDX.Checked = .IsLshaped
                 Me.OptIsTshapedDX.Checked = .IsTshaped
                 Me.OptIsNoStiffenedDX.Checked = .IsNoStiffened
-                Me.TxtNstiffDX.Text = .Nstiff
+                Me.TxtNstiffDX.Text = Convert.ToString(.Nstiff, CultureInfo.InvariantCulture)
                 ' This runs after Txtbsx was set above. The Txtbsx TextChanged handler has already
                 ' written the total minus the left width into Txtbdx, and this line replaces that
                 ' with the saved right width.
-                Me.Txtbdx.Text = .b
+                Me.Txtbdx.Text = Convert.ToString(.b, CultureInfo.InvariantCulture)
                 Me.OptIsInternalDX.Checked = .IsInternal
                 Me.OptIsOutstandDX.Checked = .IsOutstand
-                Me.TxtbIdx.Text = .bI
-                Me.TxtbIIdx.Text = .bII
-                Me.TxtbIIIdx.Text = .bIII
-                Me.TxtbIVDX.Text = .bIV
-                Me.TxtbVIdx.Text = .bVI
-                Me.TxttslIIIdx.Text = .tslIII
-                Me.TxttslIVdx.Text = .tslIV
+                Me.TxtbIdx.Text = Convert.ToString(.bI, CultureInfo.InvariantCulture)
+                Me.TxtbIIdx.Text = Convert.ToString(.bII, CultureInfo.InvariantCulture)
+                Me.TxtbIIIdx.Text = Convert.ToString(.bIII, CultureInfo.InvariantCulture)
+                Me.TxtbIVDX.Text = Convert.ToString(.bIV, CultureInfo.InvariantCulture)
+                Me.TxtbVIdx.Text = Convert.ToString(.bVI, CultureInfo.InvariantCulture)
+                Me.TxttslIIIdx.Text = Convert.ToString(.tslIII, CultureInfo.InvariantCulture)
+                Me.TxttslIVdx.Text = Convert.ToString(.tslIV, CultureInfo.InvariantCulture)
                 Me.TxtBetaSLEDX.Text = .StringaBetaSLE
                 Me.TxtBetaSLUDX.Text = .StringabetaSLU
 
                 Me.ChkIsIncludeAreaStiffDX.Checked = .IsIncludeAreaStiff
-                Me.TxtKsigmaDX.Text = .KsigmaInput
-                Me.TxtcTetaDX.Text = .usercTeta
+                Me.TxtKsigmaDX.Text = Convert.ToString(.KsigmaInput, CultureInfo.InvariantCulture)
+                Me.TxtcTetaDX.Text = Convert.ToString(.usercTeta, CultureInfo.InvariantCulture)
             End With
 
             ' This is called after the controls hold the saved values, so the enabled fields and
@@ -276,6 +278,10 @@ Public Class FormStiffLongFlange
                 TxtcTeta.Enabled = True
                 LblcTeta.Enabled = True
                 LblTeta.Enabled = True
+            Else
+                TxtcTeta.Enabled = False
+                LblcTeta.Enabled = False
+                LblTeta.Enabled = False
             End If
         End If
 
@@ -296,7 +302,7 @@ Public Class FormStiffLongFlange
             LbltslIII.Text = "tsl III (mm)"
         End If
         ' When the side is unstiffened, only that side's area checkbox is disabled. A stiffened
-        ' side enables both checkboxes.
+        ' side enables only its own checkbox.
         If IsNOStiff Then
             If StrDXSX = "SX" Then
                 ChkIsIncludeAreaStiffSX.Enabled = False
@@ -306,8 +312,8 @@ Public Class FormStiffLongFlange
             End If
 
         Else
-            ChkIsIncludeAreaStiffSX.Enabled = True
-            ChkIsIncludeAreaStiffDX.Enabled = True
+            If StrDXSX = "SX" Then ChkIsIncludeAreaStiffSX.Enabled = True
+            If StrDXSX = "DX" Then ChkIsIncludeAreaStiffDX.Enabled = True
         End If
 
 
@@ -331,11 +337,15 @@ Public Class FormStiffLongFlange
         ' The image file name is built from four parts. For example,
         ' RefAppPath\Bmp\Flange_TOP_L_INT_SX.bmp. Image.FromFile throws if that file is absent.
         Dim pathBmp As String = RefAppPath & "/Bmp/" & "Flange_" & CompType & "_" & FlangeShape & "_" & FlangePosition & "_" & FlangeLetter & ".bmp"
+        Dim oldImage As System.Drawing.Image
         If FlangeLetter = "SX" Then
+            oldImage = PicFlangeSX.Image
             PicFlangeSX.Image = System.Drawing.Image.FromFile(pathBmp)
         Else
+            oldImage = PicFlangeDX.Image
             PicFlangeDX.Image = System.Drawing.Image.FromFile(pathBmp)
         End If
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 
@@ -346,7 +356,7 @@ Public Class FormStiffLongFlange
             ' The right width is derived and read-only. For example, with a total of 3000 and a
             ' left width of 1200.04, the right box shows Round(1799.96, 1) = 1800.0. If the left
             ' text is not a valid non-negative number, the right box keeps its previous value.
-            Me.Txtbdx.Text = Math.Round(bTot - Val(Me.Txtbsx.Text), 1)
+            Me.Txtbdx.Text = Math.Round(bTot - Val(Me.Txtbsx.Text), 1).ToString(CultureInfo.InvariantCulture)
         End If
     End Sub
 
@@ -500,7 +510,7 @@ Public Class FormStiffLongFlange
         If Not CheckPosZeroNumber(Me.TxttslIIIdx.Text) Then chk = False : Errore(9) = True
 
         ''Controllo tslIV DX
-        If Me.OptIsLshapedDX.Checked AndAlso Not CheckPosZeroNumber(Me.TxttslIVdx.Text) Then chk = False : Errore(10) = True
+        If (Me.OptIsLshapedDX.Checked OrElse Me.OptIsTshapedDX.Checked) AndAlso Not CheckPosZeroNumber(Me.TxttslIVdx.Text) Then chk = False : Errore(10) = True
         ' The width-balance checks run only when every field check above has passed, so the Val
         ' calls below read numeric text.
         If chk Then
@@ -511,10 +521,11 @@ Public Class FormStiffLongFlange
                 Dim bSX As Double = Val(Me.Txtbsx.Text)
                 Dim bDX As Double = Val(Me.Txtbdx.Text)
 
-                ' This is an exact Double comparison between the total width of the chosen flange
-                ' (bsup for Top, binf otherwise) and the sum of the two parts. For example, 1200.5
-                ' + 1799.5 = 3000 passes.
-                If Not Equals(CDbl(IIf(Component = enumComponent.Top, Concio.bsup, Concio.binf)), bSX + bDX) Then chk = False : Errore(39) = True
+                ' The total width of the chosen flange (bsup for Top, binf otherwise) and the sum
+                ' of the two parts are compared in tenths, the precision to which the widths are
+                ' rounded, allowing one tenth for the rounding of the two parts. For example,
+                ' 1200.5 + 1799.5 = 3000 passes.
+                If Math.Abs(Math.Round(CDbl(IIf(Component = enumComponent.Top, Concio.bsup, Concio.binf)) * 10) - Math.Round((bSX + bDX) * 10)) > 1 Then chk = False : Errore(39) = True
 
             End If
 
@@ -523,7 +534,7 @@ Public Class FormStiffLongFlange
             If Val(Me.Txtbsx.Text) > 0 And Not Me.OptIsNoStiffenedSX.Checked Then
                 If Me.OptIsInternalSX.Checked Then
                     Dim bSX As Double = Val(Me.Txtbsx.Text)
-                    Dim nSX As Integer = Val(Me.TxtNstiffSX.Text)
+                    Dim nSX As Double = Val(Me.TxtNstiffSX.Text)
                     Dim bIsx As Double = Val(Me.TxtbIsx.Text)
                     Dim bIISX As Double = Val(Me.TxtbIIsx.Text)
 
@@ -560,7 +571,7 @@ Public Class FormStiffLongFlange
             If Val(Me.Txtbdx.Text) > 0 And Not Me.OptIsNoStiffenedDX.Checked Then
                 If Me.OptIsInternalDX.Checked Then
                     Dim bDX As Double = Val(Me.Txtbdx.Text)
-                    Dim nDX As Integer = Val(Me.TxtNstiffDX.Text)
+                    Dim nDX As Double = Val(Me.TxtNstiffDX.Text)
                     Dim bIdx As Double = Val(Me.TxtbIdx.Text)
                     Dim bIIdx As Double = Val(Me.TxtbIIdx.Text)
 
@@ -654,11 +665,11 @@ Public Class FormStiffLongFlange
         If Component = enumComponent.Top Then
             ' Setting Txtbsx raises TextChanged, which recomputes Txtbdx. The next line then sets
             ' Txtbdx to the same half. For example, bsup = 2501 gives 1250.5 on each side.
-            Me.Txtbsx.Text = Math.Round(Concio.bsup / 2, 1)
-            Me.Txtbdx.Text = Math.Round(Concio.bsup / 2, 1)
+            Me.Txtbsx.Text = Math.Round(Concio.bsup / 2, 1).ToString(CultureInfo.InvariantCulture)
+            Me.Txtbdx.Text = Math.Round(Concio.bsup / 2, 1).ToString(CultureInfo.InvariantCulture)
         Else
-            Me.Txtbsx.Text = Math.Round(Concio.binf / 2, 1)
-            Me.Txtbdx.Text = Math.Round(Concio.binf / 2, 1)
+            Me.Txtbsx.Text = Math.Round(Concio.binf / 2, 1).ToString(CultureInfo.InvariantCulture)
+            Me.Txtbdx.Text = Math.Round(Concio.binf / 2, 1).ToString(CultureInfo.InvariantCulture)
         End If
 
         ' A single beta of 1 is accepted by ChekDataBeta as one value for all stations.
@@ -721,11 +732,12 @@ Public Class FormStiffLongFlange
                     For i As Integer = 0 To UBound(ArrStAsc)
                         For k As Integer = 0 To UBound(ArrAsc) - 1
                             ' The station string is converted to Double for the comparison, and
-                            ' the interval is half-open. With sections at 0, 20 and 40, station 30
-                            ' falls in k = 1 and is interpolated halfway between the sections at
-                            ' 20 and 40. A station at 40 or beyond matches no interval and keeps
-                            ' the array default of 0.
-                            If ArrStAsc(i) >= ArrAsc(k) And ArrStAsc(i) < ArrAsc(k + 1) Then
+                            ' the interval is half-open, except that the last one also includes
+                            ' its end. With sections at 0, 20 and 40, station 30 falls in k = 1 and
+                            ' is interpolated halfway between the sections at 20 and 40. A station
+                            ' at 40 takes the value at that section, and a station beyond 40
+                            ' matches no interval and keeps the array default of 0.
+                            If ArrStAsc(i) >= ArrAsc(k) And (ArrStAsc(i) < ArrAsc(k + 1) Or (k = UBound(ArrAsc) - 1 And ArrStAsc(i) = ArrAsc(k + 1))) Then
 
                                 Dim tf As Double
                                 ' The flange thickness comes from the segment: tsup for the Top
@@ -852,8 +864,9 @@ Public Class FormStiffLongFlange
 
 
     Private Sub ShLagStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShLagStripMenuItem.Click
-        Dim f = New FormCalcBeff(FormPrincipale.SezCarattBeff)
-        f.ShowDialog()
+        Using f As New FormCalcBeff(FormPrincipale.SezCarattBeff)
+            f.ShowDialog()
+        End Using
     End Sub
 
 End Class
