@@ -338,8 +338,11 @@ Public Class FormStiffLongWeb
         ' Once h1 is set, at least one plate pair on some side must have a nonzero b·tb or h·th,
         ' and the two sides may not both be "no stiffener". Both cases report Errore(15).
         If CheckPosZeroNumber(Txth1.Text) = True AndAlso CDbl(Txth1.Text) > 0.0 Then
-            If CDbl(Txtbsldx.Text) * CDbl(Txttbsldx.Text) = 0.0 And CDbl(Txthsldx.Text) * CDbl(Txtthsldx.Text) = 0.0 And _
-               CDbl(Txtbslsx.Text) * CDbl(Txttbslsx.Text) = 0.0 And CDbl(Txthslsx.Text) * CDbl(Txtthslsx.Text) = 0.0 Then
+            If CheckPosZeroNumber(Txtbsldx.Text) AndAlso CheckPosZeroNumber(Txttbsldx.Text) AndAlso CheckPosZeroNumber(Txthsldx.Text) AndAlso _
+               CheckPosZeroNumber(Txtthsldx.Text) AndAlso CheckPosZeroNumber(Txtbslsx.Text) AndAlso CheckPosZeroNumber(Txttbslsx.Text) AndAlso _
+               CheckPosZeroNumber(Txthslsx.Text) AndAlso CheckPosZeroNumber(Txtthslsx.Text) AndAlso _
+               (CDbl(Txtbsldx.Text) * CDbl(Txttbsldx.Text) = 0.0 And CDbl(Txthsldx.Text) * CDbl(Txtthsldx.Text) = 0.0 And _
+               CDbl(Txtbslsx.Text) * CDbl(Txttbslsx.Text) = 0.0 And CDbl(Txthslsx.Text) * CDbl(Txtthslsx.Text) = 0.0) Then
                 ris = False
                 Errore(15) = True
             End If
@@ -430,8 +433,12 @@ Public Class FormStiffLongWeb
             Txthsldx.Enabled = False
             Txtthsldx.Enabled = False
         End If
+        Dim OldImgSX As Image = PicStifSX.Image
+        Dim OldImgDX As Image = PicStifDX.Image
         PicStifSX.Image = Image.FromFile(strBmpPathSX)
         PicStifDX.Image = Image.FromFile(strBmpPathDX)
+        If OldImgSX IsNot Nothing Then OldImgSX.Dispose()
+        If OldImgDX IsNot Nothing Then OldImgDX.Dispose()
 
     End Sub
     ''' <summary>
