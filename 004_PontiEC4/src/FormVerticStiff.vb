@@ -67,12 +67,12 @@ Public Class FormVerticStiff
         Else
             If Me.CheckData() Then
                 With Concio
-                    ' Val reads up to the first character it cannot parse and always takes "." as
-                    ' the decimal point, so "12,5" gives 12.
-                    .VertStiff_b1 = Val(Txtb1.Text)
-                    .VertStiff_t1 = Val(Txtt1.Text)
-                    .VertStiff_b2 = Val(Txtb2.Text)
-                    .VertStiff_t2 = Val(Txtt2.Text)
+                    ' LeggiValore reads the sizes with the current culture's decimal separator and
+                    ' otherwise falls back to Val, which always takes "." as the decimal point.
+                    .VertStiff_b1 = LeggiValore(Txtb1.Text)
+                    .VertStiff_t1 = LeggiValore(Txtt1.Text)
+                    .VertStiff_b2 = LeggiValore(Txtb2.Text)
+                    .VertStiff_t2 = LeggiValore(Txtt2.Text)
                     .VertStiff_IsDouble = ChkIsDouble.Checked
                     .VertStiff_NoStiff = OptNoStiffeners.Checked
                     .VertStiff_IsR = OptIsRshaped.Checked
@@ -93,6 +93,12 @@ Public Class FormVerticStiff
     Private Sub CmdExit_Click(sender As Object, e As EventArgs) Handles CmdExit.Click
         Me.Close()
     End Sub
+
+    Private Function LeggiValore(ByVal Testo As String) As Double
+        Dim Valore As Double
+        If Double.TryParse(Testo, Globalization.NumberStyles.Float, Globalization.CultureInfo.CurrentCulture, Valore) Then Return Valore
+        Return Val(Testo)
+    End Function
 
     ''' <summary>
     ''' These handlers only warn and leave e.Cancel unset, so focus can still move on; CmdOk checks
@@ -221,7 +227,9 @@ Public Class FormVerticStiff
         End If
 
         ' Image.FromFile throws if the bitmap is missing under RefAppPath\Bmp.
+        Dim OldImage As Image = PicSez.Image
         PicSez.Image = Image.FromFile(NomeFile)
+        If OldImage IsNot Nothing Then OldImage.Dispose()
 
     End Sub
 
