@@ -159,7 +159,7 @@ Module Funzioni
         Dim psi As New ProcessStartInfo("winhlp32.exe", "-N" & Arg & " " & FileHelp)
         Try
             Using proc As Process = Process.Start(psi)
-                If proc IsNot Nothing Then proc.WaitForExit()
+                ' The help window runs on its own; only the process handle is released here.
             End Using
         Catch ex As ComponentModel.Win32Exception
         End Try
@@ -616,7 +616,7 @@ Module Funzioni
         If Math.Abs(k) > 1 Then
             ' c counts the integer digits, with 1 for values up to 1 and one more for a minus
             ' sign.
-            c = Int(Math.Log(Math.Abs(k)) / Math.Log(10)) + 1
+            c = Int(Math.Log10(Math.Abs(k))) + 1
         Else
             c = 1
         End If
@@ -768,7 +768,7 @@ Module Funzioni
         diam(6) = 5 : JT(6) = 0.291
         diam(7) = 10 : JT(7) = 0.312
         diam(8) = 20 : JT(8) = 0.333333333333333
-        diam(9) = 1.0E+50 : JT(8) = 0.333333333333333
+        diam(9) = 1.0E+50 : JT(9) = 0.333333333333333
         ' The longer side over the shorter side is always at least 1, so either argument order
         ' works. Example: B 0.2, D 0.4 gives ratio 2, so 0.229 * 0.4 * 0.2^3 = 0.000733.
         If B > D Then
