@@ -428,18 +428,21 @@ Partial Module MainRtfReport
             ' so no values carry over from the previous panel.
             Dim clmn(13) As String
             FillSubPanelsWebBreathingTable(SezF3b.VerComb(idComb).SubPannel1, clmn)
+            clmn(13) = IIf(SezF3b.VerComb(idComb).SubPannel1.WebBreathingCheck, aboveOK, belowOK)
             ' Caption row i holds value Clmn(i). Column 0 keeps the row labels.
             For i = 1 To 13
                 strCaptionsWebBreathingSubPanels(i, 1) = clmn(i)
             Next
 
             FillSubPanelsWebBreathingTable(SezF3b.VerComb(idComb).SubPannel2, clmn)
+            clmn(13) = IIf(SezF3b.VerComb(idComb).SubPannel2.WebBreathingCheck, aboveOK, belowOK)
             For i = 1 To 13
                 strCaptionsWebBreathingSubPanels(i, 2) = clmn(i)
             Next
 
             If SezF3b.NPanel = 3 Then
                 FillSubPanelsWebBreathingTable(SezF3b.VerComb(idComb).SubPannel3, clmn)
+                clmn(13) = IIf(SezF3b.VerComb(idComb).SubPannel3.WebBreathingCheck, aboveOK, belowOK)
                 For i = 1 To 13
                     strCaptionsWebBreathingSubPanels(i, 3) = clmn(i)
                 Next
