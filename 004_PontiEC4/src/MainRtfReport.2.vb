@@ -73,7 +73,7 @@ Partial Module MainRtfReport
             TESTO(31) = "b \sub I "
             TESTO(32) = "b \sub II "
             TESTO(33) = "b \sub III "
-            TESTO(34) = "b \sub IIV "
+            TESTO(34) = "b \sub IV "
             TESTO(35) = "b \sub V "
             TESTO(36) = "t \sub slIII "
             TESTO(37) = "t \sub slIV "
