@@ -414,7 +414,7 @@ Partial Module MainRtfReport
                     s = strItem(26)
                 End If
             Else
-                s = strItem(26)
+                s = strItem(27)
             End If
         End If
 
