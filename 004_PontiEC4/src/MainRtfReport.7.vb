@@ -144,7 +144,7 @@ Partial Module MainRtfReport
         Next
 
         For i As Integer = 1 To NRows - 1
-            For j As Integer = 0 To NCols - 1
+            For j As Integer = 1 To NCols - 1
                 cellContentsFormatting(i, j) = RepSettings.Body_FontName & ";" & RepSettings.Body_FontSize * 10 & ";Right;NoStrikeout;NoUnderline"
                 cellBorderStyle(i, j) = "TBLR"
                 cellShadingPattern(i, j) = ""
