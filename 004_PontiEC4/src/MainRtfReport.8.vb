@@ -65,7 +65,7 @@ Partial Module MainRtfReport
       StrTable(10, 0) = ""
       StrTable(11, 0) = ""
       StrTable(12, 0) = ""
-      If IsSteel And IsStuds Then
+      If IsStuds Then
         StrTable(13, 0) = strDMaxTable & Lambda3() & ", " & LambdaV3()
       Else
         StrTable(13, 0) = strDMaxTable & Lambda3()
