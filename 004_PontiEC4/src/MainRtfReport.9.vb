@@ -17,7 +17,7 @@ Partial Module MainRtfReport
         Dim str1, str2 As String
         str1 = My.Resources.ResourceManager.GetString("RtfShear_16", resCult)
         str2 = My.Resources.ResourceManager.GetString("RtfShear_17", resCult)
-        TableStr(1, 0) = IIf(SezF3b.VerComb(idComb).CfSicFat_Arm < 1.0, str1, str2)
+        TableStr(1, 0) = IIf(SezF3b.VerComb(idComb).CfSicFat_Arm <= 1.0, str1, str2)
 
 
         Dim DeltaSigmaRsk As Double = AccOrd.DeltaSigmaRsk
@@ -153,7 +153,7 @@ Partial Module MainRtfReport
         str1 = My.Resources.ResourceManager.GetString("RtfStuds_02", resCult) 'n
         str2 = My.Resources.ResourceManager.GetString("RtfStuds_03", resCult) 'd
         str3 = My.Resources.ResourceManager.GetString("RtfStuds_04", resCult) 'hsc
-        str4 = My.Resources.ResourceManager.GetString("RtfStuds_07", resCult) 'alfa
+        str4 = My.Resources.ResourceManager.GetString("RtfStuds_05", resCult) 'alfa
         str5 = My.Resources.ResourceManager.GetString("RtfStuds_06", resCult) 'gammav
         str6 = My.Resources.ResourceManager.GetString("RtfStuds_07", resCult) 'fu
         str7 = My.Resources.ResourceManager.GetString("RtfStuds_08", resCult) 'Ecm
