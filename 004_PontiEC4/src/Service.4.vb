@@ -126,12 +126,12 @@ Partial Module Service
         CsezFaseComb.SsyEff(0) = 0            'soletta sup cls
         CsezFaseComb.SsyEff(1) = AflinfEff * (zGeff - tinf / 2)                           'soletta inf cls
 
-        ' The VrCmb.DeltaArea term enters SsyEff(2) only when WebPannel.Sigmainf is negative. It
-        ' is used even when IsCalcWebEff is False.
+        ' The web area term enters SsyEff(2) only when WebPannel.Sigmainf is negative, and, as in
+        ' Aeff and zGeff, only when IsCalcWebEff is True.
         Dim IsVerW As Boolean = VrCmb.WebPannel.Sigmainf < 0   'Per pannello teso senza presenza compressione
 
         CsezFaseComb.SsyEff(2) = AflinfEff * (zGeff - tinf / 2) + twt * (zGeff - tinf) * (zGeff - tinf) / 2 _
-                                    + (zGeff - zDeltaAreaWeb) * VrCmb.DeltaArea * IIf(IsVerW = True, 1, 0)  'anima '(In Verifica pannelli) 
+                                    + (zGeff - zDeltaAreaWeb) * DeltaAreaWeb * IIf(IsVerW = True, 1, 0)  'anima '(In Verifica pannelli) 
         'For senza scatolato centrale
         CsezFaseComb.SsyEff(4) = CsezFase.Acls * (CsezFase.zAcls - zGeff) + CsezFase.Acop * (CsezFase.zAcop - zGeff) _
                                     + CsezFase.Afisup * (CsezFase.zAfisup - zGeff) _
