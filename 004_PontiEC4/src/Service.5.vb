@@ -29,9 +29,9 @@ Partial Module Service
         For i = 0 To Concio.Count - 1
             Dim snum As Object = Split(Concio(i).StringaElencobcls, SepStr)
 
-            ' A list with a single entry is not examined, so such a segment never marks the girder
-            ' as composite. Any non-numeric entry in a longer list makes CDbl throw.
-            If UBound(snum) > 0 Then
+            ' An empty list is not examined. Any non-numeric entry in a non-empty list makes CDbl
+            ' throw.
+            If Len(Concio(i).StringaElencobcls) > 0 Then
                 For j = 0 To UBound(snum)
                     If CDbl(snum(j)) <> 0 Then
                         IsOnlySteel = False
