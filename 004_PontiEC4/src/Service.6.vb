@@ -311,8 +311,8 @@ Partial Friend Module Service
         SezOutput.nE = SezInput.nE
         SezOutput.nG = SezInput.nG
         If SezInput.bcls <= 0.0# Then
-            SezInput.nE = 1.0E+300
-            SezInput.nG = 1.0E+300
+            SezOutput.nE = 1.0E+300
+            SezOutput.nG = 1.0E+300
         End If
 
         ' Argument order here is destination first and source second, the reverse of this method's
