@@ -265,7 +265,7 @@ Module Service
 
                         bc1_sup_eff = .SubPannel1.bcsupeff               'estensione efficace tensione massima
                         bc1_inf_eff = .SubPannel1.bcinfeff               'estensione efficace tensione minima
-                        bc1 = .SubPannel2.bc                             'estensione efficace sub pannel 1
+                        bc1 = .SubPannel1.bc                             'estensione efficace sub pannel 1
                         bc2_sup_eff = .SubPannel2.bcsupeff               'estensione efficace tensione massima
                         bc2_inf_eff = .SubPannel2.bcinfeff               'estensione efficace tensione minima
                         bc2 = .SubPannel2.bc                             'estensione efficace sub pannel 2
@@ -335,7 +335,7 @@ Module Service
 
                         bc1_sup_eff = .SubPannel1.bcsupeff               'estensione efficace tensione massima
                         bc1_inf_eff = .SubPannel1.bcinfeff               'estensione efficace tensione minima
-                        bc1 = .SubPannel2.bc                             'estensione efficace sub pannel 1
+                        bc1 = .SubPannel1.bc                             'estensione efficace sub pannel 1
                         bc2_sup_eff = .SubPannel2.bcsupeff               'estensione efficace tensione massima
                         bc2_inf_eff = .SubPannel2.bcinfeff               'estensione efficace tensione minima
                         bc2 = .SubPannel2.bc                             'estensione efficace sub pannel 2
@@ -350,7 +350,7 @@ Module Service
                             sgmwebinf_sub1 = Interpola(htincweb, sgmincweb, bc1 - bc1_inf_eff)              'In corrispondenza dell'estensione efficace inf pannello 1
                             sgmwebsup_sub2 = Interpola(htincweb, sgmincweb, bc1 + bc2_sup_eff)              'In corrispondenza dell'estensione efficace sup pannello 2
                             sgmwebinf_sub2 = Interpola(htincweb, sgmincweb, bc1 + bc2 - bc2_inf_eff)        'In corrispondenza dell'estensione efficace inf pannello 2
-                            sgmwebsup_sub3 = Interpola(htincweb, sgmincweb, bc1 + bc2 - bc3_sup_eff)        'In corrispondenza dell'estensione efficace sup pannello 3
+                            sgmwebsup_sub3 = Interpola(htincweb, sgmincweb, bc1 + bc2 + bc3_sup_eff)        'In corrispondenza dell'estensione efficace sup pannello 3
                             sgmwebinf_sub3 = Interpola(htincweb, sgmincweb, hw - bc3_inf_eff)               'In corrispondenza dell'estensione efficace inf pannello 3
 
                             'Calcolo della forza tagliante nell'anima considerando la distribuzione delle tensioni normali 
