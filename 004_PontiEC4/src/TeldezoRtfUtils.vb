@@ -78,6 +78,11 @@ Module TeldezoRtfUtils
         file.WriteLine("}")
     End Sub
 
+    'rende il testo sicuro per l'rtf (\, { e } sono caratteri di controllo)
+    Private Function RTF_EscapeText(ByVal Text As String) As String
+        Return Replace(Replace(Replace(Text, "\", "\\"), "{", "\{"), "}", "\}")
+    End Function
+
 
     'inserisce una tabella nel rtf (per uso della tabella all'interno del file rtf si veda: http://wvware.sourceforge.net/rtfspec_3.html)
     'tab -> datagridview da inserire nella tabella rtf
@@ -115,7 +120,7 @@ Module TeldezoRtfUtils
         file.WriteLine("\b")
         For Each column As DataGridViewColumn In table.Columns
             If column.Index >= IdLeftColumn And column.Index <= IdRightColumn Then
-                file.WriteLine(column.HeaderText & "\cell ")
+                file.WriteLine(RTF_EscapeText(column.HeaderText) & "\cell ")
             End If
         Next
         file.WriteLine("\b0")
@@ -145,7 +150,7 @@ Module TeldezoRtfUtils
             file.WriteLine("{")
             For j As Integer = IdLeftColumn To IdRightColumn
                 ' FormattedValue writes the text as shown in the grid, not the raw cell value.
-                file.WriteLine(table.Rows(i).Cells(j).FormattedValue & "\cell ")
+                file.WriteLine(RTF_EscapeText(Convert.ToString(table.Rows(i).Cells(j).FormattedValue)) & "\cell ")
             Next
             file.WriteLine("}")
             file.WriteLine("{")
