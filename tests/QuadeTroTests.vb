@@ -70,4 +70,32 @@ Public Class QuadeTroTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub LimitsComeFromTheDataWhenTheFirstSeriesIsEmpty()
+        Dim g As New QuadeTro.Grafico
+        g.CreateSeries()
+        g.CreateSeries()
+        For i As Integer = 0 To 10
+            g.AddPointToSeries(1, i, i * i)
+        Next
+        g.EsportaImg(New Bitmap(600, 400))
+        Assert.Equal(10.0, Limit(g, "maxx"), 6)
+        Assert.Equal(100.0, Limit(g, "maxy"), 6)
+    End Sub
+
+    ' One point alone sits at the plot centre (290, 200) of a 600 x 400 picture; its marker is drawn around it.
+    <Fact>
+    Public Sub DiscreteMarkerIsCentredOnThePoint()
+        Dim g As New QuadeTro.Grafico
+        g.CreateSeries()
+        g.AddPointToSeries(0, 5, 50)
+        g.AddStringLegend(0, "P", New Pen(Color.Red, 1))
+        g.Datasets(0).IsGrafDiscreto = True
+        g.lrett = 20
+        Dim bmp As New Bitmap(600, 400)
+        g.EsportaImg(bmp)
+        Assert.Equal(Color.Red.ToArgb(), bmp.GetPixel(285, 195).ToArgb())
+        Assert.NotEqual(Color.Red.ToArgb(), bmp.GetPixel(285, 225).ToArgb())
+    End Sub
+
 End Class
