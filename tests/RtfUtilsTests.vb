@@ -45,4 +45,17 @@ Public Class RtfUtilsTests
         Assert.StartsWith("Invalid bullet style.", ex.Message)
     End Sub
 
+    <Fact>
+    Public Sub BackgroundColourUnitSetsTheBackgroundNotBold()
+        Dim fileName = Path.Combine(Path.GetTempPath(), "rtfbg_" & Guid.NewGuid().ToString("N") & ".rtf")
+        Dim rtf As New RTFUtils
+        Dim f As Object = rtf.createFile(fileName, New DateTime(2024, 5, 6, 7, 8, 9))
+        rtf.write(f, "Sfondo", "BG_Red")
+        rtf.close(f)
+        Dim text = File.ReadAllText(fileName)
+        File.Delete(fileName)
+        Assert.Matches("\\cb\d+ Sfondo", text)
+        Assert.DoesNotContain("\b Sfondo", text)
+    End Sub
+
 End Class
