@@ -136,4 +136,28 @@ Public Class UtilitiesTests
         Assert.Equal(New Double() {0.125, 0.375, 0.375, 0.125}, w1.Take(4).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub RoundFeaRoundsNegativesToTheNearest()
+        Assert.Equal(-2.0, CDbl(u.roundFEA(-2.4)))
+        Assert.Equal(-3.0, CDbl(u.roundFEA(-2.5)))
+        Assert.Equal(-1.0, CDbl(u.roundFEA(-1.0)))
+    End Sub
+
+    ' Two profile points on lines 1 and 2, local axes = global: line 1 gets one point at 0.25 with Fx 100.
+    <Fact>
+    Public Sub CmdBeamWritesEachPointOfALine()
+        modeller.view.setActiveLoadset(modeller.db.Add(Of IFDatabaseMember)("LOADSET", "LC1"))
+        Dim p(1, 23) As Double
+        For i = 0 To 1
+            p(i, 0) = i : p(i, 5) = 100 : p(i, 13) = i + 1 : p(i, 14) = 0.25 + i
+            p(i, 15) = 1 : p(i, 19) = 1 : p(i, 23) = 1
+        Next
+        u.cmdBeam(1, 7, 0, False, p)
+        Dim loads = modeller.db.Objects.FindAll(Function(o) o.Kind = "LOADING")
+        Assert.Equal(2, loads.Count)
+        Dim v = CType(loads(0).Values("LOADING"), Object())
+        Assert.Equal(0.25, CDbl(v(3)))
+        Assert.Equal(100.0, CDbl(v(4)), 9)
+    End Sub
+
 End Class
