@@ -392,7 +392,9 @@ Public Class Grafico
                     ' The zoomed limits last only until the next Paint, because the timer's Redraw
                     ' recomputes them from the data.
                     CalcolaScalaAuto()
-                    disegna(Me.Pannello.CreateGraphics)
+                    Using gPan As Graphics = Me.Pannello.CreateGraphics
+                        disegna(gPan)
+                    End Using
                 Else
                     Redraw()
                 End If
