@@ -244,7 +244,7 @@ Partial Public Class FormEsportaSezioniLorvilor
             Quad.Add({ys, -Sez.bcls / 2, ys + Sez.tcls, -Sez.bcls / 2, ys + Sez.tcls, Sez.bcls / 2, ys, Sez.bcls / 2})
         End If
         If Sez.IsCalcCoppella Then
-            Quad.Add({Sez.hmet, -Sez.bsup / 2, Sez.hmet + Sez.hcop, -Sez.b1 / 2, Sez.hmet + Sez.hcop, Sez.bsup / 2, Sez.hmet, Sez.b1 / 2})
+            Quad.Add({Sez.hmet, -Sez.bsup / 2, Sez.hmet + Sez.hcop, -Sez.b1 / 2, Sez.hmet + Sez.hcop, Sez.b1 / 2, Sez.hmet, Sez.bsup / 2})
         End If
         Dim yf As Double = Sez.tinf + Sez.hwt
         Quad.Add({yf, -Sez.bsup / 2, yf + Sez.tsup, -Sez.bsup / 2, yf + Sez.tsup, Sez.bsup / 2, yf, Sez.bsup / 2})
