@@ -73,9 +73,9 @@ Partial Public Class FormEsportaSezioniLorvilor
     ''' thickness for each plate, BridgeWizard = the steel sections for the bridge wizard.
     ''' </summary>
     Private Sub EsportaSezioniLorvilor(ByVal NomeFile As String, ByVal Tipo As String)
+        Dim fso, objFso
         Try
             Dim ParentiForm As FormPrincipale = MdiParent
-            Dim fso, objFso
             fso = CreateObject("Scripting.FileSystemObject")
             objFso = fso.createTextFile(NomeFile, True)
             objFso.writeline("$ENGINE=VBSCRIPT")
@@ -135,6 +135,10 @@ Partial Public Class FormEsportaSezioniLorvilor
             Me.Close()
             ParentiForm = Nothing
         Catch
+            If objFso IsNot Nothing Then
+                objFso.close()
+                objFso = Nothing
+            End If
             MsgBox(My.Resources.FormEsportaSezioniLorvilor_Msg2, vbInformation + vbOKOnly, CType(MdiParent, FormPrincipale).NomeApp)
         End Try
     End Sub
