@@ -131,6 +131,8 @@ Partial Public Class FormGrafici
         DGVXYgrafico.Rows.Clear()
         DGVXYgrafico.Columns("Val1").Visible = True
         DGVXYgrafico.Columns("Val2").Visible = True
+        DGVXYgrafico.Columns("Val3").Visible = False
+        DGVXYgrafico.Columns("Val4").Visible = False
         DGVXYgrafico.Columns("NomeSez").Visible = True
         DGVXYgrafico.Columns("NomeSez").HeaderText = My.Resources.FormGrafici_Msg61
 
