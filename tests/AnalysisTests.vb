@@ -184,6 +184,56 @@ Public Class AnalysisTests
         Assert.Equal(rho * bc, w.bceff, 6)
     End Sub
 
+    ' Web breathing takes the compressed edge even where the other edge stress is zero
+    <Fact>
+    Public Sub WebPanelWithOneEdgeAtZeroStressTakesTheCompressedEdge()
+        Dim w As New CPannelliAnima
+        w.Inizializza(3000, 1000, 10, 0, -100, 355, 0)
+        Assert.Equal(100, w.SigmaEd)
+    End Sub
+
+    ' Stiffened flanges (EN 1993-1-5 4.4, 4.5): plate 1000x20, S355 from the steel table
+    Private Shared Function Flangia() As CPannelliFlange
+        Dim p As New CPannelliFlange With {.b = 1000, .t = 20, .Nstiff = 1, .bI = 500, .a = 500, .Eacc = 210000, .IsCompressed = True}
+        p.SteelTable.tmin_fy.Add(0) : p.SteelTable.tmax_fy.Add(100) : p.SteelTable.fy.Add(355)
+        Return p
+    End Function
+
+    <Fact>
+    Public Sub StiffenedFlangePanelsFollowTheRules()
+        ' Internal panel, T stiffener: web 200x10, bottom 200x6 whose halves are outstand parts:
+        ' rho = (lp - 0.188)/lp^2; the first moment of the effective stiffener puts each part at its arm
+        Dim p = Flangia()
+        p.IsInternal = True : p.IsTshaped = True : p.bIII = 200 : p.tslIII = 10 : p.bIV = 200 : p.tslIV = 6
+        Dim lp As Double = 100 / 6.0 / (28.4 * Math.Sqrt(235 / 355.0) * Math.Sqrt(0.43))
+        Assert.Equal((lp - 0.188) / lp ^ 2, p.rhoIV, 6)
+        Assert.Equal(10 * 200 * 100 + p.rhoIV * 200 * 6 * 203, p.Ssleff, 6)
+        ' a stocky strut 500 long: lambda_c below 0.2, chi_c = 1
+        Assert.True(p.Lambdac < 0.2)
+        Assert.Equal(1, p.chic)
+        ' new thickness, cleared caches: the gross area follows
+        Assert.Equal(20000, p.Altot)
+        p.t = 25 : p.resetVariabiliCache()
+        Assert.Equal(25000, p.Altot)
+
+        ' Outstand panel, V stiffener, all parts fully effective: Ac,eff,loc = Ac
+        p = Flangia()
+        p.t = 40 : p.IsVshaped = True : p.bII = 300 : p.bIII = 200 : p.bIV = 100 : p.tslIII = 12 : p.bI = 300 : p.bVI = 300
+        Assert.Equal(p.Ac, p.Aceffloc, 6)
+    End Sub
+
+    ' Two web sub-panels, the upper one compressed and reduced: its upper effective strip lies
+    ' bc - bc,sup,eff/2 above the bottom of its compressed part
+    <Fact>
+    Public Sub UpperEffectiveStripOfTheStiffenedWebLiesAtTheTopOfItsSubPanel()
+        Dim v As New CVerifiche With {.sZNPanel = 2, .WebPannel = New CPannelliAnima, .SubPannel1 = New CPannelliAnima, .SubPannel2 = New CPannelliAnima}
+        v.WebPannel.Inizializza(3000, 2000, 10, -200, 100, 355, 0)
+        v.SubPannel1.Inizializza(3000, 1000, 10, -200, -100, 355, 0)
+        v.SubPannel2.Inizializza(3000, 1000, 10, -100, 100, 355, 0)
+        Assert.True(v.SubPannel1.rho < 1)
+        Assert.Equal(v.SubPannel2.bc + v.SubPannel1.bc - v.SubPannel1.bcsupeff / 2, v.zAcEffedgesup - v.zCorr, 6)
+    End Sub
+
     ' Shear buckling (EN 1993-1-5 5.3, A.3): k_tau = 5.34 + 4(hw/a)^2 for a >= hw, 4 + 5.34(hw/a)^2
     ' below; lambda_w = 0.76 sqrt(fy/tau_cr); chi_w = 0.83/lambda_w beyond 1.08 without a rigid end post
     <Theory>
