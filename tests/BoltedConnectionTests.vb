@@ -140,6 +140,7 @@ Public Class BoltedConnectionTests
             Assert.Contains("Bolts per row", Testo)
             Assert.Contains("Packing plate thickness (mm)", Testo)
             Assert.DoesNotContain("(mm) (mm)", Testo)
+            Assert.DoesNotContain("(mm)""", Testo)
             Assert.DoesNotContain("(mm^2)  (mm", Testo)
             ' Plates (cover plate thickness of web and bottom flange, cells joined by "|"; net area) and bearing of the web for Vmax
             Dim Celle = Text.RegularExpressions.Regex.Replace(Testo, "\}\\cell\s*\\lin0\\rin0\{\\pard \\pard\\intbl\\f\d+ \\fs\d+ ", "|")
@@ -150,6 +151,17 @@ Public Class BoltedConnectionTests
         Finally
             File.Delete(NomeFile)
         End Try
+    End Sub
+
+    ' Bolts per row typed while the row count is still empty: accepted, no message
+    <Fact>
+    Public Sub BoltsPerRowAreAcceptedBeforeTheRowCount()
+        Giunto()
+        Dim frm = P.frmBoltConnections
+        frm.TxtNFileSup.Text = ""
+        frm.TxtNbxFilaSup.Text = "4"
+        Esegue(frm, "TxtNbxFilaSup_Validating", frm.TxtNbxFilaSup, New System.ComponentModel.CancelEventArgs)
+        Assert.True(frm.IsInputValid)
     End Sub
 
     <Fact>
