@@ -108,6 +108,34 @@ Public Class ExportTests
             Assert.Equal({"C1", "C1_cracked", "C2", "C2_cracked"}, Righe.Where(Function(r) r.Contains("createGeometricLine")).Select(Function(r) r.Split(""""c)(1)))
             Assert.Equal({"values(2) =1*kul", "values(2) =1.2*kul"}, Righe.Where(Function(r) r.StartsWith("values(2)")))
             Assert.StartsWith("Call attr.addBridgeDeckSlabB(2.2*kul,0.2*kul,", Righe.First(Function(r) r.Contains("addBridgeDeckSlabB")))
+            ' zero eccentricity chosen
+            Assert.Contains("Call attr.setValue(""ez0"",0*kul, 0)", Righe)
+        Finally
+            Chiude(f)
+            File.Delete(NomeFile)
+        End Try
+    End Sub
+
+    ' A haunch 50 high and 300 wide at the top on the 400 top flange, exported section by section
+    ' and as tapered segments: the right-hand corners are +150 on top and +200 below
+    <Fact>
+    Public Sub HaunchKeepsItsCornersInOrder()
+        Dim f = Progetto()
+        Dim NomeFile = NuovoFile(".vbs")
+        Try
+            For Each c In f.frmGeometria.ConcioInput
+                c.IsCalcCoppella = True : c.hcop = 50 : c.b1 = 300
+            Next
+            f.GetDatiDiInput()
+            For Each Rastremata In {False, True}
+                File.Delete(NomeFile)
+                Dim frm = Esportazione(f, "LORVILOR", NomeFile)
+                frm.OptIsAsTapered.Checked = Rastremata
+                frm.ChkFase3.Checked = True
+                Preme(frm, "CmdOK_Click")
+                Dim q = File.ReadAllLines(NomeFile).First(Function(r) r.StartsWith("call attr.addSectionQuad(") AndAlso r.Split(","c)(3) = Funzioni.ValW(-300 / 2 * 0.001)).Split(","c)
+                Assert.Equal({Funzioni.ValW(300 / 2 * 0.001), Funzioni.ValW(400 / 2 * 0.001)}, {q(5), q(7)})
+            Next
         Finally
             Chiude(f)
             File.Delete(NomeFile)
@@ -147,6 +175,55 @@ Public Class ExportTests
             Dim Valori = Carichi(1).Substring(Carichi(1).IndexOf("""element"",") + 10).Split(","c)
             Assert.Equal(f.Perm.DeltaT * s.bcls * s.tcls / s.nE / s.Area, Double.Parse(Valori(0)), 9)
             Assert.NotEqual(0, Double.Parse(Valori(3)))
+        Finally
+            Chiude(f)
+            File.Delete(NomeFile)
+        End Try
+    End Sub
+
+    ' Under a culture with a decimal comma the loads keep their eight numbers
+    <Fact>
+    Public Sub ThermalExportWritesDecimalPointsUnderACommaCulture()
+        Dim f = Progetto("1400 1500 1500")
+        Dim NomeFile = NuovoFile(".vbs")
+        Dim Cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            f.EseguiAnalisi()
+            Dim frm As New FormEsportaRitiroLorvilor(f.Lingua) With {.MdiParent = f}
+            frm.Show()
+            frm.OptTermica.Checked = True
+            frm.LblNomeFile.Text = NomeFile
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+            Preme(frm, "CmdOK_Click")
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+
+            Dim Carichi = File.ReadAllLines(NomeFile).Where(Function(r) r.Contains("createLoadingTemperature")).ToList()
+            Assert.Equal(4, Carichi.Count)
+            For Each r In Carichi
+                Assert.Equal(8, r.Substring(r.IndexOf("""element"",") + 10).Split(","c).Length)
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+            Chiude(f)
+            File.Delete(NomeFile)
+        End Try
+    End Sub
+
+    ' An existing file is kept when the overwrite question is cancelled
+    <Fact>
+    Public Sub CancelledOverwriteKeepsTheFile()
+        Dim f = Progetto()
+        Dim NomeFile = NuovoFile(".vbs")
+        Try
+            File.WriteAllText(NomeFile, "x")
+            Dim frm As New FormEsportaRitiroLorvilor(f.Lingua) With {.MdiParent = f}
+            frm.Show()
+            frm.LblNomeFile.Text = NomeFile
+            Assert.Equal(1, Preme(frm, "CmdOK_Click"))
+            Dim Sezioni = Esportazione(f, "LORVILOR", NomeFile)
+            Sezioni.ChkFase1.Checked = True
+            Assert.Equal(1, Preme(Sezioni, "CmdOK_Click"))
+            Assert.Equal("x", File.ReadAllText(NomeFile))
         Finally
             Chiude(f)
             File.Delete(NomeFile)
