@@ -171,6 +171,44 @@ Public Class OutputTests
     End Sub
 
     <Fact>
+    Public Sub ChartsTakeTheirOwnLoadEffectsAndColumns()
+        P.GraficiToolStripMenuItem.PerformClick()
+        With P.frmGraf
+            ' Per phase: fatigue, phase 1, Vmin, M of C1_S1 (0.5 * 300 kNm)
+            .CmbListaGrafici.SelectedIndex = 37
+            .CmbEnvelope.SelectedIndex = 3 : .CmbFase.SelectedIndex = 0 : .CmbSollRif.SelectedIndex = 3 : .CmbSollPlot.SelectedIndex = 1
+            Assert.Equal(Funzioni.EngFmt(150000, 3), .DGVXYgrafico.Item("Val1", 0).Value)
+            ' Two-series plots after the three-series shear range show no third column
+            For Each k In {24, 14}
+                .CmbListaGrafici.SelectedIndex = 26
+                .CmbListaGrafici.SelectedIndex = k
+                Assert.False(.DGVXYgrafico.Columns("Val3").Visible)
+            Next
+        End With
+    End Sub
+
+    ' Segment C2 without studs: the stud charts hold the three sections of C1 only
+    <Fact>
+    Public Sub StudChartsLeaveOutSectionsWithoutStuds()
+        Dim f = AnalysisTests.Progetto()
+        Try
+            f.frmGeometria.ConcioInput(1).NPioliMetro = 0
+            f.GetDatiDiInput()
+            f.EseguiAnalisi()
+            f.NecessarioRicalcolo = False
+            f.GraficiToolStripMenuItem.PerformClick()
+            For Each k In {4, 18, 34}
+                f.frmGraf.CmbListaGrafici.SelectedIndex = k
+                Assert.Equal(3, f.frmGraf.Grafico.Datasets(0).punti.Count)
+                Assert.Equal({"C1_S1", "C1_S2", "C1_S3"}, f.frmGraf.DGVXYgrafico.Rows.Cast(Of Windows.Forms.DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells("NomeSez").Value)))
+            Next
+        Finally
+            f.IsClosing = True
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TabulateStressesWritesTheTableOfEverySectionAndCombination()
         Dim NFile = Path.GetTempFileName()
         Try
