@@ -653,6 +653,7 @@ Public Class FormInpGeomGriglia
 
     Private Sub EliminaRigheToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EliminaRigheToolStripMenuItem.Click
         For Each row As DataGridViewRow In DGVInputHbXNome.SelectedRows
+            If row.IsNewRow Then Continue For
             Dim checkedEr As Boolean = True
             If IsEditing Then
                 ' Connections defined by the section are deleted first. When checkedEr comes back
