@@ -26,6 +26,7 @@ Public Class FormCreaFileTipoInpSoll
         Dim Frm As FormPrincipale = MdiParent
 
         Dim app As Object = New Excel.Application 'variabile dichiarata popolata che punta ad applicazione di Excel
+        Try
         Dim PathXls As String = Frm.RefAppPath & My.Resources.TemplatesFolder & "\" & My.Resources.FormInpSollecitazioni_TemplateXls
         Dim wb As Object = app.Workbooks.Add(PathXls)
 
@@ -89,6 +90,9 @@ Public Class FormCreaFileTipoInpSoll
         wb = Nothing
         app = Nothing
         Frm = Nothing
+        Finally
+            If app IsNot Nothing Then app.quit()
+        End Try
     End Sub
 
     
