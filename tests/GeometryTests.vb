@@ -1,4 +1,5 @@
 Imports System.Linq
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports PontiEC4
 
@@ -29,6 +30,25 @@ Public Class GeometryTests
         g.CSezioneFaseBindingSource.ResetBindings(False)
         g.CmdAdd.PerformClick()
     End Sub
+
+    ' Runs a user's action and closes each message the program shows meanwhile; returns how many.
+    Private Shared Function Messaggi(ByVal Azione As Action) As Integer
+        Dim n As Integer = 0
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   n += 1
+                                   m.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Azione()
+        Finally
+            t.Dispose()
+        End Try
+        Return n
+    End Function
 
     <Fact>
     Public Sub SegmentsAddedRenamedAndASectionDeletedKeepTreeAndLoadEffectsInStep()
@@ -107,6 +127,96 @@ Public Class GeometryTests
 
             Assert.Equal(200, g.ConcioInput(1).BottomFlangeDX.b)
             Assert.Equal(300000 * 1000 / (-4579413333.33 / 500), f.SezioneF1(0).Comb(0)(0), 3)
+        Finally
+            Chiude(f)
+        End Try
+    End Sub
+
+    ' A double-click on the empty list of a new project loads nothing.
+    <Fact>
+    Public Sub ADoubleClickOnTheEmptySegmentListLoadsNothing()
+        Dim f = Progetto()
+        Try
+            Dim g = f.frmGeometria
+            Assert.Equal(0, g.TrvSezioni.Nodes.Count)
+            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g.TrvSezioni, {EventArgs.Empty})
+            Assert.Empty(g.ConcioInput)
+        Finally
+            Chiude(f)
+        End Try
+    End Sub
+
+    ' Heights from the table (1000 at x 0, 1200 at x 20) fill every segment that has abscissae.
+    <Fact>
+    Public Sub HeightsFillEverySegmentWithAbscissae()
+        Dim f = Progetto()
+        Try
+            Dim g = f.frmGeometria
+            Aggiunge(g, "C1", "S1 S2", "0 10")
+            Aggiunge(g, "C2", "S1 S2", "")
+            f.SectionHeights.Add(New CHeight With {.X = 0, .h = 1000})
+            f.SectionHeights.Add(New CHeight With {.X = 20, .h = 1200})
+            Assert.Equal(1, Messaggi(AddressOf g.AllSegHeightToolStripMenuItem.PerformClick))
+            Assert.Equal("1000 1100", g.ConcioInput(0).StringaElencohmet)
+            Assert.Equal("1000", g.ConcioInput(1).StringaElencohmet)
+        Finally
+            Chiude(f)
+        End Try
+    End Sub
+
+    ' A section typed at the bottom of the grid and then Cancel: the next segment keeps its entries.
+    <Fact>
+    Public Sub TheSectionGridCancelledLeavesTheNextSegmentItsLoadEffects()
+        Dim f = Progetto()
+        Try
+            Dim g = f.frmGeometria
+            Aggiunge(g, "C1", "S1 S2 S3", "0 5 10")
+            Aggiunge(g, "C2", "S1 S2 S3", "10 15 20")
+            g.TrvSezioni.SelectedNode = g.TrvSezioni.Nodes(0)
+            Dim d As New FormInpGeomGriglia("en")
+            d.InitializeComponent(g.ConcioInput(0), True, 0, g.TrvSezioni)
+            d.Show()
+            Dim v = d.DGVInputHbXNome
+            v.CurrentCell = v.Item(0, 3)
+            v.BeginEdit(True)
+            v.EditingControl.Text = "S4"
+            v.EndEdit()
+            Assert.Equal(5, v.RowCount)
+            d.CmdExit.PerformClick()
+
+            Dim Attese = {"C1_S1", "C1_S2", "C1_S3", "C2_S1", "C2_S2", "C2_S3"}
+            Assert.Equal(Attese, f.frmReport.OpzioniReport.Select(Function(o) o.NomeSezione))
+            Assert.Equal(Attese, f.frmSollec.SLUf_InpSollF3b_Mmax.Select(Function(o) o.NomeSezione))
+        Finally
+            Chiude(f)
+        End Try
+    End Sub
+
+    ' Non-numeric text in the weld details: the message shows and the segment keeps its values.
+    <Fact>
+    Public Sub FatigueDetailsWithTextInACellLeaveTheSegmentAsItWas()
+        Dim f = Progetto()
+        Try
+            Dim g = f.frmGeometria
+            Aggiunge(g, "C1", "S1 S2", "0 5")
+            Dim c = g.ConcioInput(0)
+            Dim d As New FormInpFaticaSaldature("en", "")
+            d.InitializeComponent(c)
+            d.Show()
+            Dim v = d.DGVFatigueDetails
+            Dim Prima As Double = c.DsigmaRs_Psup
+            v.Item(0, 0).Value = 90
+            v.Item(1, 12).Value = "x"
+            Assert.Equal(1, Messaggi(AddressOf d.CmdOk.PerformClick))
+            Assert.Equal(Prima, c.DsigmaRs_Psup)
+            v.Item(1, 12).Value = 1
+            v.Item(5, 7).Value = "abc"
+            Assert.Equal(1, Messaggi(AddressOf d.CmdOk.PerformClick))
+            Assert.Equal(Prima, c.DsigmaRs_Psup)
+            v.Item(5, 7).Value = 300
+            d.CmdOk.PerformClick()
+            Assert.Equal(90.0, c.DsigmaRs_Psup)
+            Assert.Equal(300.0, c.z1)
         Finally
             Chiude(f)
         End Try
