@@ -172,4 +172,43 @@ Public Class MaterialsTests
         End Try
     End Sub
 
+    ' Nobs typed and OK pressed without the calculate button: the typed value is the one kept.
+    <Fact>
+    Public Sub Lambda2KeepsTheNobsTypedWhenOkIsPressed()
+        Dim m = Materiali()
+        Try
+            Dim d As New FormLambda2(m.AccPioliInput)
+            d.Show()
+            d.OptNobs1.PerformClick()
+            d.OptLongDistance.PerformClick()
+            d.OptNobsUser.PerformClick()
+            d.TxtNObs.Text = "1000000"
+            d.CmdOk.PerformClick()
+
+            Assert.Equal(1000000, m.AccPioliInput.Nobs)
+            Assert.Equal(1.224 * 0.5 ^ 0.2, m.AccCarpInput.Lambda2, 2)
+        Finally
+            Chiude()
+        End Try
+    End Sub
+
+    ' A life too long for the program or under half a year keeps the factors of the last valid one.
+    <Fact>
+    Public Sub Lambda3KeepsTheLastLifeForANumberTooLongOrTooSmall()
+        Dim m = Materiali()
+        Try
+            Dim d As New FormLambda3("en")
+            d.InitializeComponent(m.AccPioliInput, m.AccCarpInput)
+            d.Show()
+            d.TxtTLd.Text = "50"
+            d.TxtTLd.Text = "99999999999"
+            d.TxtTLd.Text = "0.4"
+
+            Assert.Equal(50.0, m.AccPioliInput.tLd)
+            Assert.Equal(0.871, Math.Round(m.AccCarpInput.Lambda3, 3))
+        Finally
+            Chiude()
+        End Try
+    End Sub
+
 End Class
