@@ -293,4 +293,25 @@ Public Class AnalysisTests
         t.Dispose()
     End Sub
 
+    ' The tolerance typed with a decimal comma, as Italian settings write numbers, keeps its fraction.
+    <Fact>
+    Public Sub TheToleranceTypedWithADecimalCommaKeepsItsFraction()
+        Dim Cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Dim f As New FormPrincipale
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+            f.Show()
+            f.BuildShowForms()
+            f.OptionsToolStripMenuItem.PerformClick()
+            Dim o As FormOptions = f.MdiChildren.OfType(Of FormOptions)().Single()
+            o.TxtErroreIt.Text = "2,5"
+            o.CmdExit.PerformClick()
+            Assert.Equal(2.5, f.ErroreIt)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+            f.IsClosing = True
+            f.Dispose()
+        End Try
+    End Sub
+
 End Class
