@@ -284,7 +284,7 @@ Partial Public Class FormInpGeometria
         End If
 
         If IsNumeric(Txtpbsup.Text) Then
-            If CInt(Txtpbsup.Text) < 0 Then
+            If CDbl(Txtpbsup.Text) < 0 Then
                 CheckData = False
                 Errore(12) = True
             End If
@@ -297,7 +297,7 @@ Partial Public Class FormInpGeometria
         End If
 
         If IsNumeric(Txtpbinf.Text) Then
-            If CInt(Txtpbinf.Text) < 0 Then
+            If CDbl(Txtpbinf.Text) < 0 Then
                 CheckData = False
                 Errore(14) = True
             End If
