@@ -81,8 +81,8 @@ Partial Public Class FormOutput
         LblStatoSolettaMin.Text = IIf(Soll.IsTensionStiffening_min, My.Resources.FormOutput_Msg73, My.Resources.FormOutput_Msg74)
         LblLambdaS.Text = Math.Round(Sez.LambdaSArm, 3)
         LblDSE_DSR.Text = "= " & Math.Round(CfSic, 3)
-        LblChkFaticaArmatura.Text = IIf(CfSic < 1, My.Resources.FormOutput_Msg57, My.Resources.FormOutput_Msg58)
-        LblChkFaticaArmatura.ForeColor = IIf(CfSic < 1, Color.Green, Color.Red)
+        LblChkFaticaArmatura.Text = IIf(CfSic <= 1, My.Resources.FormOutput_Msg57, My.Resources.FormOutput_Msg58)
+        LblChkFaticaArmatura.ForeColor = IIf(CfSic <= 1, Color.Green, Color.Red)
 
     End Sub
 
