@@ -5,7 +5,9 @@ Partial Public Class FormPrincipale
     End Sub
 
     Private Sub CalcBeffToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CalcBeffToolStripMenuItem.Click
-        Call (New FormCalcBeff(SezCarattBeff)).ShowDialog()
+        Using f As New FormCalcBeff(SezCarattBeff)
+            f.ShowDialog()
+        End Using
     End Sub
 
 End Class
