@@ -102,16 +102,16 @@ Public Class FormStiffLongWeb
             With Concio
                 ' Values are written straight into the section object that was passed in.
                 ' Cancelling through CmdExit leaves it untouched.
-                .h1 = Val(Txth1.Text)
-                .h2 = Val(Txth2.Text)
-                .bsldx = Val(Txtbsldx.Text)
-                .tbsldx = Val(Txttbsldx.Text)
-                .hsldx = Val(Txthsldx.Text)
-                .thsldx = Val(Txtthsldx.Text)
-                .bslsx = Val(Txtbslsx.Text)
-                .tbslsx = Val(Txttbslsx.Text)
-                .hslsx = Val(Txthslsx.Text)
-                .thslsx = Val(Txtthslsx.Text)
+                .h1 = CDbl(Txth1.Text)
+                .h2 = CDbl(Txth2.Text)
+                .bsldx = CDbl(Txtbsldx.Text)
+                .tbsldx = CDbl(Txttbsldx.Text)
+                .hsldx = CDbl(Txthsldx.Text)
+                .thsldx = CDbl(Txtthsldx.Text)
+                .bslsx = CDbl(Txtbslsx.Text)
+                .tbslsx = CDbl(Txttbslsx.Text)
+                .hslsx = CDbl(Txthslsx.Text)
+                .thslsx = CDbl(Txtthslsx.Text)
                 .IsWebSlsx_NoStiff = OptIsNoStiffSX.Checked
                 .IsWebSlsx_R = OptIsRshapedSX.Checked
                 .IsWebSlsx_L = OptIsLshapedSX.Checked
