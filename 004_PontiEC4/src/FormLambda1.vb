@@ -54,11 +54,11 @@ Public Class FormLambda1
             Concio.IsMidspanxLambda1 = OptMidspan.Checked
             Concio.IsSupportxLambda1 = OptSupport.Checked
 
-            Concio.LuceLambda1Mom = Val(TxtLuceLambda1Mom.Text)
+            Concio.LuceLambda1Mom = CDbl(TxtLuceLambda1Mom.Text)
             ' The property passed ByRef is written back by VB copy-out, so Lambda1Mom is stored
             ' here. Calcola reads the option buttons, not Concio.
             Calcola(TxtLuceLambda1Mom.Text, Concio.Lambda1Mom)
-            Concio.LuceLambda1Shear = Val(TxtLuceLambda1Shear.Text)
+            Concio.LuceLambda1Shear = CDbl(TxtLuceLambda1Shear.Text)
             Calcola(TxtLuceLambda1Shear.Text, Concio.Lambda1Shear)
 
 
