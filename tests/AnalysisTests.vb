@@ -264,6 +264,12 @@ Public Class AnalysisTests
         Assert.True(s.kc < 1)
     End Sub
 
+    ' Each segment lists one slab width, 2000: the girder is composite
+    <Fact>
+    Public Sub SegmentsWithASingleSlabWidthAreComposite()
+        Assert.False(Service.IsAllSegmentsOnlySteel(P.frmGeometria.ConcioInput))
+    End Sub
+
     ' The cracked phase 3b sums the shear stresses of the cracked sections
     <Fact>
     Public Sub CrackedFatigueShearUsesTheCrackedSections()
