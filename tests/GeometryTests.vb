@@ -146,6 +146,26 @@ Public Class GeometryTests
         End Try
     End Sub
 
+    ' Top flange of bsup 400 split 150.04 + 250.0, the right width derived to a tenth: saved
+    <Fact>
+    Public Sub FlangeWidthsSplitToATenthAreSaved()
+        Dim f = Progetto()
+        Try
+            Dim c As New CSezioneFase With {.Nome = "C1", .StringaElencoAscisse = "0 5", .bsup = 400}
+            For Each fl In {c.TopFlangeSX, c.TopFlangeDX}
+                fl.IsNoStiffened = True : fl.StringaBetaSLE = "1" : fl.StringabetaSLU = "1"
+            Next
+            Dim frm As New FormStiffLongFlange(AppDomain.CurrentDomain.BaseDirectory, 0, c, f.SezCarattBeff)
+            frm.Show()
+            frm.Txtbsx.Text = "150.04"
+            Assert.Equal(0, ReportTests.ChiudeMessaggi(Sub() frm.CmdOk.PerformClick()))
+            Assert.Equal(150.04, c.TopFlangeSX.b)
+            Assert.Equal(250, c.TopFlangeDX.b)
+        Finally
+            Chiude(f)
+        End Try
+    End Sub
+
     ' Heights from the table (1000 at x 0, 1200 at x 20) fill every segment that has abscissae.
     <Fact>
     Public Sub HeightsFillEverySegmentWithAbscissae()
@@ -217,6 +237,25 @@ Public Class GeometryTests
             d.CmdOk.PerformClick()
             Assert.Equal(90.0, c.DsigmaRs_Psup)
             Assert.Equal(300.0, c.z1)
+        Finally
+            Chiude(f)
+        End Try
+    End Sub
+
+    ' A web stiffener at h1 300 with a plate size left empty: OK reports the errors
+    <Fact>
+    Public Sub WebStiffenerWithAnEmptyPlateSizeIsReported()
+        Dim f = Progetto()
+        Try
+            Dim c As New CSezioneFase With {.Nome = "C1", .StringaElencohmet = "1000", .tinf = 20}
+            Dim frm As New FormStiffLongWeb(AppDomain.CurrentDomain.BaseDirectory, f.Lingua)
+            frm.InitializeComponent(c)
+            frm.Show()
+            frm.Txth1.Text = "300"
+            frm.Txtbslsx.Text = ""
+            Assert.Equal(1, ReportTests.ChiudeMessaggi(Sub() frm.CmdOk.PerformClick()))
+            Assert.Equal(0, c.h1)
+            frm.Dispose()
         Finally
             Chiude(f)
         End Try
