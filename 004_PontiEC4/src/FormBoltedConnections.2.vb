@@ -1,5 +1,0 @@
-Partial Public Class FormBoltedConnections
-    Inherits System.Windows.Forms.Form
-
-
-End Class
