@@ -52,7 +52,7 @@ Public Class COpzioniReport
     ' other parameters in general
     Private _DurataWordOutput As Int32 = 0 'Durata Tempo output della sezione
     ''' <summary>
-    ''' Starts True and is not a report option: IsJustOneOptionTrue and CheckAll do not touch it,
+    ''' Starts True and is not a report option: IsAnyOptionTrue and CheckAll do not touch it,
     ''' and it adds nothing to the counter. It is still saved and restored, as field 29.
     ''' </summary>
     Private _IsRowInDGWVisible As Boolean = True
@@ -427,10 +427,10 @@ Public Class COpzioniReport
     End Property
 
     ''' <summary>
-    ''' Returns True when at least one option is True, not exactly one. Returns False only when all
+    ''' Returns True when at least one option is True. Returns False only when all
     ''' 38 options are False. IsRowInDGWVisible is not part of this test.
     ''' </summary>
-    Public ReadOnly Property IsJustOneOptionTrue() As Boolean
+    Public ReadOnly Property IsAnyOptionTrue() As Boolean
         Get
             ' Every new option field must be added to this chain, or a report holding only that
             ' option reads as empty.

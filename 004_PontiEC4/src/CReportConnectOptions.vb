@@ -67,9 +67,9 @@ Public Class CReportConnectOptions
     End Property
 
     ''' <summary>
-    ''' Despite the name, this is True when at least one flag is set, not exactly one.
+    ''' True when at least one flag is set.
     ''' </summary>
-    ReadOnly Property IsJustOneOptionTrue() As Boolean
+    ReadOnly Property IsAnyOptionTrue() As Boolean
         Get
             If Not _IsMmax And Not _IsMmin And Not _IsVmax And Not _IsVmin Then
                 Return False

@@ -301,7 +301,7 @@ Partial Module ConnectionsRtfReport
             ' A connection whose options fail this test gets no output at all, not even a heading.
             ' The printed number is conn + 1, so skipped connections leave gaps. If index 1 is
             ' skipped, the report shows connections 1 and 3.
-            If OpzRep(conn).IsJustOneOptionTrue Then
+            If OpzRep(conn).IsAnyOptionTrue Then
                 'Scrivo relazione connessione i-esima:
                 RTF_Utils.writeLine(str, CStr(conn + 1) & " " & My.Resources.FormBoltedConnectionsOut_Msg54 & " " & ConnectTopFl(conn).Nome, RepSettings.Title1_FontName, RepSettings.Title1_FontSize, RepSettings.Title1_FontStyle, "LEFT") 'CONNESSIONE nn:
                 RTF_Utils.newLine(str)

@@ -199,7 +199,7 @@ Public Class FormReport
             .TSProgressBar.Maximum = Durata
 
             For i As Integer = 0 To OpzioniReport.Count - 1
-                If OpzioniReport(i).IsJustOneOptionTrue Then
+                If OpzioniReport(i).IsAnyOptionTrue Then
                     ReportRTFNew(i, .SezioneF1(i), .SezioneF2a(i), .SezioneF2b(i), .SezioneF2c(i), .SezioneF3a(i), .SezioneF3b(i), _
                                  .SezioneF2aCraked(i), .SezioneF2bCraked(i), .SezioneF2cCraked(i), .SezioneF3aCraked(i), .SezioneF3bCraked(i), _
                                  .Perm, .Rit, .Acciaio, .Ferro, .FerroPioli, Ltot, RTFfile, OpzioniReport(i), .TSProgressBar, IdLanguage, .RefAppPath, RepSet, .IsAddTensionStiffening)
@@ -220,7 +220,7 @@ Public Class FormReport
             MsgBox(My.Resources.FormReport_Msg0, MsgBoxStyle.Exclamation, NomeApp)
             Exit Sub
         End If
-        If Not OpzioniReport.Exists(Function(Opz) Opz.IsJustOneOptionTrue) And Not ChkConcrete.Checked Then
+        If Not OpzioniReport.Exists(Function(Opz) Opz.IsAnyOptionTrue) And Not ChkConcrete.Checked Then
             MsgBox(My.Resources.FormReport_Msg1, MsgBoxStyle.Exclamation, NomeApp)
             Exit Sub
         End If
