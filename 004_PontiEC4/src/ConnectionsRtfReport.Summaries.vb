@@ -288,7 +288,7 @@ Partial Module ConnectionsRtfReport
         Dim CellStyle(NRow - 1, NCol - 1) As Object                             ' stringa contenente tutti gli stili applicati contemporaneamente, _
                                                                                 ' per ora uso questa, ma consentirsi di definire cose tipo Font Times New Roman ecc
 
-        Dim Comb1(), Comb2(), DsigRd(), DsigRdp(), DtauRd() As String
+        Dim Comb1(), Comp(), DsigRd(), DsigRdp(), DtauRd() As String
 
         For i = 0 To NRow - 1
             For j = 0 To NCol - 1
@@ -314,13 +314,12 @@ Partial Module ConnectionsRtfReport
             Comb1(i + 9) = " "
         Next
 
-        ReDim Comb2(12)
-        ' Despite its name, Comb2 holds the component labels.
-        Comb2(0) = "Comp."
+        ReDim Comp(12)
+        Comp(0) = "Comp."
         For i = 1 To 10 Step 3
-            Comb2(i) = My.Resources.FormBoltedConnectionsOut_Msg8
-            Comb2(i + 1) = My.Resources.FormBoltedConnectionsOut_Msg9
-            Comb2(i + 2) = My.Resources.FormBoltedConnectionsOut_Msg10
+            Comp(i) = My.Resources.FormBoltedConnectionsOut_Msg8
+            Comp(i + 1) = My.Resources.FormBoltedConnectionsOut_Msg9
+            Comp(i + 2) = My.Resources.FormBoltedConnectionsOut_Msg10
         Next
 
         ReDim DsigRd(12)
@@ -355,7 +354,7 @@ Partial Module ConnectionsRtfReport
 
         For i = 0 To NRow - 1
             CellText(i, 0) = Comb1(i)
-            CellText(i, 1) = Comb2(i)
+            CellText(i, 1) = Comp(i)
             CellText(i, 2) = DsigRd(i)
             CellText(i, 3) = DsigRdp(i)
         Next
