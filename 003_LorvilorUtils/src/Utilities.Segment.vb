@@ -80,9 +80,8 @@ Partial Public Class Utilities
                 profile(0, 0) = start(0)
                 profile(0, 1) = start(1)
                 profile(0, 2) = start(2)
-                ' LOCALE_SLIST is &HC, so this reads Parameters(12), paired with Parameters(13)
-                ' for the end.
-                profile(0, 3) = d2r(Parameters(LOCALE_SLIST))
+                ' Parameters(12) is paired with Parameters(13) for the end.
+                profile(0, 3) = d2r(Parameters(12))
                 profile(0, 4) = 0
 
                 ' set the parameters of the last point

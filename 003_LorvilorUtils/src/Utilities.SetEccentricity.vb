@@ -429,12 +429,12 @@ Partial Public Class Utilities
 
             Eccentricity(HOFAxesStart, bex, bey, bfPos, bgPos, eccY, eccZ)
 
-            ' Profile columns 9 and 10 take the eccentricities, 13 the line ID, LOCALE_SDECIMAL
+            ' Profile columns 9 and 10 take the eccentricities, 13 the line ID, 14
             ' the lambda, and 15 to 23 the three axis vectors.
             profile(counter, 9) = eccY
             profile(counter, 10) = eccZ
             profile(counter, 13) = reqNumber
-            profile(counter, LOCALE_SDECIMAL) = THOF
+            profile(counter, 14) = THOF
             profile(counter, 15) = bePos(0)
             profile(counter, 16) = bePos(1)
             profile(counter, 17) = bePos(2)
