@@ -18,7 +18,7 @@ Public Class RTFUtils
     Private m_formatDelimiter As String = ";"
 
     ' Define standard metrics to millimetre
-    Protected m_mmToInch As Double = CDbl(1 / 25.4)
+    Protected m_mmToInch As Double = 1 / 25.4
     ''' <summary>
     ''' RTF measures lengths in twips, 1440 to the inch.
     ''' </summary>
@@ -26,7 +26,7 @@ Public Class RTFUtils
     ''' <summary>
     ''' Font sizes are in points, 72 to the inch.
     ''' </summary>
-    Protected m_pointToInch As Double = CDbl(1 / 72)
+    Protected m_pointToInch As Double = 1 / 72
 
     ' Define a list of  page formats and add to collection object
     Private m_nPaperTypes As Integer = 45

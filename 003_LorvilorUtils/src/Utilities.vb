@@ -35,49 +35,49 @@ Imports System.Globalization
 
     Private ReadOnly Property db() As LorvilorM14_7.IFDatabase
         Get
-            Return CType(If(Not m_modeller Is Nothing, m_modeller.db, Nothing), LorvilorM14_7.IFDatabase)
+            Return If(Not m_modeller Is Nothing, m_modeller.db, Nothing)
         End Get
     End Property
 
     Private ReadOnly Property view() As LorvilorM14_7.IFView
         Get
-            Return CType(If(Not m_modeller Is Nothing, m_modeller.view, Nothing), LorvilorM14_7.IFView)
+            Return If(Not m_modeller Is Nothing, m_modeller.view, Nothing)
         End Get
     End Property
 
     Private ReadOnly Property assignment() As LorvilorM14_7.IFAssignment
         Get
-            Return CType(If(Not m_modeller Is Nothing, m_modeller.assignment, Nothing), LorvilorM14_7.IFAssignment)
+            Return If(Not m_modeller Is Nothing, m_modeller.assignment, Nothing)
         End Get
     End Property
 
     Private ReadOnly Property geometryData() As LorvilorM14_7.IFGeometryData
         Get
-            Return CType(If(Not m_modeller Is Nothing, m_modeller.geometryData, Nothing), LorvilorM14_7.IFGeometryData)
+            Return If(Not m_modeller Is Nothing, m_modeller.geometryData, Nothing)
         End Get
     End Property
 
     Private ReadOnly Property selection() As LorvilorM14_7.IFSelection
         Get
-            Return CType(If(Not m_modeller Is Nothing, m_modeller.selection, Nothing), LorvilorM14_7.IFSelection)
+            Return If(Not m_modeller Is Nothing, m_modeller.selection, Nothing)
         End Get
     End Property
 
     Private ReadOnly Property visible() As LorvilorM14_7.IFObjectSet
         Get
-            Return CType(If(Not m_modeller Is Nothing, m_modeller.visible, Nothing), LorvilorM14_7.IFObjectSet)
+            Return If(Not m_modeller Is Nothing, m_modeller.visible, Nothing)
         End Get
     End Property
 
     Private ReadOnly Property returnObjects() As LorvilorM14_7.IFObjectSet
         Get
-            Return CType(If(Not m_modeller Is Nothing, m_modeller.returnObjects, Nothing), LorvilorM14_7.IFObjectSet)
+            Return If(Not m_modeller Is Nothing, m_modeller.returnObjects, Nothing)
         End Get
     End Property
 
     Private ReadOnly Property textWindow() As LorvilorM14_7.IFTextWindow
         Get
-            Return CType(If(Not m_modeller Is Nothing, m_modeller.textWin, Nothing), LorvilorM14_7.IFTextWindow)
+            Return If(Not m_modeller Is Nothing, m_modeller.textWin, Nothing)
         End Get
     End Property
 

@@ -1109,7 +1109,7 @@ Public Class CConnection
                     vett(i) = _p2 * i + _e2I
                 Next
                 sumdy = 0
-                For i = 0 To CType(NbxfilaMax, Integer) - 1
+                For i = 0 To NbxfilaMax - 1
                     sumdy = sumdy + _tc * _d0 * (vett(i) - ygpWeb) ^ 2
                 Next
                 yA0 = _tc * (hpWeb ^ 3) / 12 + hpWeb * _tc * (hpWeb / 2 - ygpWeb) ^ 2
