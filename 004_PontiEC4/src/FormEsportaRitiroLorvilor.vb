@@ -24,7 +24,7 @@ Public Class FormEsportaRitiroLorvilor
         Dim MessaggioInput As String
         Dim f1 As FormPrincipale = MdiParent
         If ExistsFile(LblNomeFile.Text) Then
-            If MsgBox(My.Resources.FormEsportaSezioniLorvilor_Msg11, MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question, f1.NomeApp) <> MsgBoxResult.Yes Then
+            If MsgBox(My.Resources.FormEsportaSezioniLorvilor_Msg11, MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, f1.NomeApp) <> MsgBoxResult.Yes Then
                 f1 = Nothing
                 Exit Sub
             End If

@@ -553,7 +553,7 @@ Module Funzioni
         tempFile = CreateObject("Scripting.FileSystemObject") 'Oggetto scripting.filesystemobject
         ' Mode 8 appends and True creates a missing file, so repeated calls stack sections in one
         ' file.
-        fileobject = tempFile.OpenTextFile(NFile, 8, True) 'Apertura del file di testo
+        fileobject = tempFile.OpenTextFile(NFile, FormPrincipale.ForAppending, True) 'Apertura del file di testo
         fileobject.writeline(NFile)
         fileobject.writeline("**** " & TitleDGV & " ****")
         lineStr = ""
@@ -581,7 +581,7 @@ Module Funzioni
     Public Sub PlotDGVinTextFilesFORMTEXT(ByVal TitleDGV As String, ByVal DGV As DataGridView, ByVal NFile As String)
         Dim fileobject, tempFile As Object, lineStr As String
         tempFile = CreateObject("Scripting.FileSystemObject") 'Oggetto scripting.filesystemobject
-        fileobject = tempFile.OpenTextFile(NFile, 8, True) 'Apertura del file di testo
+        fileobject = tempFile.OpenTextFile(NFile, FormPrincipale.ForAppending, True) 'Apertura del file di testo
         fileobject.writeline(NFile)
         fileobject.writeline("**** " & TitleDGV & " ****")
         lineStr = ""
