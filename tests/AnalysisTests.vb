@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports PontiEC4
 
-' The analysis (issue 6), begun behind the licence check: GetDatiDiInput and EseguiAnalisi on a
+' The analysis, begun behind the licence check: GetDatiDiInput and EseguiAnalisi on a
 ' project built on the input screens. Two segments of three sections: a welded girder 400x20 +
 ' 960x10 + 400x20 (hmet 1000, S355, gammaM0 1) under a 2000x200 slab (nE0 6) with 10 bars d20 at
 ' the top and at the bottom (40 cover). Segment C2 grows from hmet 1000 to 1200.

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports PontiEC4
 
-' Bolted splices (issue 12) on the analysed project of AnalysisTests (flanges 400x20, web 960x10,
+' Bolted splices on the analysed project of AnalysisTests (flanges 400x20, web 960x10,
 ' S355: fu 510 up to 40 mm, 470 above), begun behind the licence check: the input and results
 ' screens are opened from their menus of the main window.
 Public Class BoltedConnectionTests

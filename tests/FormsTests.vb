@@ -1,6 +1,6 @@
 Imports PontiEC4
 
-' Every screen opens with its layout (issue 4), the way the program opens it, on the analysed project
+' Every screen opens with its layout, the way the program opens it, on the analysed project
 ' of AnalysisTests: the MDI children from their menu items, the dialogs from their buttons and
 ' menu items (a timer takes each modal dialog down once it has opened).
 Public Class FormsTests

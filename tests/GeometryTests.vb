@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports PontiEC4
 
-' Geometry input (issue 8), begun behind the licence check with BuildShowForms. The main window is
+' Geometry input, begun behind the licence check with BuildShowForms. The main window is
 ' the program's own default instance, which the geometry code reaches for connections and forces.
 Public Class GeometryTests
 

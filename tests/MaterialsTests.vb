@@ -2,7 +2,7 @@ Imports System.Linq
 Imports System.Windows.Forms
 Imports PontiEC4
 
-' Materials input (issue 7), begun behind the licence check with BuildShowForms: the materials
+' Materials input, begun behind the licence check with BuildShowForms: the materials
 ' screen and the dialogs it opens, on the program's own default main window.
 Public Class MaterialsTests
 

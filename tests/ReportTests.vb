@@ -2,7 +2,7 @@ Imports System.Linq
 Imports System.Windows.Forms
 Imports PontiEC4
 
-' The reports (issue 11), the copy of load effects (issue 9) and the effective width (issue 8),
+' The reports, the copy of load effects and the effective width,
 ' begun behind the licence check on the project of AnalysisTests.Progetto (two segments of three
 ' sections, analysed by GetDatiDiInput and EseguiAnalisi).
 Public Class ReportTests
