@@ -397,7 +397,7 @@ Partial Module ConnectionsRtfReport
                 RTF_Utils.writeLine(str, My.Resources.FormBoltedConnectionsOut_Msg55, RepSettings.Title2_FontName, RepSettings.Title2_FontSize, RepSettings.Title2_FontStyle, "LEFT") 'Tabelle riepilogative:
                 RTF_Utils.newLine(str)
                 ' The category is always read from the first connection, not from the current one.
-                ' Every connection is therefore reported with the resistance and fatigue layout of
+                ' Every connection is therefore reported with the resistance layout of
                 ' ConnectTopFl(0).
                 WriteTableResSummary(str, conn, ConnectTopFl(0).Materials.IdCategory, RepSettings.ResFontSize)
 

@@ -46,7 +46,7 @@ Partial Public Class FormGrafici
                     conPioli(i) = 1
                 End If
             Next
-            ' Each sort gets its own copy of X as key. Both sorts then start from the same order,
+            ' Each sort gets its own copy of X as key. All sorts then start from the same order,
             ' so each name stays on the same row as its value.
             BubbleSort(valx, vals)
             BubbleSortString(valxx, vstr)

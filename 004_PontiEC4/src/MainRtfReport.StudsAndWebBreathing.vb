@@ -532,8 +532,8 @@ Partial Module MainRtfReport
             Clmn(10) = Math.Round(.Ktau, 2)
             Clmn(11) = Math.Round(.taucr, 2)
             Clmn(12) = Math.Round(.WebBreathingCoeff, 3)
-            ' The verdict comes from the My.Resources properties, not from resCult. It therefore
-            ' follows the culture set on the resource class, while the captions follow resCult.
+            ' The verdict comes from the My.Resources properties, not from resCult, so
+            ' SLEWebBreathing overwrites Clmn(13) with the verdict in resCult.
             Clmn(13) = IIf(.WebBreathingCheck, My.Resources.RtfShear_16, My.Resources.RtfShear_17)
 
         End With
