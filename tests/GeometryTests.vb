@@ -146,19 +146,23 @@ Public Class GeometryTests
         End Try
     End Sub
 
-    ' Top flange of bsup 400 split 150.04 + 250.0, the right width derived to a tenth: saved
+    ' Top flange of the segment on the screen (bsup 400) split 150.04 + 250.0, the right width derived to a tenth: saved
     <Fact>
     Public Sub FlangeWidthsSplitToATenthAreSaved()
         Dim f = Progetto()
         Try
-            Dim c As New CSezioneFase With {.Nome = "C1", .StringaElencoAscisse = "0 5", .bsup = 400}
-            For Each fl In {c.TopFlangeSX, c.TopFlangeDX}
-                fl.IsNoStiffened = True : fl.StringaBetaSLE = "1" : fl.StringabetaSLU = "1"
-            Next
-            Dim frm As New FormStiffLongFlange(AppDomain.CurrentDomain.BaseDirectory, 0, c, f.SezCarattBeff)
+            f.RefAppPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+            Dim g = f.frmGeometria
+            Aggiunge(g, "C1", "S1 S2", "0 5")
+            Dim c As CSezioneFase = g.CSezioneFaseBindingSource.DataSource
+            Dim frm As New FormStiffLongFlange(f.RefAppPath, 0, c, f.SezCarattBeff)
             frm.Show()
+            frm.OptIsNoStiffenedSX.Checked = True : frm.OptIsNoStiffenedDX.Checked = True
+            For Each t In {frm.TxtBetaSLESX, frm.TxtBetaSLUSX, frm.TxtBetaSLEDX, frm.TxtBetaSLUDX}
+                t.Text = "1"
+            Next
             frm.Txtbsx.Text = "150.04"
-            Assert.Equal(0, ReportTests.ChiudeMessaggi(Sub() frm.CmdOk.PerformClick()))
+            Assert.Equal(0, Messaggi(AddressOf frm.CmdOk.PerformClick))
             Assert.Equal(150.04, c.TopFlangeSX.b)
             Assert.Equal(250, c.TopFlangeDX.b)
         Finally
@@ -242,18 +246,21 @@ Public Class GeometryTests
         End Try
     End Sub
 
-    ' A web stiffener at h1 300 with a plate size left empty: OK reports the errors
+    ' A web stiffener at h1 300 on the segment on the screen, a plate size left empty: OK reports the errors
     <Fact>
     Public Sub WebStiffenerWithAnEmptyPlateSizeIsReported()
         Dim f = Progetto()
         Try
-            Dim c As New CSezioneFase With {.Nome = "C1", .StringaElencohmet = "1000", .tinf = 20}
-            Dim frm As New FormStiffLongWeb(AppDomain.CurrentDomain.BaseDirectory, f.Lingua)
+            f.RefAppPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+            Dim g = f.frmGeometria
+            Aggiunge(g, "C1", "S1 S2", "0 5")
+            Dim c As CSezioneFase = g.CSezioneFaseBindingSource.DataSource
+            Dim frm As New FormStiffLongWeb(f.RefAppPath, f.Lingua)
             frm.InitializeComponent(c)
             frm.Show()
             frm.Txth1.Text = "300"
             frm.Txtbslsx.Text = ""
-            Assert.Equal(1, ReportTests.ChiudeMessaggi(Sub() frm.CmdOk.PerformClick()))
+            Assert.Equal(1, Messaggi(AddressOf frm.CmdOk.PerformClick))
             Assert.Equal(0, c.h1)
             frm.Dispose()
         Finally

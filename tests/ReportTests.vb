@@ -8,7 +8,7 @@ Imports PontiEC4
 Public Class ReportTests
 
     ' Runs Azione and closes each modal message the program shows meanwhile; returns how many.
-    Friend Shared Function ChiudeMessaggi(ByVal Azione As Action) As Integer
+    Private Shared Function ChiudeMessaggi(ByVal Azione As Action) As Integer
         Dim Messaggi As Integer = 0
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
