@@ -178,8 +178,11 @@ Public Class GeometryTests
             Dim g = f.frmGeometria
             Aggiunge(g, "C1", "S1 S2", "0 10")
             Aggiunge(g, "C2", "S1 S2", "")
-            f.SectionHeights.Add(New CHeight With {.X = 0, .h = 1000})
-            f.SectionHeights.Add(New CHeight With {.X = 20, .h = 1200})
+            Dim d As New FormHeightVariation(f.SectionHeights)
+            d.Show()
+            d.DGVHvariation.Rows.Add(0, 1000)
+            d.DGVHvariation.Rows.Add(20, 1200)
+            d.CmdOK.PerformClick()
             Assert.Equal(1, Messaggi(AddressOf g.AllSegHeightToolStripMenuItem.PerformClick))
             Assert.Equal("1000 1100", g.ConcioInput(0).StringaElencohmet)
             Assert.Equal("1000", g.ConcioInput(1).StringaElencohmet)
