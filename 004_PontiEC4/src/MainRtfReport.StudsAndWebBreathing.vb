@@ -427,22 +427,19 @@ Partial Module MainRtfReport
             ' The one buffer is reused for every sub-panel. Each call overwrites indexes 1 to 13,
             ' so no values carry over from the previous panel.
             Dim clmn(13) As String
-            FillSubPanelsWebBreathingTable(SezF3b.VerComb(idComb).SubPannel1, clmn)
-            clmn(13) = IIf(SezF3b.VerComb(idComb).SubPannel1.WebBreathingCheck, aboveOK, belowOK)
+            FillSubPanelsWebBreathingTable(SezF3b.VerComb(idComb).SubPannel1, clmn, resCult)
             ' Caption row i holds value Clmn(i). Column 0 keeps the row labels.
             For i = 1 To 13
                 strCaptionsWebBreathingSubPanels(i, 1) = clmn(i)
             Next
 
-            FillSubPanelsWebBreathingTable(SezF3b.VerComb(idComb).SubPannel2, clmn)
-            clmn(13) = IIf(SezF3b.VerComb(idComb).SubPannel2.WebBreathingCheck, aboveOK, belowOK)
+            FillSubPanelsWebBreathingTable(SezF3b.VerComb(idComb).SubPannel2, clmn, resCult)
             For i = 1 To 13
                 strCaptionsWebBreathingSubPanels(i, 2) = clmn(i)
             Next
 
             If SezF3b.NPanel = 3 Then
-                FillSubPanelsWebBreathingTable(SezF3b.VerComb(idComb).SubPannel3, clmn)
-                clmn(13) = IIf(SezF3b.VerComb(idComb).SubPannel3.WebBreathingCheck, aboveOK, belowOK)
+                FillSubPanelsWebBreathingTable(SezF3b.VerComb(idComb).SubPannel3, clmn, resCult)
                 For i = 1 To 13
                     strCaptionsWebBreathingSubPanels(i, 3) = clmn(i)
                 Next
@@ -517,7 +514,7 @@ Partial Module MainRtfReport
     ''' reach the caller's array. The order must match caption rows 1 to 13 of the sub-panel table,
     ''' which differs from the main panel table: here TauEd comes before Ksigma.
     ''' </summary>
-    Public Sub FillSubPanelsWebBreathingTable(ByVal Panel As CPannelliAnima, ByVal Clmn() As String)
+    Public Sub FillSubPanelsWebBreathingTable(ByVal Panel As CPannelliAnima, ByVal Clmn() As String, ByVal resCult As CultureInfo)
         With Panel
             ' Ksigma is rounded to 1 decimal here but to 2 in the whole-panel table.
             Clmn(1) = Math.Round(.b, 1)
@@ -532,9 +529,7 @@ Partial Module MainRtfReport
             Clmn(10) = Math.Round(.Ktau, 2)
             Clmn(11) = Math.Round(.taucr, 2)
             Clmn(12) = Math.Round(.WebBreathingCoeff, 3)
-            ' The verdict comes from the My.Resources properties, not from resCult, so
-            ' SLEWebBreathing overwrites Clmn(13) with the verdict in resCult.
-            Clmn(13) = IIf(.WebBreathingCheck, My.Resources.RtfShear_16, My.Resources.RtfShear_17)
+            Clmn(13) = IIf(.WebBreathingCheck, My.Resources.ResourceManager.GetString("RtfShear_16", resCult), My.Resources.ResourceManager.GetString("RtfShear_17", resCult))
 
         End With
     End Sub
