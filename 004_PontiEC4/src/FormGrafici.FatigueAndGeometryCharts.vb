@@ -16,13 +16,12 @@ Partial Public Class FormGrafici
             Dim valx(.SezioneF3b.Count - 1) As Double
             Dim vstr(.SezioneF3b.Count - 1) As String
             Dim valxx(.SezioneF3b.Count - 1) As Double
-            Dim valxp(.SezioneF3b.Count - 1) As Double
-            Dim conPioli(.SezioneF3b.Count - 1) As Double
             Dim val1, xmax As Double
             Dim Pred As Double
+            Dim n As Integer
             For i As Integer = 0 To .SezioneF3b.Count - 1 ' Ciclo sui conci trasversali
-                ' Sections without studs are skipped here. They are not marked in conPioli, so they
-                ' get no point and no table row below.
+                ' Sections without studs are skipped here and left out of the arrays, so they get
+                ' no point and no table row below.
                 If (.SezioneF3b(i).NPioliMetro > 0) Then
                     ' resistenza pioli da normativa mista
                     ' vado allo SLU perche' allo SLE Pred=Pled
@@ -33,24 +32,26 @@ Partial Public Class FormGrafici
                     Pred = .FerroPioli.ks * .SezioneF3b(i).PRd * .SezioneF3b(i).NPioliMetro / 1000
                     For j As Integer = 4 To 7
                         ' Abs makes every ratio non-negative, so the -1 seed is always replaced.
-                        ' vals(i) is scratch until the maximum is stored after the loop.
+                        ' vals(i) is scratch; the maximum is stored at vals(n) after the loop.
                         val1 = Math.Abs(.SezioneF3b(i).VerComb(j).vLEdTot4 / Pred)
                         vals(i) = val1
                         If (vals(i) > xmax) Then xmax = vals(i)
                     Next
-                    vals(i) = xmax ' max
-                    valx(i) = .SezioneF3b(i).X
-                    valxx(i) = .SezioneF3b(i).X
-                    vstr(i) = .SezioneF3b(i).Nome
-                    valxp(i) = .SezioneF3b(i).X
-                    conPioli(i) = 1
+                    vals(n) = xmax ' max
+                    valx(n) = .SezioneF3b(i).X
+                    valxx(n) = .SezioneF3b(i).X
+                    vstr(n) = .SezioneF3b(i).Nome
+                    n += 1
                 End If
             Next
-            ' Each sort gets its own copy of X as key. All sorts then start from the same order,
+            ReDim Preserve vals(n - 1)
+            ReDim Preserve valx(n - 1)
+            ReDim Preserve vstr(n - 1)
+            ReDim Preserve valxx(n - 1)
+            ' Each sort gets its own copy of X as key. Both sorts then start from the same order,
             ' so each name stays on the same row as its value.
             BubbleSort(valx, vals)
             BubbleSortString(valxx, vstr)
-            BubbleSort(valxp, conPioli)
             Grafico.Titolo = My.Resources.FormGrafici_Msg37
             Grafico.TitAsseX = My.Resources.FormGrafici_Msg3
             Grafico.TitAsseY = My.Resources.FormGrafici_Msg4
@@ -69,15 +70,14 @@ Partial Public Class FormGrafici
             ' The legend index must match the series created just above. Color needs at least one
             ' pen here and three in SLF_DelaTau2.
             Grafico.AddStringLegend(0, My.Resources.FormGrafici_Msg11, Color(0)) ' Pioli
-            For i As Integer = 0 To .SezioneF3b.Count - 1 ' Ciclo sui conci trasversali
-                If conPioli(i) = 0 Then Continue For
+            For i As Integer = 0 To n - 1 ' Ciclo sui conci trasversali
                 Grafico.AddPointToSeries(0, valx(i), vals(i))
-                ' The rows were cleared above, and the cells are addressed by the index of the row
-                ' just added.
-                Dim r As Integer = DGVXYgrafico.Rows.Add()
-                DGVXYgrafico("Ascissa", r).Value = valx(i)
-                DGVXYgrafico("Val1", r).Value = vals(i)
-                DGVXYgrafico("NomeSez", r).Value = vstr(i)
+                ' The rows were cleared above, so the row just added has index i and its cells can
+                ' be addressed by i.
+                DGVXYgrafico.Rows.Add()
+                DGVXYgrafico("Ascissa", i).Value = valx(i)
+                DGVXYgrafico("Val1", i).Value = vals(i)
+                DGVXYgrafico("NomeSez", i).Value = vstr(i)
             Next
         End With
         Grafico.Redraw()
@@ -426,9 +426,8 @@ Partial Public Class FormGrafici
             Dim valx(.SezioneF3b.Count - 1) As Double
             Dim vstr(.SezioneF3b.Count - 1) As String
             Dim valxx(.SezioneF3b.Count - 1) As Double
-            Dim valxp(.SezioneF3b.Count - 1) As Double
-            Dim conPioli(.SezioneF3b.Count - 1) As Double
             Dim val1, val21, val22, xmax As Double
+            Dim n As Integer
             For i As Integer = 0 To .SezioneF3b.Count - 1 ' Ciclo sui conci trasversali
                 If (.SezioneF3b(i).NPioliMetro > 0) Then
                     xmax = -1
@@ -452,17 +451,19 @@ Partial Public Class FormGrafici
                         vals(i) = Max(New Double() {val1, val21, val22})
                         If (vals(i) > xmax) Then xmax = vals(i)
                     Next
-                    vals(i) = xmax ' max
-                    valx(i) = .SezioneF3b(i).X
-                    valxx(i) = .SezioneF3b(i).X
-                    vstr(i) = .SezioneF3b(i).Nome
-                    valxp(i) = .SezioneF3b(i).X
-                    conPioli(i) = 1
+                    vals(n) = xmax ' max
+                    valx(n) = .SezioneF3b(i).X
+                    valxx(n) = .SezioneF3b(i).X
+                    vstr(n) = .SezioneF3b(i).Nome
+                    n += 1
                 End If
             Next
+            ReDim Preserve vals(n - 1)
+            ReDim Preserve valx(n - 1)
+            ReDim Preserve vstr(n - 1)
+            ReDim Preserve valxx(n - 1)
             BubbleSort(valx, vals)
             BubbleSortString(valxx, vstr)
-            BubbleSort(valxp, conPioli)
             Grafico.Titolo = My.Resources.FormGrafici_Msg55
             Grafico.TitAsseX = My.Resources.FormGrafici_Msg3
             Grafico.TitAsseY = My.Resources.FormGrafici_Msg4
@@ -477,13 +478,12 @@ Partial Public Class FormGrafici
             DGVXYgrafico.Columns("Val1").HeaderText = My.Resources.FormGrafici_Msg56
             Grafico.CreateSeries()
             Grafico.AddStringLegend(0, My.Resources.FormGrafici_Msg56, Color(0)) ' Pioli
-            For i As Integer = 0 To .SezioneF3b.Count - 1 ' Ciclo sui conci trasversali
-                If conPioli(i) = 0 Then Continue For
+            For i As Integer = 0 To n - 1 ' Ciclo sui conci trasversali
                 Grafico.AddPointToSeries(0, valx(i), vals(i))
-                Dim r As Integer = DGVXYgrafico.Rows.Add()
-                DGVXYgrafico("Ascissa", r).Value = valx(i)
-                DGVXYgrafico("Val1", r).Value = vals(i)
-                DGVXYgrafico("NomeSez", r).Value = vstr(i)
+                DGVXYgrafico.Rows.Add()
+                DGVXYgrafico("Ascissa", i).Value = valx(i)
+                DGVXYgrafico("Val1", i).Value = vals(i)
+                DGVXYgrafico("NomeSez", i).Value = vstr(i)
             Next
         End With
         Grafico.Redraw()
