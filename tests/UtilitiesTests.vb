@@ -68,13 +68,14 @@ Public Class UtilitiesTests
         Assert.Equal("fatto", modeller.textWin.Lines.Last())
     End Sub
 
-    ' 8-node element: corners (0,0) (2,0) (2,2) (0,2), the midside node of the second edge moved off the line.
-    Private Function Element(ByVal bend As Double) As Integer
+    ' 8-node element: corners (0,0) (2,0) (2,2) (0,2), the midside node of the second edge moved off the line
+    ' by bend in y, that of the third edge by lift in z.
+    Private Function Element(ByVal bend As Double, Optional ByVal lift As Double = 0) As Integer
         Dim db = modeller.db
         Dim el = db.Add(Of IFDatabaseMember)("ELEMENT", Nothing)
         Dim pts(,) As Double = {{0, 0}, {1, bend}, {2, 0}, {2, 1}, {2, 2}, {1, 2}, {0, 2}, {0, 1}}
         For i = 0 To 7
-            el.LOFs.Add(db.AddPoint(pts(i, 0), pts(i, 1), 0, "NODE"))
+            el.LOFs.Add(db.AddPoint(pts(i, 0), pts(i, 1), If(i = 3, lift, 0), "NODE"))
         Next
         Return el.ID
     End Function
@@ -85,6 +86,8 @@ Public Class UtilitiesTests
         Assert.True(u.CollinearElementEdges(Element(0), icode))
         Assert.False(u.CollinearElementEdges(Element(0.5), icode))
         Assert.Equal(2, CInt(icode))
+        Assert.False(u.CollinearElementEdges(Element(0.5, 0.5), icode))
+        Assert.Equal(6, CInt(icode))
     End Sub
 
     <Fact>

@@ -98,8 +98,6 @@ Partial Public Class Utilities
                         ElseIf (i = 3) Then
                             icode = icode + 8
                         End If
-                    End If
-                    If (Not e0) Then
                         Exit For
                     End If
                 Next
