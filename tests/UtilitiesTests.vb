@@ -30,6 +30,9 @@ Public Class UtilitiesTests
         Assert.Equal(3, n)
         Assert.Equal("A,b", u.Decode(u.Encode("A,b")))
         Assert.Equal("102", u.Encode("A"))
+        Assert.False(u.cmpstr("BEAM STEEL", "BEAM CONCRETE"))
+        Assert.False(u.cmpstr("STEEL", "CONCRETE"))
+        Assert.True(u.cmpstr("BEAM 1 STEEL", "BEAM 2 STEEL"))
     End Sub
 
     <Fact>

@@ -291,7 +291,7 @@ Partial Public Class Utilities
         cmpstr = True
 
         If subs1Length = subs2Length Then
-            For idx = 0 To subs1Length - 1
+            For idx = 0 To subs1Length
                 ' Words that are both numeric are never compared, so differing numbers still
                 ' match.
                 If Not (IsNumeric(subs1(idx)) And IsNumeric(subs2(idx))) Then ' if they are not both numeric then they could both be text
