@@ -158,7 +158,9 @@ Public Class UtilitiesTests
             p(i, 0) = i : p(i, 5) = 100 : p(i, 13) = i + 1 : p(i, 14) = 0.25 + i
             p(i, 15) = 1 : p(i, 19) = 1 : p(i, 23) = 1
         Next
-        u.cmdBeam(1, 7, 0, False, p)
+        Dim linErr As Object = 0, tooManyPts As Object = True
+        u.cmdBeam(1, 7, linErr, tooManyPts, p)
+        Assert.False(CBool(tooManyPts))
         Dim loads = modeller.db.Objects.FindAll(Function(o) o.Kind = "LOADING")
         Assert.Equal(2, loads.Count)
         Dim v = CType(loads(0).Values("LOADING"), Object())

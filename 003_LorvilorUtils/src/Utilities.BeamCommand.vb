@@ -7,7 +7,7 @@ Partial Public Class Utilities
     ''' it to the active loadset, and reports summed forces. Rows 0 to nPoints are read, so profile
     ''' needs at least two rows.
     ''' </summary>
-    Public Function cmdBeam(ByVal nPoints, ByVal tendonNumber, ByVal linErr, ByVal tooManyPts, ByVal profile) As Object
+    Public Function cmdBeam(ByVal nPoints, ByVal tendonNumber, ByRef linErr, ByRef tooManyPts, ByVal profile) As Object
 
         Dim eblock As Object
         Dim lastLine As Long
