@@ -203,6 +203,31 @@ Public Class BoltedConnectionTests
         Assert.Contains("CIRCLE", righe)
     End Sub
 
+    ' Top flange bolted in a staggered trapezoid (rows of 2, 4 and 6): the summary's net section check is the worst row's
+    <Fact>
+    Public Sub NetSectionOfAStaggeredTrapezoidalFlangeIsCheckedRowByRow()
+        Dim i As Integer = Giunto()
+        Dim frm = P.frmBoltConnections
+        frm.TabComponent.SelectedIndex = 0
+        frm.TxtNbxFilaSup.Text = "2,4,6"
+        frm.TxtNbxFilaSup.DataBindings(0).WriteValue()
+        frm.CmbTopFlDistrType.SelectedValue = CInt(CConnection.DistributionType.TrapezoidalStaggered_1)
+        Assert.True(frm.IsInputValid)
+        Dim tf = P.ConnectTopFl(i)
+        Assert.Equal(CConnection.DistributionType.TrapezoidalStaggered_1, tf.DistrType)
+
+        P.BoltOutputToolStripMenuItem.PerformClick()
+        Application.DoEvents()
+        For j As Integer = 0 To 3
+            Dim Atteso As Double = 0
+            For rw As Integer = 0 To 2
+                Atteso = Math.Max(Atteso, Math.Max(tf.cuNSX(j, rw), tf.cuNDX(j, rw)))
+            Next
+            Assert.True(Atteso > 0)
+            Assert.Equal(Math.Round(Atteso, 3), P.frmBoltConnectionsOut.DGVSummary.Item("cuNnet", 12 * i + 3 * j).Value)
+        Next
+    End Sub
+
     <Fact>
     Public Sub NetFractureOfTheRightSideUsesTheRightSection()
         Dim L As CSezioneFase = P.SezioneF3b(2)

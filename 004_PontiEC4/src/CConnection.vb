@@ -4383,8 +4383,8 @@ Public Class CConnection
             Dim res As Double
             Dim inter As Double
 
-            ' Rectangular layouts use the minimum-area section properties. Trapezoidal aligned
-            ' rows differ, so that case scans row by row.
+            ' Rectangular layouts use the minimum-area section properties. Trapezoidal rows
+            ' differ, so those layouts scan row by row.
             Select Case _DistrType
                 Case DistributionType.RectangularAligned, DistributionType.RectangularStaggered_1, DistributionType.RectangularStaggered_2
                     Select Case _Component
@@ -4394,7 +4394,7 @@ Public Class CConnection
                             res = Funzioni.Max(cuNMSXMax(idComb), cuNMDXMax(idComb))
                     End Select
 
-                Case DistributionType.TrapezoidalAligned
+                Case DistributionType.TrapezoidalAligned, DistributionType.TrapezoidalStaggered_1, DistributionType.TrapezoidalStaggered_2
 
                     Select Case _Component
                         Case ComponentType.TopFlange, ComponentType.BottomFlange
