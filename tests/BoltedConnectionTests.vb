@@ -228,6 +228,34 @@ Public Class BoltedConnectionTests
         Next
     End Sub
 
+    ' Top flange bolted in an aligned trapezoid whose first two rows match (6, 6, 8 bolts): the corner cut through the
+    ' outer holes of those rows runs level, so it meets the plate's side at their height, 300 above the corner
+    <Fact>
+    Public Sub LevelCornerCutOfATrapezoidalPlateMeetsThePlateSide()
+        Dim i As Integer = Giunto()
+        Dim frm = P.frmBoltConnections
+        frm.TabComponent.SelectedIndex = 0
+        frm.TxtNbxFilaSup.Text = "6,6,8"
+        frm.TxtNbxFilaSup.DataBindings(0).WriteValue()
+        frm.CmbTopFlDistrType.SelectedValue = CInt(CConnection.DistributionType.TrapezoidalAligned)
+        Assert.True(frm.IsInputValid)
+        Dim v As New FormBoltedConnectionsView(P.ConnectTopFl(i), P.ConnectWeb(i), P.ConnectBotFl(i), P.Materials)
+        v.Show()
+        Dim f As String = Path.Combine(Path.GetTempPath(), "giuntotrapezio.dxf")
+        Esegue(v, "EsportaDxf", f)
+        v.Close()
+
+        ' Plate outline lines (yellow) along the side x = -(2 * 70 + 2 * 40 + 10 / 2) = -225, 300 long: one each side of the flange axis
+        Dim righe() As String = File.ReadAllLines(f)
+        Dim Lati As Integer = 0
+        For k As Integer = 0 To righe.Length - 18 Step 2
+            If righe(k + 1) = "LINE" And righe(k + 17) = "2" Then
+                If CDbl(righe(k + 5)) = -225 And CDbl(righe(k + 11)) = -225 And Math.Abs(CDbl(righe(k + 7)) - CDbl(righe(k + 13))) = 300 Then Lati += 1
+            End If
+        Next
+        Assert.Equal(2, Lati)
+    End Sub
+
     <Fact>
     Public Sub NetFractureOfTheRightSideUsesTheRightSection()
         Dim L As CSezioneFase = P.SezioneF3b(2)

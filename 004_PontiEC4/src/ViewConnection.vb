@@ -1816,9 +1816,9 @@ Friend Module ViewConnection
         '
         Public Shared Function GetIntersectionPoint(ByVal Line1 As CStraightLine, ByVal Line2 As CStraightLine) As CPoint
             Dim p As CPoint
-            ' Controlla se le rette sono parallele
+            ' Controlla se le rette sono parallele (una verticale ha m = 0 come un'orizzontale)
             '***************************************************
-            If Line1.m <> Line2.m Then
+            If Line1.m <> Line2.m Or Line1.IsVerticale <> Line2.IsVerticale Then
                 p = New CPoint
                 If Line1.IsVerticale Then
                     p.X = Line1.CostX
