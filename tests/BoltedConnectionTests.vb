@@ -129,6 +129,8 @@ Public Class BoltedConnectionTests
             PontiEC4.My.MyProject.Forms.FormPrincipale.RefAppPath = P.RefAppPath
             P.BoltOutputToolStripMenuItem.PerformClick()
             P.frmBoltConnectionsOut.SaveFileDialog.FileName = NomeFile
+            ' The Report item sits on the results window's menu
+            Assert.Same(P.frmBoltConnectionsOut.MnuStripReport, P.frmBoltConnectionsOut.ReportToolStripMenuItem.Owner)
             Esegue(P.frmBoltConnectionsOut, "ReportToolStripMenuItem_Click", Nothing, EventArgs.Empty)
             Dim Testo = File.ReadAllText(NomeFile)
 
