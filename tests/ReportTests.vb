@@ -67,6 +67,33 @@ Public Class ReportTests
         End Try
     End Sub
 
+    ' C2_S2 is class 4 in ULS Mmax: the column-behaviour values of its reduction table stand in
+    ' the rows of their labels, sigma cr,c, beta ac,c, lambda c and chi c
+    <Fact>
+    Public Sub ColumnBehaviourOfAClass4SectionStandsInTheRowsOfItsLabels()
+        Dim f = Analizzato()
+        Dim NomeFile = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".rtf")
+        Try
+            f.frmReport.OpzioniReport(4).IsVerificheSLU_Mmax = True
+            f.frmReport.WriteReport(NomeFile)
+            Dim Testo = File.ReadAllText(NomeFile)
+            With f.SezioneF3b(4).VerComb(0)
+                Assert.Equal(4, .Classe)
+                Dim Etichette() As String = {"s} \sub cr,c \nosupersub (c)", "b} \sub ac \nosupersub (c)", "l} \sub c \nosupersub", "c} \sub c \nosupersub"}
+                Dim Valori() As Double = {Math.Round(.SigmacrColumn, 2), Math.Round(.betaAcC, 3), Math.Round(.lambdaC, 3), Math.Round(.chiC, 3)}
+                Dim k As Integer = Testo.IndexOf(Etichette(0))
+                For i As Integer = 0 To 3
+                    k = Testo.IndexOf(Etichette(i), k)
+                    Dim Riga As String = Testo.Substring(k, Testo.IndexOf("\row", k) - k)
+                    Assert.Contains(" " & CStr(Valori(i)) & "}\cell", Riga)
+                Next
+            End With
+        Finally
+            Chiude(f)
+            File.Delete(NomeFile)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CloningCopiesOneSectionsLoadEffectsToAnother()
         Dim f = AnalysisTests.Progetto()

@@ -631,10 +631,10 @@ Partial Module MainRtfReport
     sStr3(3, 2) = Lambdac()
     sStr3(4, 2) = chic()
     sStr3(0, 3) = msg(36)
-    sStr3(1, 3) = CStr(Math.Round(SezF3b.VerComb(idComb).betaAcC, 3))
-    sStr3(2, 3) = CStr(Math.Round(SezF3b.VerComb(idComb).lambdaC, 3))
-    sStr3(3, 3) = CStr(Math.Round(SezF3b.VerComb(idComb).rhoc, 3))
-    sStr3(4, 3) = ""
+    sStr3(1, 3) = CStr(Math.Round(SezF3b.VerComb(idComb).SigmacrColumn, 2))
+    sStr3(2, 3) = CStr(Math.Round(SezF3b.VerComb(idComb).betaAcC, 3))
+    sStr3(3, 3) = CStr(Math.Round(SezF3b.VerComb(idComb).lambdaC, 3))
+    sStr3(4, 3) = CStr(Math.Round(SezF3b.VerComb(idComb).chiC, 3))
 
     ReDim sTypeF3(nrighe - 1, ncolonne - 1)
     ReDim sTypeB3(nrighe - 1, ncolonne - 1)
