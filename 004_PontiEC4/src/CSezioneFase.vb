@@ -2346,10 +2346,10 @@ Public Class CSezioneFase
                 Dim ZT2 = (_bsldx + _thsldx / 2 + _twr / 2)
                 Dim ZB1 = -(_bslsx / 2 + _twr / 2)
                 Dim ZB2 = -(_bslsx + _thslsx / 2 + _twr / 2)
-                _Isl = _tbsldx * _bsldx ^ 3 / 12 + _tbsldx * _bsldx * (ZT1 - _esl) ^ 2 + _
-                     +_hsldx * _thsldx ^ 3 / 12 + _hsldx * _thsldx * (ZT2 - _esl) ^ 2 + _
-                     +_tbslsx * _bslsx ^ 3 / 12 + _bslsx * _tbslsx * (ZB1 - _esl) ^ 2 + _
-                     +_hslsx * _thslsx ^ 3 / 12 + _hslsx * _thslsx * (ZB2 - _esl) ^ 2
+                _Isl = _tbsldx * _bsldx ^ 3 / 12 + _tbsldx * _bsldx * (ZT1 - esl) ^ 2 + _
+                     +_hsldx * _thsldx ^ 3 / 12 + _hsldx * _thsldx * (ZT2 - esl) ^ 2 + _
+                     +_tbslsx * _bslsx ^ 3 / 12 + _bslsx * _tbslsx * (ZB1 - esl) ^ 2 + _
+                     +_hslsx * _thslsx ^ 3 / 12 + _hslsx * _thslsx * (ZB2 - esl) ^ 2
             End If
             Return _Isl
         End Get
