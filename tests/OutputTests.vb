@@ -242,4 +242,36 @@ Public Class OutputTests
         Assert.Equal(Math.Round(P.Acciaio.gammaFf * V.DSigmaE_Psup, 2), CDbl(o.DGVCarpenteriaSLF.Item(1, 0).Value))
     End Sub
 
+    ' Row 1 (ULS Mmin) of C1_S1 with a top flange 300 wide is class 1 with the plastic axis in the
+    ' slab: the plastic diagram fills the slab block above the axis and leaves the one below out
+    <Fact>
+    Public Sub PlasticDiagramWithTheAxisInTheSlabFillsOnlyTheBlockAboveIt()
+        Dim f = AnalysisTests.Progetto(300)
+        Try
+            f.GetDatiDiInput()
+            f.EseguiAnalisi()
+            f.NecessarioRicalcolo = False
+            With f.frmOutput
+                .Activate()
+                .LstSezioni.SelectedIndex = 0 : .ListComb.SelectedIndex = 1
+                .TabVerifiche.SelectedTab = .TabCarGeom2
+                Dim s = f.SezioneF3b(0)
+                Assert.True(s.VerComb(1).Classe < 3)
+                Assert.InRange(s.VerComb(1).zpl, s.zclrmin, s.zcurmax)
+                ' The drawing's margin and scale (the slab 2000 wide is the widest part), and a
+                ' column 3 px right of the diagram's baseline
+                Dim bmp As Bitmap = CType(.PicDiagrammaPL.Image, Bitmap)
+                Dim xTesto As Double = 0.06 * bmp.Width
+                Dim Adim As Double = Math.Min((bmp.Width - 2 * xTesto) / s.bcls, (bmp.Height - 2 * xTesto) / (s.hmet + s.hcop + s.tcls))
+                Dim x As Integer = CInt(s.bcls * 3 / 4 * Adim - xTesto) + 3
+                Dim zAsse As Double = s.tcls + s.hcop + s.hmet - s.VerComb(1).zpl
+                Assert.NotEqual(Color.White.ToArgb(), bmp.GetPixel(x, CInt(zAsse / 2 * Adim + xTesto)).ToArgb())
+                Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(x, CInt((zAsse + s.tcls) / 2 * Adim + xTesto)).ToArgb())
+            End With
+        Finally
+            f.IsClosing = True
+            f.Dispose()
+        End Try
+    End Sub
+
 End Class

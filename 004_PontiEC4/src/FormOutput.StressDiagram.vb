@@ -471,7 +471,7 @@ Partial Public Class FormOutput
                     If .bcls > 0 Then
                         ' Slab blocks use fcd, split at zpl only inside [zclrmin, zcurmax).
                         If .VerComb(Riga).zpl >= .zclrmin And .VerComb(Riga).zpl < .zcurmax Then
-                            NormalInT2 = IIf((((0 + (.hmet - .VerComb(Riga).zpl)) / 2) >
+                            NormalInT2 = IIf((((0 + (.tcls + .hcop + .hmet - .VerComb(Riga).zpl)) / 2) >
                                         (.tcls + .hcop + .hmet - .VerComb(Riga).zpl)), 1, -1)
                             Pt1t = New Point(Xpl + xTesto,
                                             (0) * Adim + xTesto)
@@ -485,7 +485,7 @@ Partial Public Class FormOutput
                                 g.DrawPolygon(PenStrut, {Pt1t, Pt2t, Pt3t, Pt4t})
                                 g.FillPolygon(BrushStrut, {Pt1t, Pt2t, Pt3t, Pt4t}, fillmode1)
                             End If
-                            NormalInC2 = IIf((((.hmet - .VerComb(Riga).zpl + .tcls) / 2) >
+                            NormalInC2 = IIf((((.tcls + .hcop + .hmet - .VerComb(Riga).zpl + .tcls) / 2) >
                                         (.tcls + .hcop + .hmet - .VerComb(Riga).zpl)), 1, -1)
                             Pt1t = New Point(Xpl + xTesto,
                                             (.tcls + .hcop + .hmet - .VerComb(Riga).zpl) * Adim + xTesto)
