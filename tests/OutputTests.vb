@@ -243,11 +243,22 @@ Public Class OutputTests
     End Sub
 
     ' Row 1 (ULS Mmin) of C1_S1 with a top flange 300 wide is class 1 with the plastic axis in the
-    ' slab: the plastic diagram fills the slab block above the axis and leaves the one below out
+    ' slab, and with a web 16 thick and a haunch 100 high in the haunch: the plastic diagram fills
+    ' the block above the axis and leaves the one below out
     <Fact>
-    Public Sub PlasticDiagramWithTheAxisInTheSlabFillsOnlyTheBlockAboveIt()
-        Dim f = AnalysisTests.Progetto(300)
+    Public Sub PlasticDiagramWithTheAxisInTheSlabOrTheHaunchFillsOnlyTheBlockAboveIt()
+        DiagrammaPlastico(10, 0)
+        DiagrammaPlastico(16, 100)
+    End Sub
+
+    Private Shared Sub DiagrammaPlastico(ByVal twr As Double, ByVal hcop As Double)
+        Dim f = AnalysisTests.Progetto(300, twr)
         Try
+            If hcop > 0 Then
+                For Each c In f.frmGeometria.ConcioInput
+                    c.hcop = hcop : c.b1 = 600 : c.IsCalcCoppella = True
+                Next
+            End If
             f.GetDatiDiInput()
             f.EseguiAnalisi()
             f.NecessarioRicalcolo = False
@@ -257,7 +268,14 @@ Public Class OutputTests
                 .TabVerifiche.SelectedTab = .TabCarGeom2
                 Dim s = f.SezioneF3b(0)
                 Assert.True(s.VerComb(1).Classe < 3)
-                Assert.InRange(s.VerComb(1).zpl, s.zclrmin, s.zcurmax)
+                ' The block above the axis starts at the top of the slab, or of the haunch
+                Dim zCima As Double = 0, zFondo As Double = s.tcls
+                If hcop > 0 Then
+                    Assert.InRange(s.VerComb(1).zpl, s.zatfmax, s.zclrmin)
+                    zCima = s.tcls : zFondo = s.tcls + s.hcop
+                Else
+                    Assert.InRange(s.VerComb(1).zpl, s.zclrmin, s.zcurmax)
+                End If
                 ' The drawing's margin and scale (the slab 2000 wide is the widest part), and a
                 ' column 3 px right of the diagram's baseline
                 Dim bmp As Bitmap = CType(.PicDiagrammaPL.Image, Bitmap)
@@ -265,8 +283,8 @@ Public Class OutputTests
                 Dim Adim As Double = Math.Min((bmp.Width - 2 * xTesto) / s.bcls, (bmp.Height - 2 * xTesto) / (s.hmet + s.hcop + s.tcls))
                 Dim x As Integer = CInt(s.bcls * 3 / 4 * Adim - xTesto) + 3
                 Dim zAsse As Double = s.tcls + s.hcop + s.hmet - s.VerComb(1).zpl
-                Assert.NotEqual(Color.White.ToArgb(), bmp.GetPixel(x, CInt(zAsse / 2 * Adim + xTesto)).ToArgb())
-                Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(x, CInt((zAsse + s.tcls) / 2 * Adim + xTesto)).ToArgb())
+                Assert.NotEqual(Color.White.ToArgb(), bmp.GetPixel(x, CInt((zCima + zAsse) / 2 * Adim + xTesto)).ToArgb())
+                Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(x, CInt((zAsse + zFondo) / 2 * Adim + xTesto)).ToArgb())
             End With
         Finally
             f.IsClosing = True

@@ -418,7 +418,7 @@ Partial Public Class FormOutput
                     'solo se presente coppella
                     If .IsCalcCoppella And .bcls > 0 Then
                         If .VerComb(Riga).zpl >= .zatfmax And .VerComb(Riga).zpl < .zclrmin Then
-                            NormalInT2 = IIf((((.tcls + (.tcls + .hmet - .VerComb(Riga).zpl)) / 2) >
+                            NormalInT2 = IIf((((.tcls + (.tcls + .hcop + .hmet - .VerComb(Riga).zpl)) / 2) >
                                         (.tcls + .hcop + .hmet - .VerComb(Riga).zpl)), 1, -1)
                             Pt1t = New Point(Xpl + xTesto,
                                             (.tcls) * Adim + xTesto)
@@ -436,7 +436,7 @@ Partial Public Class FormOutput
                                 g.DrawPolygon(PenStrut, {Pt1t, Pt2t, Pt3t, Pt4t})
                                 g.FillPolygon(BrushStrut, {Pt1t, Pt2t, Pt3t, Pt4t}, fillmode1)
                             End If
-                            NormalInC2 = IIf((((.tcls + .hmet - .VerComb(Riga).zpl + (.tcls + .hcop)) / 2) >
+                            NormalInC2 = IIf((((.tcls + .hcop + .hmet - .VerComb(Riga).zpl + (.tcls + .hcop)) / 2) >
                                         (.tcls + .hcop + .hmet - .VerComb(Riga).zpl)), 1, -1)
                             Pt1t = New Point(Xpl + xTesto,
                                             (.tcls + .hcop + .hmet - .VerComb(Riga).zpl) * Adim + xTesto)
