@@ -184,7 +184,9 @@ Public Class FormDBSteel
     End Sub
 
     Private Sub OpenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click
-        ' The data is cleared before the dialog, so cancelling leaves an empty set.
+        ' Unchecking first lets a Yes to the save prompt write the edits to the database they were
+        ' made on. The data is cleared before the dialog, so cancelling leaves an empty set.
+        ChkIsEditable.Checked = False
         DataSetSteel.Clear()
 
         OpenFileDialog.Filter = My.Resources.FilterDialog_FilterXML
@@ -219,6 +221,8 @@ Public Class FormDBSteel
     End Sub
 
     Private Sub CloseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloseToolStripMenuItem.Click
+        ' As in Open: the save prompt comes while the data is still loaded.
+        ChkIsEditable.Checked = False
         DataSetSteel.Clear()
         LblStandard.Text = ""
     End Sub
