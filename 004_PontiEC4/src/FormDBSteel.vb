@@ -157,8 +157,11 @@ Public Class FormDBSteel
         If SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             Try
                 DataSetSteel.WriteXml(SaveFileDialog.FileName)
-                ' Reloading makes the saved file the current database and refreshes the read-only
-                ' state and the label.
+                ' The saved file becomes the current database before the box is unchecked, so a Yes to
+                ' the save prompt writes the data still loaded to it. Reloading refreshes the
+                ' read-only state and the label.
+                My.Settings.CurrentXMLdb = SaveFileDialog.FileName
+                ChkIsEditable.Checked = False
                 DataSetSteel.Clear()
                 ReadXML(SaveFileDialog.FileName)
                 Return True
@@ -172,6 +175,9 @@ Public Class FormDBSteel
     End Function
 
     Private Sub NewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NewToolStripMenuItem.Click
+        ' Unchecking first lets a Yes to the save prompt write the edits to the database they were
+        ' made on, before the data is cleared.
+        ChkIsEditable.Checked = False
         DataSetSteel.Clear()
         ' The empty set is saved to a file, which becomes the current database. If the dialog is
         ' cancelled, the data stays cleared.
