@@ -100,6 +100,75 @@ Public Class MaterialsTests
         End Try
     End Sub
 
+    ' Runs a user's action, answering each message with its first button (Yes, OK) and each file dialog with the file Nome.
+    Private Shared Sub Risponde(ByVal Azione As Action, ByVal Nome As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   If m.GetType().DeclaringType Is GetType(CommonDialog) Then m.Controls.OfType(Of ComboBox).First(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).Text = Nome
+                                   m.AcceptButton.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Azione()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    ' Editing on and a fy changed, then another database opened, the database saved as another file, a
+    ' new one begun, or the database closed and another opened, each time answering Yes to the save
+    ' prompt: the edits go to the file they were made on (or saved as), and no file is left emptied.
+    <Fact>
+    Public Sub YesToTheSavePromptKeepsTheEditsOfTheFileLeft()
+        Dim m = Materiali()
+        Dim Cartella As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Try
+            Directory.CreateDirectory(Cartella)
+            Dim A As String = Path.Combine(Cartella, "a.xml"), B As String = Path.Combine(Cartella, "b.xml")
+            Dim C As String = Path.Combine(Cartella, "c.xml"), D As String = Path.Combine(Cartella, "d.xml")
+            File.Copy(Path.Combine(PontiEC4.My.MyProject.Forms.FormPrincipale.RefAppPath, "DBSteel", "EN1993-1-1 Table 3.1.xml"), A)
+            File.Copy(Path.Combine(PontiEC4.My.MyProject.Forms.FormPrincipale.RefAppPath, "DBSteel", "10025-2 Table 6.xml"), B)
+            PontiEC4.My.MySettings.Default.CurrentXMLdb = A
+            Dim dlg As New FormDBSteel(m.AccCarpInput.SteelTableTopFlange, m.AccCarpInput.SteelTableWeb, m.AccCarpInput.SteelTableBottomFlange)
+            dlg.Show()
+
+            dlg.ChkIsEditable.Checked = True
+            dlg.DGVSteelfy.Item("FyColumn", 0).Value = 236
+            Risponde(AddressOf dlg.OpenToolStripMenuItem.PerformClick, B)
+            Assert.Equal("b", dlg.LblStandard.Text)
+            Assert.Contains("<fy>236</fy>", File.ReadAllText(A))
+
+            ' Saved as another file, the edits go to that file only
+            dlg.ChkIsEditable.Checked = True
+            dlg.DGVSteelGrade.CurrentCell = dlg.DGVSteelGrade.Rows(1).Cells(0)
+            dlg.DGVSteelfy.Item("FyColumn", 0).Value = 236
+            Risponde(AddressOf dlg.SaveAsToolStripMenuItem.PerformClick, C)
+            Assert.Equal("c", dlg.LblStandard.Text)
+            Assert.Contains("S355JR", File.ReadAllText(B))
+            Assert.DoesNotContain("<fy>236</fy>", File.ReadAllText(B))
+            Assert.Contains("<fy>236</fy>", File.ReadAllText(C))
+
+            dlg.ChkIsEditable.Checked = True
+            dlg.DGVSteelGrade.CurrentCell = dlg.DGVSteelGrade.Rows(1).Cells(0)
+            dlg.DGVSteelfy.Item("FyColumn", 0).Value = 237
+            Risponde(AddressOf dlg.NewToolStripMenuItem.PerformClick, D)
+            Assert.Equal("d", dlg.LblStandard.Text)
+            Assert.Contains("<fy>237</fy>", File.ReadAllText(C))
+
+            ' Closed, then another database opened
+            Risponde(AddressOf dlg.OpenToolStripMenuItem.PerformClick, C)
+            dlg.ChkIsEditable.Checked = True
+            Risponde(AddressOf dlg.CloseToolStripMenuItem.PerformClick, "")
+            Risponde(AddressOf dlg.OpenToolStripMenuItem.PerformClick, B)
+            Assert.Contains("<fy>237</fy>", File.ReadAllText(C))
+        Finally
+            Chiude()
+            Directory.Delete(Cartella, True)
+        End Try
+    End Sub
+
     ' Category 1 (2 million lorries) and long distance traffic (EN 1994-2 Tables 9.6 and 9.7).
     <Fact>
     Public Sub Lambda2IsComputedFromTheTraffic()
