@@ -206,15 +206,27 @@ Public Class MaterialsTests
         End Try
     End Sub
 
+    ' A life typed and left with the exit button changes nothing; with OK it is kept.
     <Fact>
     Public Sub Lambda3IsComputedFromTheDesignLife()
         Dim m = Materiali()
         Try
+            Dim Lambda3 As Double = m.AccCarpInput.Lambda3, LambdaV3 As Double = m.AccPioliInput.LambdaV3
             Dim d As New FormLambda3("en")
             d.InitializeComponent(m.AccPioliInput, m.AccCarpInput)
             d.Show()
             d.TxtTLd.Text = "50"
+            d.CmdExit.PerformClick()
+            Assert.Equal(100.0, m.AccPioliInput.tLd)
+            Assert.Equal(Lambda3, m.AccCarpInput.Lambda3)
+            Assert.Equal(LambdaV3, m.AccPioliInput.LambdaV3)
+
+            d = New FormLambda3("en")
+            d.InitializeComponent(m.AccPioliInput, m.AccCarpInput)
+            d.Show()
+            d.TxtTLd.Text = "50"
             d.TxtTLd.Text = "abc"
+            d.CmdOk.PerformClick()
 
             Assert.Equal(50.0, m.AccPioliInput.tLd)
             Assert.Equal(0.871, Math.Round(m.AccCarpInput.Lambda3, 3))
@@ -272,6 +284,7 @@ Public Class MaterialsTests
             d.TxtTLd.Text = "50"
             d.TxtTLd.Text = "99999999999"
             d.TxtTLd.Text = "0.4"
+            d.CmdOk.PerformClick()
 
             Assert.Equal(50.0, m.AccPioliInput.tLd)
             Assert.Equal(0.871, Math.Round(m.AccCarpInput.Lambda3, 3))

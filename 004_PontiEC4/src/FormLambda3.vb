@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Dialog for the design life tLd; it writes the derived Lambda3 and LambdaV3 straight into the two
-''' material objects it is given.
+''' material objects it is given, and the exit button puts back the values they had on loading.
 ''' </summary>
 Public Class FormLambda3
     '*****************************************************************************
@@ -14,7 +14,8 @@ Public Class FormLambda3
     ''' the Load handler fails on Nothing.
     ''' </summary>
     Private AcciaioCarpenteria As CAcciaioCarpenteria
-
+    ' The values found on loading, which the exit button puts back.
+    Private tLdIniziale, Lambda3Iniziale, LambdaV3Iniziale As Double
 
     Private Sub CmdOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdOk.Click
         Close()
@@ -28,6 +29,9 @@ Public Class FormLambda3
     ' DESCRIZIONE: esce senza salvare le modifiche
     '*****************************************************************************
     Private Sub CmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdExit.Click
+        AcciaioPioli.tLd = tLdIniziale
+        AcciaioCarpenteria.Lambda3 = Lambda3Iniziale
+        AcciaioPioli.LambdaV3 = LambdaV3Iniziale
         Close()
     End Sub
     '*****************************************************************************
@@ -37,6 +41,9 @@ Public Class FormLambda3
     '*****************************************************************************
     Private Sub FormLambda3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         '******************************
+        tLdIniziale = AcciaioPioli.tLd
+        Lambda3Iniziale = AcciaioCarpenteria.Lambda3
+        LambdaV3Iniziale = AcciaioPioli.LambdaV3
         TxtTLd.Text = Math.Round(AcciaioPioli.tLd, 0)
         ' Setting TxtTLd.Text above already fires TxttLd_TextChanged, which recomputes and stores
         ' both factors; these lines still show the stored values when the life is not positive and
