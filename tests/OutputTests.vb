@@ -170,6 +170,46 @@ Public Class OutputTests
         End With
     End Sub
 
+    ' Under a culture that writes decimals with a comma, each row of the chart's table goes to the
+    ' CSV file as the grid's texts, one field each, as many as the header's.
+    <Fact>
+    Public Sub ChartTableExportKeepsItsColumnsUnderACommaCulture()
+        Dim NomeFile = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".csv")
+        Dim Cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   If m.GetType().DeclaringType Is GetType(CommonDialog) Then m.Controls.OfType(Of ComboBox).First(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).Text = NomeFile
+                                   m.AcceptButton.PerformClick()
+                               Next
+                           End Sub
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+            P.GraficiToolStripMenuItem.PerformClick()
+            With P.frmGraf
+                .CmbListaGrafici.SelectedIndex = 0
+                .CmbListaGrafici.SelectedIndex = 38
+                .CmbEnvelope.SelectedIndex = 0 : .CmbSollRif.SelectedIndex = 0 : .CmbSollPlot.SelectedIndex = 1
+                t.Start()
+                .ExportToolStripMenuItem.PerformClick()
+                t.Stop()
+                Using r As New FileIO.TextFieldParser(NomeFile)
+                    r.SetDelimiters(",")
+                    r.ReadLine()
+                    Assert.Equal({.DGVXYgrafico.Columns("Ascissa").HeaderText, .DGVXYgrafico.Columns("Val1").HeaderText, .DGVXYgrafico.Columns("NomeSez").HeaderText}, r.ReadFields())
+                    For k As Integer = 0 To .DGVXYgrafico.RowCount - 2
+                        Assert.Equal({CStr(.DGVXYgrafico.Item("Ascissa", k).Value), CStr(.DGVXYgrafico.Item("Val1", k).Value), CStr(.DGVXYgrafico.Item("NomeSez", k).Value)}, r.ReadFields())
+                    Next
+                End Using
+            End With
+        Finally
+            t.Dispose()
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+            P.frmGraf.CmbListaGrafici.SelectedIndex = 0   ' the other chart tests fill the table anew
+            File.Delete(NomeFile)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ChartsTakeTheirOwnLoadEffectsAndColumns()
         P.GraficiToolStripMenuItem.PerformClick()

@@ -317,12 +317,12 @@ Partial Public Class FormGrafici
             Dim testo As String = ""
             For j As Integer = 0 To DGVXYgrafico.Columns.Count - 1
                 ' Hidden columns are skipped in both the header and the rows, so their counts stay
-                ' in step.
+                ' in step. Each field is quoted, as headers such as "Sig0,Mmax (N/mm^2)" hold commas.
                 If DGVXYgrafico.Columns(j).Visible Then
                     If j = DGVXYgrafico.Columns.Count - 1 Then
-                        testo = testo & DGVXYgrafico.Columns(j).HeaderText
+                        testo = testo & """" & DGVXYgrafico.Columns(j).HeaderText & """"
                     Else
-                        testo = testo & DGVXYgrafico.Columns(j).HeaderText & ","
+                        testo = testo & """" & DGVXYgrafico.Columns(j).HeaderText & ""","
                     End If
                 End If
             Next
@@ -334,11 +334,11 @@ Partial Public Class FormGrafici
                 For i As Integer = 0 To DGVXYgrafico.Columns.Count - 1
                     If DGVXYgrafico.Columns(i).Visible Then
                         If i = DGVXYgrafico.Columns.Count - 1 Then
-                            ' Values are joined as they are, with no quoting, so the reader sees
-                            ' exactly the grid's text.
-                            Row &= DGVXYgrafico.Item(i, r).Value
+                            ' Values keep the grid's text and are quoted, so a decimal comma of the
+                            ' culture stays inside its field.
+                            Row &= """" & DGVXYgrafico.Item(i, r).Value & """"
                         Else
-                            Row &= DGVXYgrafico.Item(i, r).Value & ","
+                            Row &= """" & DGVXYgrafico.Item(i, r).Value & ""","
                         End If
                     End If
                 Next
