@@ -32,7 +32,7 @@ Public Class GeometryTests
     End Sub
 
     ' Runs a user's action and closes each message the program shows meanwhile; returns how many.
-    Private Shared Function Messaggi(ByVal Azione As Action) As Integer
+    Friend Shared Function Messaggi(ByVal Azione As Action) As Integer
         Dim n As Integer = 0
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()

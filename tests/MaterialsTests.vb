@@ -101,7 +101,7 @@ Public Class MaterialsTests
     End Sub
 
     ' Runs a user's action, answering each message with its first button (Yes, OK) and each file dialog with the file Nome.
-    Private Shared Sub Risponde(ByVal Azione As Action, ByVal Nome As String)
+    Friend Shared Sub Risponde(ByVal Azione As Action, ByVal Nome As String)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()

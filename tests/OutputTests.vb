@@ -176,13 +176,6 @@ Public Class OutputTests
     Public Sub ChartTableExportKeepsItsColumnsUnderACommaCulture()
         Dim NomeFile = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".csv")
         Dim Cultura = Threading.Thread.CurrentThread.CurrentCulture
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                   If m.GetType().DeclaringType Is GetType(CommonDialog) Then m.Controls.OfType(Of ComboBox).First(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).Text = NomeFile
-                                   m.AcceptButton.PerformClick()
-                               Next
-                           End Sub
         Try
             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
             P.GraficiToolStripMenuItem.PerformClick()
@@ -190,9 +183,7 @@ Public Class OutputTests
                 .CmbListaGrafici.SelectedIndex = 0
                 .CmbListaGrafici.SelectedIndex = 38
                 .CmbEnvelope.SelectedIndex = 0 : .CmbSollRif.SelectedIndex = 0 : .CmbSollPlot.SelectedIndex = 1
-                t.Start()
-                .ExportToolStripMenuItem.PerformClick()
-                t.Stop()
+                MaterialsTests.Risponde(AddressOf .ExportToolStripMenuItem.PerformClick, NomeFile)
                 Using r As New FileIO.TextFieldParser(NomeFile)
                     r.SetDelimiters(",")
                     r.ReadLine()
@@ -203,7 +194,6 @@ Public Class OutputTests
                 End Using
             End With
         Finally
-            t.Dispose()
             Threading.Thread.CurrentThread.CurrentCulture = Cultura
             P.frmGraf.CmbListaGrafici.SelectedIndex = 0   ' the other chart tests fill the table anew
             File.Delete(NomeFile)

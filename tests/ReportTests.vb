@@ -7,25 +7,6 @@ Imports PontiEC4
 ' sections, analysed by GetDatiDiInput and EseguiAnalisi).
 Public Class ReportTests
 
-    ' Runs Azione and closes each modal message the program shows meanwhile; returns how many.
-    Private Shared Function ChiudeMessaggi(ByVal Azione As Action) As Integer
-        Dim Messaggi As Integer = 0
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
-                                   Messaggi += 1
-                                   m.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Azione()
-        Finally
-            t.Dispose()
-        End Try
-        Return Messaggi
-    End Function
-
     Private Shared Function Analizzato() As FormPrincipale
         Dim f = AnalysisTests.Progetto()
         f.RefAppPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
@@ -126,7 +107,7 @@ Public Class ReportTests
             frm.CmbOrigine.SelectedIndex = 0
             frm.ChkLstDestinazione.SetItemChecked(0, True)
 
-            Assert.Equal(1, ChiudeMessaggi(Sub() frm.CmdClona.PerformClick()))
+            Assert.Equal(1, GeometryTests.Messaggi(Sub() frm.CmdClona.PerformClick()))
             Assert.False(frm.IsDisposed)
             Assert.NotEqual(777, f.frmSollec.SLUf_InpSollF2b_Mmax(4).M)
         Finally
@@ -168,7 +149,7 @@ Public Class ReportTests
             frm.DGVBeff.Rows.Add(60, "Internal span", 400, 3000, 1500)
             frm.DGVBeff.Rows.Add(10, Nothing, 400, 3000, 1500)
 
-            Assert.Equal(1, ChiudeMessaggi(Sub() frm.CmdOK.PerformClick()))
+            Assert.Equal(1, GeometryTests.Messaggi(Sub() frm.CmdOK.PerformClick()))
             Assert.Equal(1, Lista.Count)
             Assert.Equal(5, Lista(0).X)
         Finally
