@@ -272,17 +272,18 @@ Public Class OutputTests
         Assert.Equal(Math.Round(P.Acciaio.gammaFf * V.DSigmaE_Psup, 2), CDbl(o.DGVCarpenteriaSLF.Item(1, 0).Value))
     End Sub
 
-    ' Row 1 (ULS Mmin) of C1_S1 with a top flange 300 wide is class 1 with the plastic axis in the
-    ' slab, and with a web 16 thick and a haunch 100 high in the haunch: the plastic diagram fills
-    ' the block above the axis and leaves the one below out
+    ' Row 1 (ULS Mmin) of C1_S1 with a top flange 100 wide and a web 4 thick is class 1 with the
+    ' plastic axis in the slab between the bars, and with a web 16 thick and a haunch 100 high in
+    ' the haunch: the plastic diagram fills the block above the axis and leaves the one below out,
+    ' and the bars on either side of the axis point opposite ways
     <Fact>
     Public Sub PlasticDiagramWithTheAxisInTheSlabOrTheHaunchFillsOnlyTheBlockAboveIt()
-        DiagrammaPlastico(10, 0)
-        DiagrammaPlastico(16, 100)
+        DiagrammaPlastico(100, 4, 0)
+        DiagrammaPlastico(300, 16, 100)
     End Sub
 
-    Private Shared Sub DiagrammaPlastico(ByVal twr As Double, ByVal hcop As Double)
-        Dim f = AnalysisTests.Progetto(300, twr)
+    Private Shared Sub DiagrammaPlastico(ByVal bsup As Double, ByVal twr As Double, ByVal hcop As Double)
+        Dim f = AnalysisTests.Progetto(bsup, twr)
         Try
             If hcop > 0 Then
                 For Each c In f.frmGeometria.ConcioInput
@@ -298,13 +299,14 @@ Public Class OutputTests
                 .TabVerifiche.SelectedTab = .TabCarGeom2
                 Dim s = f.SezioneF3b(0)
                 Assert.True(s.VerComb(1).Classe < 3)
-                ' The block above the axis starts at the top of the slab, or of the haunch
-                Dim zCima As Double = 0, zFondo As Double = s.tcls
+                ' The block above the axis starts at the top of the slab, or of the haunch; the one below is
+                ' looked at above the lower bars
+                Dim zCima As Double = 0, zFondo As Double = s.tcls - s.cinf
                 If hcop > 0 Then
                     Assert.InRange(s.VerComb(1).zpl, s.zatfmax, s.zclrmin)
                     zCima = s.tcls : zFondo = s.tcls + s.hcop
                 Else
-                    Assert.InRange(s.VerComb(1).zpl, s.zclrmin, s.zcurmax)
+                    Assert.InRange(s.VerComb(1).zpl, s.zclurmin, s.zclurmax)
                 End If
                 ' The drawing's margin and scale (the slab 2000 wide is the widest part), and a
                 ' column 3 px right of the diagram's baseline
@@ -315,6 +317,12 @@ Public Class OutputTests
                 Dim zAsse As Double = s.tcls + s.hcop + s.hmet - s.VerComb(1).zpl
                 Assert.NotEqual(Color.White.ToArgb(), bmp.GetPixel(x, CInt((zCima + zAsse) / 2 * Adim + xTesto)).ToArgb())
                 Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(x, CInt((zAsse + zFondo) / 2 * Adim + xTesto)).ToArgb())
+                If hcop = 0 Then
+                    ' The axis lies between the bars, so the lower bar is drawn on the other side
+                    Dim yBarra As Integer = CInt((s.tcls - s.cinf) * Adim + xTesto)
+                    Assert.Equal(Color.Blue.ToArgb(), bmp.GetPixel(x, CInt(s.csup * Adim + xTesto)).ToArgb())
+                    Assert.Equal(Color.Blue.ToArgb(), bmp.GetPixel(x - 6, yBarra).ToArgb())
+                End If
             End With
         Finally
             f.IsClosing = True

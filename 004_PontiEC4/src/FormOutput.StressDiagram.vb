@@ -534,7 +534,7 @@ Partial Public Class FormOutput
                             g.FillPolygon(BrushStrut, {Pt1t, Pt2t, Pt3t, Pt4t}, fillmode1)
                         End If
                         If Not (.VerComb(Riga).zpl >= .zclrmax And .VerComb(Riga).zpl < .zclurmin) Then
-                            NormalInC2 = IIf((((.csup - .teqsup / 2 + (.csup + .teqsup / 2)) / 2) >
+                            NormalInC2 = IIf((((.tcls - .cinf - .teqinf / 2 + (.tcls - .cinf + .teqinf / 2)) / 2) >
                                         (.tcls + .hcop + .hmet - .VerComb(Riga).zpl)), 1, -1)
                             Pt1t = New Point(Xpl + xTesto,
                                             (.tcls - .cinf - .teqinf / 2 * 0) * Adim + xTesto)
