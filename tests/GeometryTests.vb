@@ -146,7 +146,8 @@ Public Class GeometryTests
         End Try
     End Sub
 
-    ' Top flange of the segment on the screen (bsup 400) split 150.04 + 250.0, the right width derived to a tenth: saved
+    ' Top flange of the segment on the screen (bsup 400) split 150.04 + 250.0, the right width derived to a tenth: saved,
+    ' once the left widths and thicknesses are numbers
     <Fact>
     Public Sub FlangeWidthsSplitToATenthAreSaved()
         Dim f = Progetto()
@@ -162,6 +163,10 @@ Public Class GeometryTests
                 t.Text = "1"
             Next
             frm.Txtbsx.Text = "150.04"
+            ' Text or a negative value in the left widths and thicknesses is refused
+            frm.TxtbIIsx.Text = "abc" : frm.TxttslIIIsx.Text = "-5"
+            Assert.Equal(1, Messaggi(AddressOf frm.CmdOk.PerformClick))
+            frm.TxtbIIsx.Text = "0" : frm.TxttslIIIsx.Text = "0"
             Assert.Equal(0, Messaggi(AddressOf frm.CmdOk.PerformClick))
             Assert.Equal(150.04, c.TopFlangeSX.b)
             Assert.Equal(250, c.TopFlangeDX.b)

@@ -17,8 +17,8 @@ Public Class FormStiffLongFlange
     ''' Each index pairs an error flag with its message. The checks set the flags, and the messages
     ''' are filled by InitializeLanguage or at check time.
     ''' </summary>
-    Private Errore(46) As Boolean
-    Private MsgErrore(46) As String
+    Private Errore(51) As Boolean
+    Private MsgErrore(51) As String
     ''' <summary>
     ''' The separator between stations in the segment's station list and between values in each beta
     ''' string. Both must use it for the counts to line up.
@@ -511,6 +511,12 @@ Public Class FormStiffLongFlange
 
         ''Controllo tslIV DX
         If (Me.OptIsLshapedDX.Checked OrElse Me.OptIsTshapedDX.Checked) AndAlso Not CheckPosZeroNumber(Me.TxttslIVdx.Text) Then chk = False : Errore(10) = True
+        ''Controllo bii, biii, bIV, tslIII e tslIV SX
+        If Not CheckPosZeroNumber(Me.TxtbIIsx.Text) Then chk = False : Errore(47) = True
+        If Not CheckPosZeroNumber(Me.TxtbIIIsx.Text) Then chk = False : Errore(48) = True
+        If Not CheckPosZeroNumber(Me.TxtbIVsx.Text) Then chk = False : Errore(49) = True
+        If Not CheckPosZeroNumber(Me.TxttslIIIsx.Text) Then chk = False : Errore(50) = True
+        If (Me.OptIsLshapedSX.Checked OrElse Me.OptIsTshapedSX.Checked) AndAlso Not CheckPosZeroNumber(Me.TxttslIVsx.Text) Then chk = False : Errore(51) = True
         ' The width-balance checks run only when every field check above has passed, so the Val
         ' calls below read numeric text.
         If chk Then
@@ -859,6 +865,11 @@ Public Class FormStiffLongFlange
         MsgErrore(44) = My.Resources.FormStiffLongFlange_MsgErrore44
         MsgErrore(45) = My.Resources.FormStiffLongFlange_MsgErrore45
         MsgErrore(46) = My.Resources.FormStiffLongFlange_MsgErrore46
+        MsgErrore(47) = My.Resources.FormStiffLongFlange_MsgErrore47
+        MsgErrore(48) = My.Resources.FormStiffLongFlange_MsgErrore48
+        MsgErrore(49) = My.Resources.FormStiffLongFlange_MsgErrore49
+        MsgErrore(50) = My.Resources.FormStiffLongFlange_MsgErrore50
+        MsgErrore(51) = My.Resources.FormStiffLongFlange_MsgErrore51
 
     End Sub
 

@@ -632,6 +632,36 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property FormStiffLongFlange_MsgErrore47() As String
+            Get
+                Return ResourceManager.GetString("FormStiffLongFlange_MsgErrore47", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FormStiffLongFlange_MsgErrore48() As String
+            Get
+                Return ResourceManager.GetString("FormStiffLongFlange_MsgErrore48", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FormStiffLongFlange_MsgErrore49() As String
+            Get
+                Return ResourceManager.GetString("FormStiffLongFlange_MsgErrore49", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FormStiffLongFlange_MsgErrore50() As String
+            Get
+                Return ResourceManager.GetString("FormStiffLongFlange_MsgErrore50", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property FormStiffLongFlange_MsgErrore51() As String
+            Get
+                Return ResourceManager.GetString("FormStiffLongFlange_MsgErrore51", resourceCulture)
+            End Get
+        End Property
+
         Friend ReadOnly Property FormStiffLongFlange_MsgErrore5() As String
             Get
                 Return ResourceManager.GetString("FormStiffLongFlange_MsgErrore5", resourceCulture)
